@@ -1,0 +1,59 @@
+Partial Class main_Renamed
+    Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+    Public WithEvents Mchpw As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents Mchmail As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents Mperson As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents Mdupload As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents Msp4 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents Mquestionadm As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents MstuManager As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents MSS As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents feedback As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents Msp3 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents Museradm As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents Madm As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mAddEpaper As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents MEpaper_admin As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents Mrecall As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents MrunTest As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents menuEpaper As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents menu2Course As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents menu_course As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents menuPaper As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents menuSelf As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mEffect As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents menuQuery As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents Mhelpdoc As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents Mabout As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents Mupdate As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents Mcheckupdate As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents MS2 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents Mvisit As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents Mhelp As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents MainMenu1 As System.Windows.Forms.MenuStrip
+    Public WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents Frame3 As System.Windows.Forms.GroupBox
+    Public WithEvents Combo2 As System.Windows.Forms.ComboBox
+    Public WithEvents Combo3 As System.Windows.Forms.ComboBox
+    Public WithEvents Frame2 As System.Windows.Forms.GroupBox
+    Public WithEvents Check2 As System.Windows.Forms.CheckBox
+    Public WithEvents rand_q As System.Windows.Forms.CheckBox
+    Public WithEvents rndopt As System.Windows.Forms.CheckBox
+    Public WithEvents Frame1 As System.Windows.Forms.GroupBox
+    Public WithEvents SBar1 As System.Windows.Forms.StatusStrip
+    Public WithEvents Command3 As System.Windows.Forms.Button
+    Public WithEvents Command1 As System.Windows.Forms.Button
+    Public WithEvents Check3 As System.Windows.Forms.CheckBox
+    Public WithEvents _Option2_0 As System.Windows.Forms.RadioButton
+    Public WithEvents _Option2_7 As System.Windows.Forms.RadioButton
+    Public WithEvents _Option2_6 As System.Windows.Forms.RadioButton
+    Public WithEvents _Option2_5 As System.Windows.Forms.RadioButton
+    Public WithEvents _Option2_4 As System.Windows.Forms.RadioButton
+    Public WithEvents _Option2_3 As System.Windows.Forms.RadioButton
+    Public WithEvents _Option2_2 As System.Windows.Forms.RadioButton
+    Public WithEvents Option2_1 As System.Windows.Forms.RadioButton
+#End Region
+End Class
