@@ -2,6 +2,14 @@ Partial Class ExamResult
 	Inherits System.Windows.Forms.Form
 
 #Region "Windows Form 設計工具產生的程式碼 "
+	Public Sub New()
+		MyBase.New()
+		InitializeComponent()
+	End Sub
+	Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
+		If Disposing AndAlso components IsNot Nothing Then components.Dispose()
+		MyBase.Dispose(Disposing)
+	End Sub
 	<System.Diagnostics.DebuggerStepThrough()> _
 	Private Sub InitializeComponent()
 		Me.components = New System.ComponentModel.Container

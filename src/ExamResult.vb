@@ -22,6 +22,33 @@ Partial Friend Class ExamResult
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents rbWord2 As System.Windows.Forms.RadioButton
     Friend WithEvents rbHTML2 As System.Windows.Forms.RadioButton
+    Public WithEvents Command10 As System.Windows.Forms.Button
+    Public WithEvents Command9 As System.Windows.Forms.Button
+    Public WithEvents Command6 As System.Windows.Forms.Button
+    Public WithEvents Command2 As System.Windows.Forms.Button
+    Public WithEvents Check7 As System.Windows.Forms.CheckBox
+    Public WithEvents Command13 As System.Windows.Forms.Button
+    Public WithEvents Check5 As System.Windows.Forms.CheckBox
+    Public WithEvents Command4 As System.Windows.Forms.Button
+    Public WithEvents Command8 As System.Windows.Forms.Button
+    Public WithEvents Command7 As System.Windows.Forms.Button
+    Public WithEvents Text1 As System.Windows.Forms.TextBox
+    Public WithEvents Check4 As System.Windows.Forms.CheckBox
+    Public WithEvents Check3 As System.Windows.Forms.CheckBox
+    Public WithEvents Frame3 As System.Windows.Forms.GroupBox
+    Public WithEvents Label8 As System.Windows.Forms.Label
+    Public WithEvents _Option1_2 As System.Windows.Forms.RadioButton
+    Public WithEvents _Option1_1 As System.Windows.Forms.RadioButton
+    Public WithEvents _Option1_0 As System.Windows.Forms.RadioButton
+    Public WithEvents Command11 As System.Windows.Forms.Button
+    Public WithEvents Label9 As System.Windows.Forms.Label
+    Public WithEvents Check2 As System.Windows.Forms.CheckBox
+    Public WithEvents Frame2 As System.Windows.Forms.GroupBox
+    Public WithEvents Command1 As System.Windows.Forms.Button
+    Public WithEvents Frame4 As System.Windows.Forms.GroupBox
+    Public WithEvents Label16 As System.Windows.Forms.Label
+    Public WithEvents Label15 As System.Windows.Forms.Label
+    Private components As System.ComponentModel.IContainer
 
     ''' <summary>
     ''' Keeps the timer and the manual command button mutually exclusive: automatic refreshing on
@@ -40,5 +67,28 @@ Partial Friend Class ExamResult
                 Command3.Enabled = True
             End If
         End If
+    End Sub
+
+    ' Filled by the issue that names it in GAPS.md.
+    Private Sub chTestState(ByVal field As String, ByVal value As String, ByVal eid As String)
+    End Sub
+    ' Filled by the issue that names it in GAPS.md.
+    Private Sub chDisplayState(ByVal state As String)
+    End Sub
+    ' Filled by the issue that names it in GAPS.md.
+    Private Function exam_analysis(ByVal eid As String) As Boolean
+        Return False
+    End Function
+    ' Filled by the issue that names it in GAPS.md.
+    Private Sub all_exam_analysis(ByVal eid As String)
+    End Sub
+    ' Filled by the issue that names it in GAPS.md.
+    Private Sub paint_scorechart(ByVal eid As String, ByRef chart As System.Windows.Forms.DataVisualization.Charting.Chart)
+    End Sub
+    ' Filled by the issue that names it in GAPS.md.
+    Private Sub examResult2html()
+    End Sub
+    ' Filled by the issue that names it in GAPS.md.
+    Private Sub examResult2word()
     End Sub
 End Class

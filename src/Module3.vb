@@ -464,4 +464,7 @@ Module Module3
             fnGetRealTid = LoginId
         End If
     End Function
+    ' Filled by the issue that names it in GAPS.md.
+    Public Sub question2word(ByRef question(,) As String, ByVal withAns As Boolean)
+    End Sub
 End Module

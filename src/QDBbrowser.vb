@@ -896,7 +896,7 @@ Friend Class QDBbrowser
         i = 0
 
         For t As Integer = 1 To examtotal
-            If exam2(t) > 0 Then i = i + exam2(t)
+            If Module1.exam2(t) > 0 Then i = i + Module1.exam2(t)
         Next t
 
         If examtotal2 > 0 Then
@@ -914,9 +914,9 @@ Friend Class QDBbrowser
         exam1(examtotal, 1) = pid
 
         If hit(expectKey, 1) < hlevel Then
-            exam2(examtotal) = -1
+            Module1.exam2(examtotal) = -1
         Else
-            exam2(examtotal) = (hit(expectKey, 1) - hit(expectKey, 2)) / hit(expectKey, 1)
+            Module1.exam2(examtotal) = (hit(expectKey, 1) - hit(expectKey, 2)) / hit(expectKey, 1)
             examtotal2 = examtotal2 + 1
         End If
 
@@ -926,13 +926,13 @@ Friend Class QDBbrowser
         For i As Integer = 1 To examtotal
 
             If exam1(i, 0) = sid And exam1(i, 1) = pid Then
-                If exam2(i) >= 0 Then examtotal2 = examtotal2 - 1
+                If Module1.exam2(i) >= 0 Then examtotal2 = examtotal2 - 1
                 If i = examtotal Then
                     examtotal = examtotal - 1
                 Else
                     exam1(i, 0) = exam1(examtotal, 0)
                     exam1(i, 1) = exam1(examtotal, 1)
-                    exam2(i) = exam2(examtotal)
+                    Module1.exam2(i) = Module1.exam2(examtotal)
                     examtotal = examtotal - 1
                     Exit For
                 End If

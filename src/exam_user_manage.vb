@@ -23,7 +23,7 @@ Friend Class exam_user_manage
     End Sub
 
     Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
-        tostulist.ShowDialog()
+        add_stu_list.ShowDialog()
         exam_user_manage_Load(Me, New System.EventArgs())
     End Sub
 

@@ -545,5 +545,145 @@ Partial Friend Class main_Renamed
     Public Sub op1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles op1.Click
         frmOptions.ShowDialog()
     End Sub
+
+    ''' <summary>
+    ''' Connection strings of the question database (con) and the user database (ucon), from the
+    ''' host and accounts in Module1.
+    ''' </summary>
+    Private Sub checkMyODBC()
+        mysqlConString = "server=" & dbhost & ";user id=" & userid & ";password=" & userpwd & ";database=exam_q;charset=utf8mb4"
+        umysqlConString = "server=" & dbhost & ";user id=" & admuserid & ";password=" & admuserpwd & ";database=exam_u;charset=utf8mb4"
+    End Sub
+
+    ''' <summary>
+    ''' Creates con and ucon, finds this machine's IPv4 address and checks that the server answers;
+    ''' openDB1 asks to retry or end the program when it does not.
+    ''' </summary>
+    Private Sub ckRemotedriver()
+        con = New MySqlConnection(mysqlConString)
+        ucon = New MySqlConnection(umysqlConString)
+        LocalIP = "127.0.0.1"
+        For Each ip As System.Net.IPAddress In System.Net.Dns.GetHostAddresses(System.Net.Dns.GetHostName())
+            If ip.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork AndAlso Not System.Net.IPAddress.IsLoopback(ip) Then
+                LocalIP = ip.ToString()
+                Exit For
+            End If
+        Next
+        openDB1()
+        closeDB1()
+    End Sub
+
+    ''' <summary>
+    ''' Opens the local database and, when its file is new, creates the local tables with the usage
+    ''' counter and the sync stamp. Without a local engine the program runs in lite mode.
+    ''' </summary>
+    Private Sub ckLocaldriver()
+        Dim sdfFile As String = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "norbelor", "local.sdf")
+        sdfConString = "Data Source=" & sdfFile
+        Try
+            Dim isNew As Boolean = Not System.IO.File.Exists(sdfFile)
+            If isNew Then
+                System.IO.Directory.CreateDirectory(System.IO.Path.GetDirectoryName(sdfFile))
+                Call New SqlServerCe.SqlCeEngine(sdfConString).CreateDatabase()
+            End If
+            lcon = New SqlServerCe.SqlCeConnection(sdfConString)
+            lcon.Open()
+            If isNew Then
+                Dim lcmd As New SqlServerCe.SqlCeCommand
+                lcmd.Connection = lcon
+                For Each ddl As String In {"create table config (Sname nvarchar(50) not null primary key, Svalue nvarchar(255));",
+                        "create table history (date nvarchar(14), subject int, pid int, access int, failure int);",
+                        "create table table_info (table_name nvarchar(20) not null primary key, description nvarchar(255));",
+                        "create table exam_gen (date nvarchar(14), subject int, pid int);",
+                        "create table exam_info (date nvarchar(14) not null primary key, info nvarchar(255));",
+                        "insert into config (Sname,Svalue) values ('usage','0');",
+                        "insert into config (Sname,Svalue) values ('sync_timestamp','00000000');"}
+                    lcmd.CommandText = ddl
+                    lcmd.ExecuteNonQuery()
+                Next
+                lcmd.Dispose()
+            End If
+        Catch ex As Exception
+            RunMode = runmodeType.lite
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Enables the menus and the start button for a login level: 255 is the guest (login,
+    ''' register, help and exit only), 0 to 2 staff (user management for 0 only), 3 and above
+    ''' students; a TA also gets what its course allows. Lite mode's hidden menus stay hidden.
+    ''' </summary>
+    Private Sub chopstate(ByVal level As Byte)
+        Dim guest As Boolean = (level = 255)
+        Dim staff As Boolean = (level <= 2)
+        Dim ta As Boolean = isTA And Not guest
+        Mlogin.Enabled = guest
+        Mlogout.Enabled = Not guest
+        Mop.Enabled = Not guest
+        Mperson.Enabled = Not guest
+        menuEpaper.Enabled = Not guest
+        menuQuery.Enabled = Not guest
+        Command1.Enabled = Not guest
+        Madm.Enabled = staff Or (ta And (TA_upload Or TA_ManStu))
+        Mdupload.Enabled = staff Or (ta And TA_upload)
+        Mquestionadm.Enabled = staff
+        MstuManager.Enabled = staff Or (ta And TA_ManStu)
+        MSS.Enabled = staff
+        feedback.Enabled = staff
+        Museradm.Enabled = (level = 0)
+        mAddEpaper.Enabled = staff Or (ta And TA_ExamCreate)
+        MEpaper_admin.Enabled = staff Or (ta And TA_ExamMan)
+        menu_course.Enabled = staff
+    End Sub
+
+    ' Filled by the issue that names it in GAPS.md.
+    Private Sub SetExamConstrain()
+    End Sub
+    ' Filled by the issue that names it in GAPS.md.
+    Private Sub LocalUpdate()
+    End Sub
+    ' Filled by the issue that names it in GAPS.md.
+    Private Sub getsetup()
+    End Sub
+    ' Filled by the issue that names it in GAPS.md.
+    Private Function HasNewVersion(ByVal show As Boolean) As Boolean
+        Return False
+    End Function
+    ' Filled by the issue that names it in GAPS.md.
+    Private Sub updataDB()
+    End Sub
+    ' Filled by the issue that names it in GAPS.md.
+    Private Function CoherenceCheck() As Boolean
+        Return False
+    End Function
+    ' Filled by the issue that names it in GAPS.md.
+    Private Sub maintainDB()
+    End Sub
+    ' Filled by the issue that names it in GAPS.md.
+    Private Function isMonitorOk() As Boolean
+        Return True
+    End Function
+    ' Filled by the issue that names it in GAPS.md.
+    Private Function GetOkNumber_v2() As Short
+        Return 0
+    End Function
+    ' Filled by the issue that names it in GAPS.md.
+    Public Sub CreateRecTable_v2(ByVal table As String, ByVal description As String, ByVal checkExists As Boolean)
+    End Sub
+    ' Filled by the issue that names it in GAPS.md.
+    Public Function chhadrec(ByVal table As String, ByVal scope As String) As Short
+        Return -1
+    End Function
+    ' Filled by the issue that names it in GAPS.md.
+    Private Function isSync(ByVal table As String) As Boolean
+        Return True
+    End Function
+    ' Filled by the issue that names it in GAPS.md.
+    Private Sub dbCleaning()
+    End Sub
+    ' Filled by the issue that names it in GAPS.md.
+    Private Function getQDBinfo(ByVal table As String) As String
+        Return ""
+    End Function
 #Disable Warning Obsolete    
 End Class

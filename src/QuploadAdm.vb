@@ -1,0 +1,4 @@
+' Filled by the issue that names it in GAPS.md.
+Friend Class QuploadAdm
+    Inherits System.Windows.Forms.Form
+End Class
