@@ -2,7 +2,7 @@
 # Builds and runs the tests under Mono and Xvfb, with a fresh local database folder.
 set -euo pipefail
 cd "$(dirname "$0")/.."
-dotnet build tests/norbelor.Tests.vbproj -nologo -v q
+dotnet build tests/norbelor.Tests.vbproj -nologo -v q -clp:ErrorsOnly
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 data=$(mktemp -d)
 set +e
