@@ -151,7 +151,9 @@ CREATE TABLE IF NOT EXISTS `app_version` (
 
 -- the example in the comment of Module2.GetLevelQuantity
 -- (its 4th column, headed "percent" there, is the column the code reads as `permits`)
+-- level 0 (the administrator) takes level 1's limits: a level without a row ends the program at login
 INSERT IGNORE INTO `level` (`level`, `time`, `quantity`, `permits`) VALUES
+  (0, 50, 20, 25),
   (1, 50, 20, 25),
   (2, 45, 25, 30),
   (3, 45, 25, 35),

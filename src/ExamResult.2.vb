@@ -339,7 +339,7 @@ Partial Class ExamResult
             ' The file name is fixed, so each run overwrites the previous report before it opens
             ' with the default handler.
             System.IO.File.WriteAllText(tmpdir & "review.html", changeMSG, System.Text.Encoding.UTF8)
-            Process.Start(tmpdir & "review.html")
+            openWithDesktop(tmpdir & "review.html")
         End If
         frm_busy.Close()
 

@@ -137,7 +137,7 @@ Friend Class FeedBackAdm
         End If
         encodedData = System.Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(Label3.Tag & thispid))
         auth = Int(Rnd() * 10) & encodedData
-        Process.Start("https://exam.example/feedback.php?f=" & Luploadid.Tag & "&t=" & LoginId & "&u=" & auth)
+        openWithDesktop("https://exam.example/feedback.php?f=" & Luploadid.Tag & "&t=" & LoginId & "&u=" & auth)
     End Sub
 
     Private Sub Command7_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command7.Click
@@ -242,7 +242,7 @@ Friend Class FeedBackAdm
     End Sub
 
     Private Sub Label15_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Label15.Click
-        Process.Start("https://help.example/html/feedback-adm.html")
+        openWithDesktop("https://help.example/html/feedback-adm.html")
     End Sub
     Private Sub Qbody_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Qbody.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)

@@ -13,6 +13,19 @@ Module Module2
     Public Declare Function GetWindowLong Lib "user32" Alias "GetWindowLongA" (ByVal hWnd As Integer, ByVal nIndex As Integer) As Integer
     Public Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal Hwnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
 
+    ''' <summary>
+    ''' Hands a page or a file to the desktop. Mono on Linux cannot shell-execute them, so there the
+    ''' desktop's own opener (xdg-open) gets it, with the file's path in its own separators.
+    ''' </summary>
+    Public Sub openWithDesktop(ByVal target As String)
+        Try
+            Process.Start(target)
+        Catch ex As System.ComponentModel.Win32Exception
+            If InStr(target, "://") = 0 Then target = target.Replace("\", "/")
+            Process.Start("xdg-open", """" & target & """")
+        End Try
+    End Sub
+
     Public Sub quickViewExamResult(ByVal examid As String, ByVal eName As String)
         Dim ecmd As New MySqlClient.MySqlCommand
         Dim ds As MySqlClient.MySqlDataReader
@@ -119,7 +132,7 @@ Module Module2
         ' Generate an HTM file descript current exam status
         array2html("「" & eName & "」考試現況", "exam_check.htm", tmparr)
         '  Process the htm file
-        Process.Start(tmpdir & "exam_check.htm")
+        openWithDesktop(tmpdir & "exam_check.htm")
 
     End Sub
 
@@ -709,7 +722,7 @@ Module Module2
 
             frm_busy.Close()
             MsgBox("電子試卷匯出完成!", MsgBoxStyle.Information, "匯出試卷")
-            Process.Start(fn)
+            openWithDesktop(fn)
         Else
             frm_busy.Close()
         End If
@@ -1015,9 +1028,9 @@ exitpoint:
         en64pid = Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(pid))
         eusronpid = CStr(Int(Rnd() * 10)) & en64pid
         If mode = 0 Then
-            Process.Start("https://exam.school.example/~oesupload/showp.php?t=" & eusronpid)
+            openWithDesktop("https://exam.school.example/~oesupload/showp.php?t=" & eusronpid)
         Else
-            Process.Start("https://exam.school.example/~oesupload/showpadm.php?t=" & eusronpid)
+            openWithDesktop("https://exam.school.example/~oesupload/showpadm.php?t=" & eusronpid)
         End If
 
     End Sub

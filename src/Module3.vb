@@ -372,7 +372,7 @@ Module Module3
         SW1.Flush()
         SW1.Close()
         SW1.Dispose()
-        Process.Start(tmpdir + fname)
+        openWithDesktop(tmpdir + fname)
         MsgBox("成功匯出題目!", MsgBoxStyle.Information, "匯出題目")
     End Sub
 

@@ -861,7 +861,7 @@ Friend Class QDBbrowser
     End Sub
 
     Private Sub Label15_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Label15.Click
-        System.Diagnostics.Process.Start("https://help.qbank.example/html/qdbbrowser.html")
+        openWithDesktop("https://help.qbank.example/html/qdbbrowser.html")
     End Sub
 
     Private Sub List1_ItemCheck(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.ItemCheckEventArgs) Handles List1.ItemCheck

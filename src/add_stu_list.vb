@@ -51,12 +51,12 @@ Public Class add_stu_list
         ' Flag 1 stops the import; flag 2 only warns, and the import still runs.
         If error_flag = 1 Then
             MsgBox("抱歉!! 部份學號資料有誤, 請詳閱檢查報告修正後，再行匯入!!", MsgBoxStyle.Critical, "匯入考生學號")
-            System.Diagnostics.Process.Start(tmpdir + "toStuList.txt")
+            openWithDesktop(tmpdir + "toStuList.txt")
             Me.Close()
         Else
             If error_flag = 2 Then
                 MsgBox("請注意!! 部份學號資料格式可能有誤, 請詳閱檢查報告!!", MsgBoxStyle.Critical, "匯入考生學號")
-                System.Diagnostics.Process.Start(tmpdir + "toStuList.txt")
+                openWithDesktop(tmpdir + "toStuList.txt")
             End If
             cmd = New MySql.Data.MySqlClient.MySqlCommand
             conn = openMysql1()

@@ -42,7 +42,7 @@ Friend Class effect_analysis
     End Sub
 
     Private Sub Label6_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Label6.Click
-        Process.Start("https://help.example/html/effect_analysis.html")
+        openWithDesktop("https://help.example/html/effect_analysis.html")
     End Sub
     Private Sub _Option1_0_CheckedChanged(sender As Object, e As EventArgs) Handles _Option1_0.CheckedChanged
         ' The designer sets Checked before the control has a handle, which raises this event
@@ -198,7 +198,7 @@ Friend Class effect_analysis
         sbuf.WriteLine("});")
         sbuf.WriteLine("</script></body></html>")
         sbuf.Close()
-        Process.Start(tmpdir & "usage.htm")
+        openWithDesktop(tmpdir & "usage.htm")
         frm_busy.Close()
         MsgBox("自我練習成效成析完成!", vbOKOnly + vbInformation, "學習成效分析")
         Me.ShowDialog()

@@ -154,7 +154,7 @@ Friend Class exam_user_manage
         If dr.Read() Then
             rstr = "958d47r5s4d5g8e4ty7hf4d2as"
             oid = rstr(CInt(Rnd() * 10)) & dr(0).ToString & rstr(CInt(Rnd() * 10)) & rstr(CInt(Rnd() * 10))
-            System.Diagnostics.Process.Start("https://exam.example/view_post_status.php?u=" & _
+            openWithDesktop("https://exam.example/view_post_status.php?u=" & _
                  LoginId & "&s=" & _
                  oid)
         Else
@@ -236,7 +236,7 @@ Friend Class exam_user_manage
         Me.Hide()
         checkUserStatus("sid-reg-list.htm")
         MsgBox("學生註冊情況已成功匯出!", MsgBoxStyle.Information, "學生註冊情況")
-        System.Diagnostics.Process.Start(tmpdir & "sid-reg-list.htm")
+        openWithDesktop(tmpdir & "sid-reg-list.htm")
         Me.Show()
     End Sub
 
@@ -449,7 +449,7 @@ Friend Class exam_user_manage
 
 
         frm_busy.Close()
-        System.Diagnostics.Process.Start(tmpdir & "usage.htm")
+        openWithDesktop(tmpdir & "usage.htm")
     End Sub
 
     Private Sub Command9_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command9.Click
@@ -538,7 +538,7 @@ Friend Class exam_user_manage
 
     Private Sub Label6_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Label6.Click
         '顯示幫助頁面
-        System.Diagnostics.Process.Start("https://help.example/html/manstulist.html")
+        openWithDesktop("https://help.example/html/manstulist.html")
     End Sub
     Private Sub checkUserStatus(ByVal fname As String)
         Dim qcmd As New MySqlCommand

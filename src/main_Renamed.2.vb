@@ -353,7 +353,7 @@ Partial Class main_Renamed
         If DbReader.Read Then
             MsgBox("系統有老師的留言通告，請仔細閱讀!!", vbInformation, "留言通告")
             tmpSid = DbReader("sid").ToString
-            Process.Start("https://exam.example/view_post.php?u=" & LoginId & "&s=" & tmpSid)
+            openWithDesktop("https://exam.example/view_post.php?u=" & LoginId & "&s=" & tmpSid)
         End If
         DbReader.Close()
         DbCmd.Dispose()
@@ -368,7 +368,7 @@ Partial Class main_Renamed
                 Option1_1.Enabled = False
                 Option1_2.Enabled = False
                 Option1_0.Checked = True
-                Process.Start("http://downloads.example/html/down-oes.html")
+                openWithDesktop("http://downloads.example/html/down-oes.html")
             End If
         End If
 

@@ -45,8 +45,8 @@ Partial Friend Class main_Renamed
     End Sub
 
     Private Sub Label4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Label4.Click
-        System.Diagnostics.Process.Start("https://elearn.example/html/oes-usage.html")
-        System.Diagnostics.Process.Start("https://elearn.example/html/oes-adm.html")
+        openWithDesktop("https://elearn.example/html/oes-usage.html")
+        openWithDesktop("https://elearn.example/html/oes-adm.html")
     End Sub
 
     Public Sub mAddEpaper_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mAddEpaper.Click
@@ -366,7 +366,7 @@ Partial Friend Class main_Renamed
         Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
         If Len(LoginId) > 0 Then
             Cancel = CoherenceCheck()
-            If Cancel Then Exit Sub
+            If Cancel Then eventArgs.Cancel = Cancel : Exit Sub
         Else
             Cancel = False
         End If
@@ -434,7 +434,7 @@ Partial Friend Class main_Renamed
     End Sub
 
     Public Sub Mhelpdoc_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Mhelpdoc.Click
-        System.Diagnostics.Process.Start("https://elearn.example/html/document.html")
+        openWithDesktop("https://elearn.example/html/document.html")
     End Sub
 
     Public Sub Mlogin_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Mlogin.Click
@@ -458,6 +458,7 @@ Partial Friend Class main_Renamed
             ' A newer version found at login ends the program.
             If HasNewVersion(False) Then
                 Application.Exit()
+                Exit Sub
             End If
         Else
             chopstate(LoginLevel)
@@ -526,7 +527,7 @@ Partial Friend Class main_Renamed
     End Sub
 
     Public Sub Mregister_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Mregister.Click
-        System.Diagnostics.Process.Start("https://dept.example/files/13-1010-17452.php?Lang=zh-tw")
+        openWithDesktop("https://dept.example/files/13-1010-17452.php?Lang=zh-tw")
     End Sub
 
     Public Sub MstuManager_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MstuManager.Click
@@ -539,7 +540,7 @@ Partial Friend Class main_Renamed
     End Sub
 
     Public Sub Mvisit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Mvisit.Click
-        System.Diagnostics.Process.Start("https://dept.example/files/11-1010-3485.php?Lang=zh-tw")
+        openWithDesktop("https://dept.example/files/11-1010-3485.php?Lang=zh-tw")
     End Sub
 
     Public Sub op1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles op1.Click
@@ -575,7 +576,8 @@ Partial Friend Class main_Renamed
 
     ''' <summary>
     ''' Opens the local database and, when its file is new, creates the local tables with the usage
-    ''' counter and the sync stamp. Without a local engine the program runs in lite mode.
+    ''' counter; the sync stamp is left to the first sync, which then fetches the server's records.
+    ''' Without a local engine the program runs in lite mode.
     ''' </summary>
     Private Sub ckLocaldriver()
         Dim sdfFile As String = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "norbelor", "local.sdf")
@@ -596,8 +598,7 @@ Partial Friend Class main_Renamed
                         "create table table_info (table_name nvarchar(20) not null primary key, description nvarchar(255));",
                         "create table exam_gen (date nvarchar(14), subject int, pid int);",
                         "create table exam_info (date nvarchar(14) not null primary key, info nvarchar(255));",
-                        "insert into config (Sname,Svalue) values ('usage','0');",
-                        "insert into config (Sname,Svalue) values ('sync_timestamp','00000000');"}
+                        "insert into config (Sname,Svalue) values ('usage','0');"}
                     lcmd.CommandText = ddl
                     lcmd.ExecuteNonQuery()
                 Next
@@ -636,43 +637,173 @@ Partial Friend Class main_Renamed
         menu_course.Enabled = staff
     End Sub
 
-    ' Filled by the issue that names it in GAPS.md.
+    ''' <summary>
+    ''' Fills the time list with one entry per question-count entry, each the level's time scaled to
+    ''' that many questions, and selects the largest count within the level's quantity.
+    ''' </summary>
     Private Sub SetExamConstrain()
+        Dim levelTime As Byte = GetLevelTime(LoginLevel)
+        Dim levelQuantity As Byte = GetLevelQuantity(LoginLevel)
+        Dim pick As Integer = 0
+        Combo2.Items.Clear()
+        For idx As Integer = 0 To Combo3.Items.Count - 1
+            Combo2.Items.Add(CStr(Math.Ceiling(levelTime * Val(Combo3.Items(idx)) / levelQuantity)))
+            If Val(Combo3.Items(idx)) <= levelQuantity Then pick = idx
+        Next
+        Combo3.SelectedIndex = pick
+        Combo2.SelectedIndex = pick
+        testnum = Val(Combo3.Text)
     End Sub
-    ' Filled by the issue that names it in GAPS.md.
+
+    ''' <summary>
+    ''' Refreshes the subject names of the local record tables from the server.
+    ''' </summary>
     Private Sub LocalUpdate()
+        If RunMode = runmodeType.lite Then Exit Sub
+        Dim tables As New List(Of String)
+        Dim lcmd As New SqlServerCe.SqlCeCommand
+        lcmd.Connection = lcon
+        lcmd.CommandText = "select table_name from table_info;"
+        Dim lreader As SqlServerCe.SqlCeDataReader = lcmd.ExecuteReader
+        While lreader.Read
+            tables.Add(lreader(0).ToString)
+        End While
+        lreader.Close()
+        lcmd.CommandText = "update table_info set description=@des where table_name=@t;"
+        For Each t As String In tables
+            Dim des As String = getSubjectDes(Val(t))
+            If des <> "-1" Then
+                lcmd.Parameters.Clear()
+                lcmd.Parameters.AddWithValue("@des", des)
+                lcmd.Parameters.AddWithValue("@t", t)
+                lcmd.ExecuteNonQuery()
+            End If
+        Next
+        lcmd.Dispose()
     End Sub
-    ' Filled by the issue that names it in GAPS.md.
+
+    ''' <summary>
+    ''' Reads the preferences that frmOptions saves in the local config table.
+    ''' </summary>
     Private Sub getsetup()
+        autorndshowopt = Val(readConfigValue("autorndshowopt"))
+        optAutoSync = Val(readConfigValue("optAutoSync"))
     End Sub
-    ' Filled by the issue that names it in GAPS.md.
+
+    ''' <summary>
+    ''' Compares this version with the newest one the server publishes. A newer one is announced and
+    ''' its download page opened; asked from the menu, an up-to-date program says so.
+    ''' </summary>
     Private Function HasNewVersion(ByVal show As Boolean) As Boolean
-        Return False
+        Dim cmd As New MySqlCommand
+        Dim newest As String = "", url As String = ""
+        openDB1()
+        cmd.Connection = con
+        cmd.CommandText = "select `version`,`url` from `app_version` where `id`=1;"
+        Dim reader As MySqlDataReader = cmd.ExecuteReader
+        If reader.Read Then
+            newest = reader("version").ToString
+            url = reader("url").ToString
+        End If
+        reader.Close()
+        cmd.Dispose()
+        closeDB1()
+        HasNewVersion = String.CompareOrdinal(newest, version) > 0
+        If HasNewVersion Then
+            MsgBox("已有新版本 " & newest & " 可供下載，請先安裝新版本後再使用本系統!", MsgBoxStyle.Information, "檢查最新版本")
+            openWithDesktop(url)
+        ElseIf show Then
+            MsgBox("您使用的已是最新版本 (" & version & ")", MsgBoxStyle.Information, "檢查最新版本")
+        End If
     End Function
-    ' Filled by the issue that names it in GAPS.md.
+
+    ''' <summary>
+    ''' Records this login on the user's account: one more login and the time of this use.
+    ''' </summary>
     Private Sub updataDB()
+        Dim cmd As New MySqlCommand
+        openDB2()
+        cmd.Connection = ucon
+        cmd.CommandText = "update `user` set `logintimes`=`logintimes`+1, `lastuse`=now()+0 where `id`=@id LIMIT 1;"
+        cmd.Parameters.AddWithValue("@id", LoginId)
+        cmd.ExecuteNonQuery()
+        cmd.Dispose()
+        closeDB2()
     End Sub
-    ' Filled by the issue that names it in GAPS.md.
+
+    ''' <summary>
+    ''' True keeps the window open. When local practice history is newer than the last sync, the
+    ''' user is asked to sync first: Yes syncs and closes, No closes, Cancel stays.
+    ''' </summary>
     Private Function CoherenceCheck() As Boolean
-        Return False
+        CoherenceCheck = False
+        If LoginLevel = 255 Or RunMode = runmodeType.lite Then Exit Function
+        Dim lcmd As New SqlServerCe.SqlCeCommand
+        lcmd.Connection = lcon
+        lcmd.CommandText = "select count(*) from history where date>@stamp;"
+        lcmd.Parameters.AddWithValue("@stamp", readConfigValue("sync_timestamp"))
+        Dim lreader As SqlServerCe.SqlCeDataReader = lcmd.ExecuteReader
+        lreader.Read()
+        Dim newer As Integer = CInt(lreader(0))
+        lreader.Close()
+        lcmd.Dispose()
+        If newer > 0 Then
+            ret = MsgBox("本機有 " & newer & " 筆練習記錄尚未同步到伺服器，是否先同步再結束?", MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel, "同步")
+            If ret = MsgBoxResult.Yes Then sync_DB()
+            CoherenceCheck = (ret = MsgBoxResult.Cancel)
+        End If
     End Function
-    ' Filled by the issue that names it in GAPS.md.
+
+    ''' <summary>
+    ''' Compacts the local database file; it runs with the file closed.
+    ''' </summary>
     Private Sub maintainDB()
+        Call New SqlServerCe.SqlCeEngine(sdfConString).Compact(Nothing)
     End Sub
-    ' Filled by the issue that names it in GAPS.md.
+
     Private Function isMonitorOk() As Boolean
-        Return True
+        Return Screen.PrimaryScreen.Bounds.Width >= 800 And Screen.PrimaryScreen.Bounds.Height >= 600
     End Function
     ' Filled by the issue that names it in GAPS.md.
     Private Function GetOkNumber_v2() As Short
         Return 0
     End Function
-    ' Filled by the issue that names it in GAPS.md.
+    ''' <summary>
+    ''' Creates the local record table t&lt;cid&gt;t of a subject ("&lt;cid&gt;t") and its table_info
+    ''' row. With checkExists an existing table is left as it is.
+    ''' </summary>
     Public Sub CreateRecTable_v2(ByVal table As String, ByVal description As String, ByVal checkExists As Boolean)
+        If checkExists AndAlso chhadrec(table, "") >= 0 Then Exit Sub
+        Dim lcmd As New SqlServerCe.SqlCeCommand
+        lcmd.Connection = lcon
+        lcmd.CommandText = "create table " & recTable(table) & " (pid int not null primary key, sid int, total int, failure int, frate float);"
+        lcmd.ExecuteNonQuery()
+        lcmd.CommandText = "delete from table_info where table_name=@t;"
+        lcmd.Parameters.AddWithValue("@t", table)
+        lcmd.ExecuteNonQuery()
+        lcmd.CommandText = "insert into table_info (table_name,description) values (@t,@des);"
+        lcmd.Parameters.AddWithValue("@des", description)
+        lcmd.ExecuteNonQuery()
+        lcmd.Dispose()
     End Sub
-    ' Filled by the issue that names it in GAPS.md.
+
+    ''' <summary>
+    ''' -1 when the subject's local record table does not exist, else its rows within the scope
+    ''' (LocalScoreString, "sid=1 or sid=2"; empty for all).
+    ''' </summary>
     Public Function chhadrec(ByVal table As String, ByVal scope As String) As Short
-        Return -1
+        Dim lcmd As New SqlServerCe.SqlCeCommand
+        lcmd.Connection = lcon
+        lcmd.CommandText = "select count(*) from " & recTable(table) & If(scope = "", "", " where " & scope) & ";"
+        Try
+            Dim lreader As SqlServerCe.SqlCeDataReader = lcmd.ExecuteReader
+            lreader.Read()
+            chhadrec = CShort(lreader(0))
+            lreader.Close()
+        Catch ex As SqlServerCe.SqlCeException
+            chhadrec = -1
+        End Try
+        lcmd.Dispose()
     End Function
     ' Filled by the issue that names it in GAPS.md.
     Private Function isSync(ByVal table As String) As Boolean
@@ -681,9 +812,35 @@ Partial Friend Class main_Renamed
     ' Filled by the issue that names it in GAPS.md.
     Private Sub dbCleaning()
     End Sub
-    ' Filled by the issue that names it in GAPS.md.
+    ''' <summary>
+    ''' The last update time of the subject's question table on the server.
+    ''' </summary>
     Private Function getQDBinfo(ByVal table As String) As String
-        Return ""
+        Dim cmd As New MySqlCommand
+        openDB1()
+        cmd.Connection = con
+        cmd.CommandText = "select `UPDATE_TIME` from information_schema.`TABLES` where `TABLE_SCHEMA`=database() and `TABLE_NAME`=@t;"
+        cmd.Parameters.AddWithValue("@t", table)
+        getQDBinfo = Convert.ToString(cmd.ExecuteScalar)
+        cmd.Dispose()
+        closeDB1()
     End Function
+
+    Private Sub Option2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _Option2_0.CheckedChanged, Option2_1.CheckedChanged, _Option2_2.CheckedChanged, _Option2_3.CheckedChanged, _Option2_4.CheckedChanged, _Option2_5.CheckedChanged, _Option2_6.CheckedChanged, _Option2_7.CheckedChanged, _Option2_8.CheckedChanged
+        ' Only the newly checked department, once its window exists, reloads the subject list.
+        If Not sender.Checked Or Not sender.IsHandleCreated Then Exit Sub
+        Frame4.Tag = sender.Tag
+        GetSubjectList_v3(Combo1, "請選擇想複習的科目...", Frame4.Tag, Check3.Checked, False)
+    End Sub
+
+    Private Sub rand_q_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles rand_q.CheckStateChanged
+        If rand_q.IsHandleCreated = False Then Exit Sub
+        autorandorder = rand_q.CheckState
+    End Sub
+
+    Private Sub rndopt_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles rndopt.CheckStateChanged
+        If rndopt.IsHandleCreated = False Then Exit Sub
+        autorndshowopt = rndopt.CheckState
+    End Sub
 #Disable Warning Obsolete    
 End Class

@@ -1,17 +1,24 @@
-' Runs a test's body on a thread of its own, as the program runs its forms there, and answers each
-' message box the body raises with the button the test names, keeping its text.
+' Runs a test's body on a thread of its own, as the program runs its forms there. Each message box
+' the body raises is answered with the button the test names and its text kept; a dialog the test
+' expects is handed, once shown, to the test's own steps.
 Imports System.Threading
 
 Friend Module UI
     Public ReadOnly Messages As New List(Of String)
+    Private ReadOnly steps As New Dictionary(Of Type, Action(Of Form))
+    Private ReadOnly handled As New HashSet(Of Form)
+    Public Answer As DialogResult
 
-    Public Sub Run(ByVal body As Action, Optional ByVal answer As DialogResult = DialogResult.OK)
+    Public Sub Run(ByVal body As Action, Optional ByVal answerWith As DialogResult = DialogResult.OK)
         Dim failure As Exception = Nothing
         Messages.Clear()
+        steps.Clear()
+        handled.Clear()
+        Answer = answerWith
         Dim t As New Thread(
             Sub()
                 Dim timer As New System.Windows.Forms.Timer With {.Interval = 100}
-                AddHandler timer.Tick, Sub() AnswerMessageBoxes(answer)
+                AddHandler timer.Tick, AddressOf Tick
                 timer.Start()
                 Try
                     body()
@@ -19,19 +26,38 @@ Friend Module UI
                     failure = ex
                 End Try
                 timer.Stop()
+                ' The thread's forms, shown or hidden dialogs alike, go with it: left to the
+                ' finalizer, a form lays out its disposed owner and ends the process.
+                Dim forms = Global.norbelor.My.MyProject.Forms
+                For Each field In forms.GetType().GetFields(Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    Dim f = TryCast(field.GetValue(forms), Form)
+                    If f IsNot Nothing Then f.Dispose()
+                Next
             End Sub)
         t.SetApartmentState(ApartmentState.STA)
         t.Start()
         t.Join()
-        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+        If failure IsNot Nothing Then Throw New Exception(failure.ToString(), failure)
     End Sub
 
-    Private Sub AnswerMessageBoxes(ByVal answer As DialogResult)
+    ''' <summary>Runs the steps on the next shown form of type T (a modal dialog, say).</summary>
+    Public Sub OnShown(Of T As Form)(ByVal act As Action(Of T))
+        steps(GetType(T)) = Sub(f) act(CType(f, T))
+    End Sub
+
+    Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Visible Then Continue For
             If f.GetType().Name = "MessageBoxForm" Then
+                If Not handled.Add(f) Then Continue For
                 Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Messages.Add(f.Text & ": " & If(text Is Nothing, "", CStr(text.GetValue(f))))
-                f.DialogResult = answer
+                f.DialogResult = Answer
+            ElseIf steps.ContainsKey(f.GetType()) Then
+                Dim act = steps(f.GetType())
+                steps.Remove(f.GetType())
+                ' Run after this tick, so that dialogs the steps open are answered by later ticks.
+                f.BeginInvoke(act, f)
             End If
         Next
     End Sub

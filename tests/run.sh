@@ -7,7 +7,7 @@ runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.cons
 data=$(mktemp -d)
 set +e
 xvfb-run -a -s "-screen 0 1024x768x24" env MONO_IOMAP=all tmp=/tmp XDG_DATA_HOME="$data" \
-    mono "$runner" tests/bin/Debug/net48/norbelor.Tests.dll -noshadow 2>&1 | tee "$data/out.txt"
+    mono "$runner" tests/bin/Debug/net48/norbelor.Tests.dll -noshadow "$@" 2>&1 | tee "$data/out.txt"
 rc=${PIPESTATUS[0]}
 set -e
 sed -nE 's/.*Total: ([0-9]+), Errors: ([0-9]+), Failed: ([0-9]+), Skipped: ([0-9]+).*/\1 \2 \3 \4/p' "$data/out.txt" | tail -1 |
