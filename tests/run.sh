@@ -1,7 +1,9 @@
 #!/usr/bin/env bash
-# Builds and runs the tests under Mono and Xvfb, with a fresh local database folder.
+# Prepares the machine (setup.sh: MariaDB, the attachment web server), builds and runs the tests
+# under Mono and Xvfb, with a fresh local database folder.
 set -euo pipefail
 cd "$(dirname "$0")/.."
+bash setup.sh
 dotnet build tests/norbelor.Tests.vbproj -nologo -v q -clp:ErrorsOnly
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 data=$(mktemp -d)
