@@ -15,6 +15,26 @@ Partial Friend Class exam2
 		Command4.PerformClick()
 	End Sub
 	
+	Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click
+		Dim n As Integer
+		If List2.SelectedIndex < 0 Then Exit Sub
+		n = CInt(CType(List2.SelectedItem, norbelor.listboxitem).Key)
+		' A refused paper leaves examid empty, as the caller expects.
+		If Not funCheckInIP(examlist(n, 4)) Then
+			MsgBox("抱歉! 本電子試卷只開放給指定的電腦教室(IP範圍)作答，您目前的電腦無法進入考試!!", MsgBoxStyle.Exclamation, "電子試卷測驗")
+			Exit Sub
+		End If
+		If Val(examlist(n, 3)) > 0 Then
+			If Not isInExamUserList(LoginSid, examlist(n, 3)) Then
+				MsgBox("抱歉! 您不在本電子試卷的考生名單中，無法進入考試!!", MsgBoxStyle.Exclamation, "電子試卷測驗")
+				Exit Sub
+			End If
+		End If
+		examid = examlist(n, 1)
+		examuid = examlist(n, 2)
+		Me.Close()
+	End Sub
+	
 	Private Function funCheckInIP(ByRef allow_ip As String) As Boolean
 		Dim cmd As New MySqlCommand
 		' An allow_ip of 0 means no address restriction; a non-numeric value makes CInt throw.

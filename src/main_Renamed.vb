@@ -764,9 +764,25 @@ Partial Friend Class main_Renamed
     Private Function isMonitorOk() As Boolean
         Return Screen.PrimaryScreen.Bounds.Width >= 800 And Screen.PrimaryScreen.Bounds.Height >= 600
     End Function
-    ' Filled by the issue that names it in GAPS.md.
+    ''' <summary>
+    ''' The number of questions of the subject within the chosen units that this level may use.
+    ''' </summary>
     Private Function GetOkNumber_v2() As Short
-        Return 0
+        Dim cmd As New MySqlCommand
+        openDB1()
+        cmd.Connection = con
+        cmd.CommandText = "select count(*) from `" & cidtable & "` where " & okScope() & ";"
+        GetOkNumber_v2 = CShort(cmd.ExecuteScalar)
+        cmd.Dispose()
+        closeDB1()
+    End Function
+
+    ''' <summary>
+    ''' The questions within ScoreString that are open to this level: s_permit for students,
+    ''' t_permit for staff.
+    ''' </summary>
+    Friend Shared Function okScope() As String
+        Return "(" & ScoreString & ") and `" & IIf(LoginLevel > 2, "s_permit", "t_permit") & "`=1"
     End Function
     ''' <summary>
     ''' Creates the local record table t&lt;cid&gt;t of a subject ("&lt;cid&gt;t") and its table_info
@@ -805,13 +821,53 @@ Partial Friend Class main_Renamed
         End Try
         lcmd.Dispose()
     End Function
-    ' Filled by the issue that names it in GAPS.md.
+    ''' <summary>
+    ''' False when the subject's local record table holds a question the server no longer has.
+    ''' </summary>
     Private Function isSync(ByVal table As String) As Boolean
-        Return True
+        Return lostPids(table).Count = 0
     End Function
-    ' Filled by the issue that names it in GAPS.md.
+
+    ''' <summary>
+    ''' Deletes the local records of the subject's questions that the server no longer has.
+    ''' </summary>
     Private Sub dbCleaning()
+        Dim lcmd As New SqlServerCe.SqlCeCommand
+        lcmd.Connection = lcon
+        lcmd.CommandText = "delete from " & recTable(cidtable) & " where pid=@pid;"
+        For Each pid As Integer In lostPids(cidtable)
+            lcmd.Parameters.Clear()
+            lcmd.Parameters.AddWithValue("@pid", pid)
+            lcmd.ExecuteNonQuery()
+        Next
+        lcmd.Dispose()
     End Sub
+
+    Private Function lostPids(ByVal table As String) As List(Of Integer)
+        Dim lcmd As New SqlServerCe.SqlCeCommand
+        Dim cmd As New MySqlCommand
+        Dim kept As New HashSet(Of Integer)
+        lostPids = New List(Of Integer)
+        lcmd.Connection = lcon
+        lcmd.CommandText = "select pid from " & recTable(table) & ";"
+        Dim lreader As SqlServerCe.SqlCeDataReader = lcmd.ExecuteReader
+        While lreader.Read
+            lostPids.Add(CInt(lreader(0)))
+        End While
+        lreader.Close()
+        lcmd.Dispose()
+        openDB1()
+        cmd.Connection = con
+        cmd.CommandText = "select `pid` from `" & table & "`;"
+        Dim reader As MySqlDataReader = cmd.ExecuteReader
+        While reader.Read
+            kept.Add(CInt(reader(0)))
+        End While
+        reader.Close()
+        cmd.Dispose()
+        closeDB1()
+        lostPids.RemoveAll(Function(pid) kept.Contains(pid))
+    End Function
     ''' <summary>
     ''' The last update time of the subject's question table on the server.
     ''' </summary>
