@@ -2,7 +2,7 @@ Imports norbelor
 
 Public Class MainWindowTests
 
-    Private Shared Sub Commit(ByVal combo As ComboBox, ByVal text As String)
+    Friend Shared Sub Commit(ByVal combo As ComboBox, ByVal text As String)
         combo.SelectedIndex = combo.FindStringExact(text)
         GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(combo, {EventArgs.Empty})
     End Sub

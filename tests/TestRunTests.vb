@@ -1,0 +1,124 @@
+Imports norbelor
+
+Public Class TestRunTests
+
+    ''' <summary>A subject of 13 questions (pids 1 to 13) in units 1 and 2: single, multiple and
+    ''' fill-in. Right options read 對 and wrong ones 錯; every fill-in's answer is Apple.</summary>
+    Private Shared Sub AddBank(ByVal pcid As Integer, ByVal name As String)
+        AddSubject(pcid, name, 1)
+        Sql(mysqlConString, "truncate table `" & pcid & "t`;")
+        Sql(mysqlConString, "insert into `" & pcid & "t` (`score`,`question`,`op1`,`op2`,`op3`,`ans`) values " &
+            "(1,'q1','對','錯','','s1'),(1,'q2','錯','對','','s2'),(1,'q3','對','錯','','s1'),(1,'m1','對','錯','對','d13')," &
+            "(1,'m2','錯','對','對','d23'),(1,'f1','Apple','','','f1'),(1,'f2','Apple','','','f1'),(2,'q4','錯','對','','s2')," &
+            "(2,'q5','對','錯','','s1'),(2,'q6','錯','錯','對','s3'),(2,'m3','對','對','錯','d12'),(2,'f3','Apple','','','f1'),(2,'q7','對','錯','','s1');")
+        Sql(umysqlConString, "delete from `usage` where `sid`=@p0;", pcid)
+        Sql(umysqlConString, "delete from `history` where `subject`=@p0;", pcid)
+        Local("delete from history where subject=@p0;", pcid)
+        Local("drop table if exists t" & pcid & "t;")
+    End Sub
+
+    ''' <summary>A local record table as practice leaves it: pid, unit, total, failure, frate.</summary>
+    Private Shared Sub AddRecords(ByVal pcid As Integer, ByVal rows As String)
+        Local("create table t" & pcid & "t (pid int not null primary key, sid int, total int, failure int, frate float);")
+        Local("insert into t" & pcid & "t values " & rows & ";")
+    End Sub
+
+    ''' <summary>Picks the subject with both units, 10 questions and the kind, and presses 開始測驗.</summary>
+    Private Shared Function StartRun(ByVal main As main_Renamed, ByVal subject As String, ByVal kind As RadioButton) As Form4
+        MainWindowTests.Commit(main.Combo1, subject)
+        main.List1.SetItemChecked(1, True)
+        main.List1.SelectedIndex = 1
+        main.List1.SetItemChecked(2, True)
+        main.List1.SelectedIndex = 2
+        main.Combo3.SelectedIndex = 0
+        kind.Checked = True
+        UI.OnShown(Of msg)(Sub(m) m.Close())
+        main.Command1.PerformClick()
+        Return Global.norbelor.My.MyProject.Forms.Form4
+    End Function
+
+    ''' <summary>Answers the question shown: right checks the options reading 對 or types apple,
+    ''' wrong checks those reading 錯 or types pear.</summary>
+    Private Shared Sub AnswerShown(ByVal f As Form4, ByVal right As Boolean)
+        If f.Text2.Visible Then
+            f.Text2.Text = If(right, "apple", "pear")
+        Else
+            For Each box In {f._Check1_1, f._Check1_2, f._Check1_3, f._Check1_4, f._Check1_5}
+                box.Checked = box.Visible And box.Text.EndsWith("對") = right
+            Next
+        End If
+    End Sub
+
+    ''' <summary>Goes through the run with 下一題, the first questions answered wrong and the rest
+    ''' right; gives the questions in the order shown.</summary>
+    Private Shared Function AnswerAll(ByVal f As Form4, ByVal wrongFirst As Integer) As List(Of String)
+        AnswerAll = New List(Of String)
+        Do
+            AnswerShown(f, AnswerAll.Count >= wrongFirst)
+            AnswerAll.Add(f.Text1.Text)
+            If Not f.Command2.Enabled Then Exit Do
+            f.Command2.PerformClick()
+        Loop
+    End Function
+
+    Private Shared Function Scores() As String()
+        Return UI.Messages.Where(Function(m) m.StartsWith("成績")).ToArray()
+    End Function
+
+    ''' <summary>Random practice of 10 questions in two units leaves the questions closed to
+    ''' students out, scores the answers given and writes the server's history and usage and the
+    ''' local records; the main window comes back.</summary>
+    <Fact>
+    Public Sub RandomPracticeIsScoredAndRecorded()
+        UI.Run(
+            Sub()
+                Dim main = StartMain()
+                AddUser("s701", "pw", 4)
+                AddBank(701, "測試科目七〇一")
+                Sql(mysqlConString, "update `701t` set `s_permit`=0 where `pid` in (2,9);")
+                Login(main, "s701", "pw")
+                Dim f = StartRun(main, "測試科目七〇一", main.Option1_0)
+                Dim seen = AnswerAll(f, 3)
+                Assert.Equal(10, seen.Count)
+                Assert.DoesNotContain("q2", seen)
+                Assert.DoesNotContain("q5", seen)
+                f.Command3.PerformClick()
+                Assert.Equal({"成績: 您的成績：70 分 (共 10 題，答對 7 題)"}, Scores())
+                Assert.Equal("2,1|10|70|隨機出題", Sql(umysqlConString, "select concat(`score`,'|',`quantity`,'|',`degree`,'|',`mode`) from `history` where `id`='s701' and `subject`=701;"))
+                Assert.Equal("10|3", Sql(umysqlConString, "select concat(count(*),'|',sum(`failure`)) from `usage` where `sid`=701;"))
+                Assert.Equal(10L, CLng(Local("select count(*) from history where subject=701;")))
+                Assert.Equal(3L, CLng(Local("select sum(failure) from t701t;")))
+                Assert.True(main.Visible)
+                UI.Answer = DialogResult.No
+                main.Close()
+            End Sub, DialogResult.Yes)
+    End Sub
+
+    ''' <summary>Error-first offers the practised questions of the highest failure rate, in that
+    ''' order; the record of each is updated, and with the subject's answers open the right
+    ''' answers are shown after handing in.</summary>
+    <Fact>
+    Public Sub ErrorFirstOffersTheWorstQuestionsFirst()
+        UI.Run(
+            Sub()
+                Dim main = StartMain()
+                AddUser("s702", "pw", 4)
+                AddBank(702, "測試科目七〇二")
+                Sql(mysqlConString, "update `pclass` set `open_ans`=1 where `pcid`=702;")
+                AddRecords(702, String.Join(",", Enumerable.Range(1, 11).Select(Function(p) "(" & p & "," & If(p <= 7, 1, 2) & ",20," & p & "," & p * 5 & ")")))
+                Login(main, "s702", "pw")
+                Dim f = StartRun(main, "測試科目七〇二", main.Option1_1)
+                Dim seen = AnswerAll(f, 0)
+                Assert.Equal({"m3", "q6", "q5", "q4", "f2", "f1", "m2", "m1", "q3", "q2"}, seen)
+                f.Command3.PerformClick()
+                Assert.Equal({"成績: 您的成績：100 分 (共 10 題，答對 10 題)"}, Scores())
+                Assert.Equal(52.38, Math.Round(CDbl(Local("select frate from t702t where pid=11;")), 2))
+                Assert.Equal("結束", f.Command3.Text)
+                Assert.Matches("^正確答案：(.+)　　您的答案：\1$", f.Label4.Text)
+                f.Command3.PerformClick()
+                Assert.True(main.Visible)
+                UI.Answer = DialogResult.No
+                main.Close()
+            End Sub, DialogResult.Yes)
+    End Sub
+End Class
