@@ -121,4 +121,142 @@ Public Class TestRunTests
                 main.Close()
             End Sub, DialogResult.Yes)
     End Sub
+
+    ''' <summary>Remaining-first first drops the records of questions the server no longer has,
+    ''' then offers only questions not yet practised; once all are practised it says so.</summary>
+    <Fact>
+    Public Sub RemainingFirstOffersOnlyQuestionsNotYetPractised()
+        UI.Run(
+            Sub()
+                Dim main = StartMain()
+                AddUser("s706", "pw", 4)
+                AddBank(706, "測試科目七〇六")
+                AddRecords(706, "(1,1,1,0,0),(2,1,1,1,100),(99,1,1,1,100)")
+                Login(main, "s706", "pw")
+                Dim f = StartRun(main, "測試科目七〇六", main.Option1_2)
+                Assert.Null(Local("select pid from t706t where pid=99;"))
+                Dim seen = AnswerAll(f, 0)
+                Assert.Equal(10, seen.Count)
+                Assert.DoesNotContain("q1", seen)
+                Assert.DoesNotContain("q2", seen)
+                f.Command3.PerformClick()
+                Assert.Equal(12L, CLng(Local("select count(*) from t706t;")))
+
+                Local("insert or ignore into t706t values (12,2,1,0,0),(13,2,1,0,0);")
+                main.Command1.PerformClick()
+                Assert.Contains("說明: 您已經練習完本科目所有題目，請改選其它練習模式", UI.Messages)
+                UI.Answer = DialogResult.No
+                main.Close()
+            End Sub, DialogResult.Yes)
+    End Sub
+
+    ''' <summary>A paper open now, of teacher t790, on questions 1 (s1), 4 (d13) and 6 (f1) of the
+    ''' subject, stored with the paper's pid offset; options shown shuffled, one chance.</summary>
+    Private Shared Sub AddPaper(ByVal eid As String, ByVal info As String, ByVal pcid As Integer, ByVal auth As Integer, ByVal allowIp As Integer)
+        AddUser("t790", "pw", 1)
+        Sql(mysqlConString, "delete from `exam_info` where `date`=@p0;", eid)
+        Sql(mysqlConString, "delete from `exam_data` where `eid`=@p0;", eid)
+        Sql(umysqlConString, "delete from `exam_data` where `eid`=@p0;", eid)
+        Sql(umysqlConString, "delete from `exam_add` where `eid`=@p0;", eid)
+        Sql(umysqlConString, "delete from `exam_result` where `examid`=@p0;", eid)
+        Sql(mysqlConString, "insert into `exam_info` (`date`,`uid`,`info`,`time`,`stime`,`etime`,`rand_o`,`amode`,`auth`,`allow_ip`) " &
+            "values (@p0,'t790',@p1,10,'200001010000','999912312359',1,1,@p2,@p3);", eid, info, auth, allowIp)
+        Dim offset = getPidKey(eid) Mod 10
+        Sql(mysqlConString, "insert into `exam_data` (`eid`,`cid`,`pid`) values (@p0,@p1,@p2),(@p0,@p1,@p3),(@p0,@p1,@p4);", eid, pcid, 1 + offset, 4 + offset, 6 + offset)
+    End Sub
+
+    ''' <summary>電子試卷線上測驗 with 開始測驗 on the paper named info in the paper list.</summary>
+    Private Shared Sub EnterPaper(ByVal main As main_Renamed, ByVal info As String)
+        main.Option1_3.Checked = True
+        UI.OnShown(Of exam2)(
+            Sub(f)
+                f.List2.SelectedIndex = f.List2.Items.Cast(Of listboxitem).ToList().FindIndex(Function(p) p.Text.EndsWith(info))
+                f.Command4.PerformClick()
+                If f.Visible Then f.Close()
+            End Sub)
+        main.Command1.PerformClick()
+    End Sub
+
+    ''' <summary>An online exam writes each answer in the stored form with the real pid, whatever
+    ''' order the options were shown in, a fill-in counting right in any case; one chance keeps an
+    ''' answered question from changing; the score and the sitting are recorded.</summary>
+    <Fact>
+    Public Sub OnlineExamRecordsAnswersWithRealPids()
+        UI.Run(
+            Sub()
+                Dim main = StartMain()
+                AddUser("s703", "pw", 4)
+                AddBank(703, "測試科目七〇三")
+                AddPaper("77031", "期中考七〇三", 703, 0, 0)
+                Login(main, "s703", "pw")
+                EnterPaper(main, "期中考七〇三")
+                Dim f = Global.norbelor.My.MyProject.Forms.Form4
+                Assert.Equal({"q1", "m1", "f1"}, AnswerAll(f, 1))
+                f.Command1.PerformClick()
+                f.Command1.PerformClick()
+                Assert.False(f._Check1_1.Enabled Or f._Check1_2.Enabled)
+                f.Command3.PerformClick()
+                Assert.Equal({"成績: 您的成績：67 分 (共 3 題，答對 2 題)"}, Scores())
+                Assert.Equal("1:s2,4:d13,6:fapple", Sql(umysqlConString, "select group_concat(`pid`,':',`ans` order by `pid`) from `exam_data` where `eid`='77031' and `uid`='s703';"))
+                Assert.Equal(67, CInt(Sql(umysqlConString, "select `order` from `exam_result` where `examid`='77031' and `uid`='s703';")))
+                Assert.Equal("Y", Sql(umysqlConString, "select `finished` from `exam_add` where `eid`='77031' and `uid`='s703';"))
+                Assert.True(main.Visible)
+                UI.Answer = DialogResult.No
+                main.Close()
+            End Sub, DialogResult.Yes)
+    End Sub
+
+    ''' <summary>A paper is refused outside its IP range, to a student not on its list, and to a
+    ''' student who has sat it already.</summary>
+    <Fact>
+    Public Sub PapersAreRefused()
+        UI.Run(
+            Sub()
+                Dim main = StartMain()
+                AddUser("s704", "pw", 4)
+                AddBank(704, "測試科目七〇四")
+                Sql(mysqlConString, "delete from `ip_range` where `id`=704;")
+                Sql(mysqlConString, "insert into `ip_range` (`id`,`ip`) values (704,'198.51.100.');")
+                Sql(mysqlConString, "delete from `exam_rule_user` where `id`=704;")
+                Sql(mysqlConString, "insert into `exam_rule_user` (`id`,`sid`) values (704,'s799');")
+                AddPaper("77041", "IP考七〇四", 704, 0, 704)
+                AddPaper("77042", "名單考七〇四", 704, 704, 0)
+                AddPaper("77043", "補考七〇四", 704, 0, 0)
+                Sql(umysqlConString, "insert into `exam_result` (`uid`,`examid`,`order`) values ('s704','77043',80);")
+                Login(main, "s704", "pw")
+                For Each paper In {"IP考七〇四", "名單考七〇四", "補考七〇四"}
+                    EnterPaper(main, paper)
+                Next
+                Assert.Equal(3, UI.Messages.Where(Function(m) m.Contains("抱歉!")).Count())
+                Assert.Contains(UI.Messages, Function(m) m.Contains("IP範圍"))
+                Assert.Contains(UI.Messages, Function(m) m.Contains("考生名單"))
+                Assert.Contains(UI.Messages, Function(m) m.Contains("已經有本考卷的考試記錄"))
+                Assert.Equal(0, CInt(Sql(umysqlConString, "select count(*) from `exam_add` where `uid`='s704';")))
+                Assert.True(main.Visible)
+                UI.Answer = DialogResult.No
+                main.Close()
+            End Sub)
+    End Sub
+
+    ''' <summary>At the end of the time limit the run hands itself in with what was answered.</summary>
+    <Fact>
+    Public Sub TheTimeLimitHandsIn()
+        UI.Run(
+            Sub()
+                Dim main = StartMain()
+                AddUser("s705", "pw", 4)
+                AddBank(705, "測試科目七〇五")
+                Login(main, "s705", "pw")
+                Dim f = StartRun(main, "測試科目七〇五", main.Option1_0)
+                AnswerShown(f, True)
+                GetType(Form4).GetField("leftSec", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, 1)
+                GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Timer1, {EventArgs.Empty})
+                Assert.Contains("線上測驗: 作答時間到! 系統將自動交卷。", UI.Messages)
+                Assert.Equal({"成績: 您的成績：10 分 (共 10 題，答對 1 題)"}, Scores())
+                Assert.Equal(10, CInt(Sql(umysqlConString, "select `degree` from `history` where `id`='s705' and `subject`=705;")))
+                Assert.True(main.Visible)
+                UI.Answer = DialogResult.No
+                main.Close()
+            End Sub)
+    End Sub
 End Class
