@@ -76,7 +76,7 @@ Partial Class Form4
 		Me.Text1.Location = New System.Drawing.Point(12, 40)
 		Me.Text1.Name = "Text1"
 		Me.Text1.Size = New System.Drawing.Size(736, 96)
-		Me.Text1.TabIndex = 0
+		Me.Text1.TabStop = False
 		Me.Picture1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
 		Me.Picture1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
 		Me.Picture1.TabStop = False
@@ -167,7 +167,7 @@ Partial Class Form4
 		Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 15.0!)
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
 		Me.BackColor = System.Drawing.SystemColors.Control
-		Me.ClientSize = New System.Drawing.Size(760, 504)
+		Me.ClientSize = New System.Drawing.Size(760, 520)
 		Me.ControlBox = False
 		Me.Controls.Add(Me.Text2)
 		Me.Controls.Add(Me._Check1_5)
