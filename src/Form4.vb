@@ -168,7 +168,8 @@ Friend Class Form4
 			If pic(cur) = "mp3" Then
 				Command4.Visible = True
 			Else
-				Picture1.Image = System.Drawing.Image.FromFile(tmpdir & showpicid)
+				' read through the file API the code's own paths go by; the picture keeps no file open
+				Picture1.Image = System.Drawing.Image.FromStream(New System.IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(tmpdir & showpicid)))
 			End If
 		End If
 		Text2.Visible = (kind = "f")

@@ -154,7 +154,7 @@ Public Class TestRunTests
     ''' subject, stored with the paper's pid offset; options shown shuffled, one chance.</summary>
     Private Shared Sub AddPaper(ByVal eid As String, ByVal info As String, ByVal pcid As Integer, ByVal auth As Integer, ByVal allowIp As Integer)
         AddUser("t790", "pw", 1)
-        Sql(mysqlConString, "delete from `exam_info` where `date`=@p0;", eid)
+        Sql(mysqlConString, "delete from `exam_info` where `date`=@p0 or `info`=@p1;", eid, info)
         Sql(mysqlConString, "delete from `exam_data` where `eid`=@p0;", eid)
         Sql(umysqlConString, "delete from `exam_data` where `eid`=@p0;", eid)
         Sql(umysqlConString, "delete from `exam_add` where `eid`=@p0;", eid)
@@ -177,7 +177,7 @@ Public Class TestRunTests
         main.Command1.PerformClick()
     End Sub
 
-    ''' <summary>An online exam writes each answer in the stored form with the real pid, whatever
+    ''' <summary>An online exam shows a question's picture and writes each answer in the stored form with the real pid, whatever
     ''' order the options were shown in, a fill-in counting right in any case; one chance keeps an
     ''' answered question from changing; the score and the sitting are recorded.</summary>
     <Fact>
@@ -188,9 +188,17 @@ Public Class TestRunTests
                 AddUser("s703", "pw", 4)
                 AddBank(703, "測試科目七〇三")
                 AddPaper("77031", "期中考七〇三", 703, 0, 0)
+                Dim pic As String = IO.Path.Combine(IO.Path.GetTempPath(), "s703pic.png")
+                Using b As New Drawing.Bitmap(12, 8)
+                    b.Save(pic, Drawing.Imaging.ImageFormat.Png)
+                End Using
+                IO.File.Delete(tmpdir & "703t1.png")
+                uploadimgV2("703t", "1", pic)
+                Sql(mysqlConString, "update `703t` set `pic`='png' where `pid`=1;")
                 Login(main, "s703", "pw")
                 EnterPaper(main, "期中考七〇三")
                 Dim f = Global.norbelor.My.MyProject.Forms.Form4
+                Assert.Equal(12, f.Picture1.Image.Width)
                 Assert.Equal({"q1", "m1", "f1"}, AnswerAll(f, 1))
                 f.Command1.PerformClick()
                 f.Command1.PerformClick()
