@@ -464,7 +464,93 @@ Module Module3
             fnGetRealTid = LoginId
         End If
     End Function
-    ' Filled by the issue that names it in GAPS.md.
+    ''' <summary>
+    ''' 匯出題目 through Word: what question2HTML writes, typed into a new Word document that is
+    ''' saved in tmpdir and opened.
+    ''' </summary>
+    ''' <param name="question">題目setting data format</param>
+    ''' <param name="withAns">是否包含答案</param>
     Public Sub question2word(ByRef question(,) As String, ByVal withAns As Boolean)
+        Dim cmd1 As New MySql.Data.MySqlClient.MySqlCommand
+        Dim dr1 As MySql.Data.MySqlClient.MySqlDataReader
+        Dim fname As String
+        Dim wApp, wDoc, sel As Object
+        Dim s, n1 As Integer
+        Dim row As String
+
+        fname = "examQ-" + Now.ToString("MMddHHmmss") + ".doc"
+        frm_busy.Show()
+        wApp = CreateObject("Word.Application")
+        wDoc = wApp.Documents.Add()
+        sel = wApp.Selection
+        openDB1()
+        cmd1.Connection = con
+        cmd1.CommandText = "select `name` from `user_info` where `id`=@id;"
+        cmd1.Parameters.AddWithValue("@id", LoginId)
+        sel.TypeText("範例學院       部      班      考       命題老師：" & cmd1.ExecuteScalar & " 老師")
+        sel.TypeParagraph()
+        For s = 1 To CInt(Val(question(0, 0)))
+            frm_busy.wait()
+            cmd1.CommandText = "SELECT * FROM `" + Replace(question(0, s), "`", "``") + "` WHERE `pid`=@pid;"
+            cmd1.Parameters.Clear()
+            cmd1.Parameters.AddWithValue("@pid", question(1, s))
+            dr1 = cmd1.ExecuteReader
+            If Not dr1.Read() Then
+                sel.TypeText(s & ". 本題目已被刪除!!!")
+                question(0, s) = CStr(0)
+            Else
+                sel.TypeText(s & ".【    】" + Replace(dr1("question"), vbCrLf, ""))
+                sel.TypeParagraph()
+                ' A picture goes into the document; a sound file cannot.
+                If dr1("pic").ToString.Length > 0 And dr1("pic").ToString <> "mp3" Then
+                    showpicid = question(0, s) + question(1, s) + "." + dr1("pic").ToString
+                    fetchImage(showpicid)
+                    sel.InlineShapes.AddPicture(tmpdir + showpicid)
+                End If
+                question(0, s) = dr1("ans")
+                If Left(question(0, s), 1) = "f" Then
+                    sel.TypeText("填充題：______________________")
+                    question(0, s) = "f" & Replace(dr1("op1").ToString, vbCrLf, "")
+                Else
+                    For n As Integer = 1 To 5
+                        If dr1("op" & n).ToString.Length > 0 Then sel.TypeText(" (" & n & ")." + Replace(dr1("op" & n), vbCrLf, ""))
+                    Next
+                End If
+            End If
+            sel.TypeParagraph()
+            dr1.Close()
+        Next
+        cmd1.Dispose()
+        closeDB1()
+        n1 = CInt(Val(question(0, 0)) \ 10)
+        If Val(question(0, 0)) Mod 10 > 0 Then n1 += 1
+        ' The answer sheet, then the answers: rows of ten, cells split by tabs.
+        For Each part As String In If(withAns, {"作  答  區", "參 考 解 答"}, {"作  答  區"})
+            sel.TypeParagraph()
+            sel.TypeText(part)
+            sel.TypeParagraph()
+            For s = 1 To n1
+                frm_busy.wait()
+                row = ""
+                For j = 1 To 10
+                    row = row & "第" & ((s - 1) * 10 + j) & "題" & vbTab
+                Next
+                sel.TypeText(row)
+                sel.TypeParagraph()
+                row = ""
+                For j = 1 To 10
+                    If part <> "作  答  區" Then row = row & Mid(question(0, (s - 1) * 10 + j), 2)
+                    row = row & vbTab
+                Next
+                sel.TypeText(row)
+                sel.TypeParagraph()
+            Next
+        Next
+        wDoc.SaveAs(tmpdir + fname)
+        wDoc.Close()
+        wApp.Quit()
+        frm_busy.Close()
+        openWithDesktop(tmpdir + fname)
+        MsgBox("成功匯出題目!", MsgBoxStyle.Information, "匯出題目")
     End Sub
 End Module

@@ -827,6 +827,7 @@ Friend Class QDBbrowser
             End If
         Else
             Me.Command18.Enabled = True
+            Me.Command9.Enabled = True
         End If
 
         If QDBmode <> browserType.restore2DB Or Me.Command8.Tag = "all" Then Exit Sub
@@ -1096,6 +1097,7 @@ Friend Class QDBbrowser
 
             Command1.Tag = "W"
             viewno = 0
+            int範圍條件是否異動 = 1
             If Label6.Tag > 0 Then
                 Command1.Enabled = True
                 Command10.Enabled = True '只有選完單元題目時才按「建立新試卷」

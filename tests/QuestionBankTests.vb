@@ -1,0 +1,165 @@
+Imports norbelor
+
+Public Class QuestionBankTests
+
+    ''' <summary>Subject pcid owned by owner: units 1 (q1-q15), 2 (q16-q28) and 3 (q29, q30), each
+    ''' question qN with pid N and answer s1; q2 carries a picture on the attachment server.</summary>
+    Private Shared Sub AddBank(ByVal pcid As Integer, ByVal owner As String)
+        AddSubject(pcid, "題庫" & pcid, 1)
+        Sql(mysqlConString, "update `pclass` set `owner`=@p1 where `pcid`=@p0;", pcid, owner)
+        Sql(mysqlConString, "insert into `score` (`pcid`,`sid`,`descript`) values (@p0,3,'第三單元');", pcid)
+        Sql(mysqlConString, "delete from `" & pcid & "t`;")
+        For n As Integer = 1 To 30
+            Sql(mysqlConString, "insert into `" & pcid & "t` (`pid`,`score`,`question`,`op1`,`op2`,`ans`,`uid`) values (@p0,@p1,@p2,'a','b','s1',@p3);",
+                n, If(n <= 15, 1, If(n <= 28, 2, 3)), "q" & n, owner)
+        Next
+        Sql(mysqlConString, "update `" & pcid & "t` set `pic`='png' where `pid`=2;")
+        Dim pic As String = IO.Path.Combine(IO.Path.GetTempPath(), pcid & "pic.png")
+        Using b As New Drawing.Bitmap(6, 4)
+            b.Save(pic, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        uploadimgV2(pcid & "t", "2", pic)
+        Sql(umysqlConString, "delete from `usage` where `sid`=@p0;", pcid)
+    End Sub
+
+    ''' <summary>題庫管理 from the menu, the subject committed and units picked in 單元選擇.</summary>
+    Private Shared Function OpenBank(ByVal main As main_Renamed, ByVal pcid As Integer, ByVal units() As Integer) As QDBbrowser
+        main.mAddEpaper_Click(main.mAddEpaper, EventArgs.Empty)
+        OpenBank = Global.norbelor.My.MyProject.Forms.QDBbrowser
+        OpenBank.Combo1.SelectedIndex = OpenBank.Combo1.FindStringExact("題庫" & pcid)
+        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(OpenBank.Combo1, {EventArgs.Empty})
+        PickUnits(OpenBank, units)
+    End Function
+
+    Private Shared Sub PickUnits(ByVal q As QDBbrowser, ByVal units() As Integer)
+        UI.OnShown(Of frmScoreSelection)(
+            Sub(f)
+                For n As Integer = 1 To f.List1.Items.Count - 1
+                    f.List1.SetItemChecked(n, units.Contains(CInt(f.List1.Items(n).Key)))
+                Next
+                f.Command1.PerformClick()
+            End Sub)
+        q.btnUnitSel.PerformClick()
+    End Sub
+
+    Private Shared Sub Tick(ByVal q As QDBbrowser, ByVal index As Integer, Optional ByVal value As Boolean = True)
+        q.List1.SelectedIndex = index
+        q.List1.SetItemChecked(index, value)
+    End Sub
+
+    Private Shared Function Texts(ByVal list As ListBox) As List(Of String)
+        Return list.Items.Cast(Of Object).Select(Function(o) CStr(o.Text)).ToList()
+    End Function
+
+    ''' <summary>存成試卷 with Form2's title; returns the paper id.</summary>
+    Private Shared Function SavePaper(ByVal q As QDBbrowser, ByVal title As String) As String
+        UI.OnShown(Of Form2)(
+            Sub(f)
+                f.Text1.Text = title
+                f.Command1.PerformClick()
+            End Sub)
+        q.Command2.PerformClick()
+        Return examid
+    End Function
+
+    Private Shared Function PaperPids(ByVal eid As String) As List(Of Integer)
+        PaperPids = New List(Of Integer)
+        Using c As New MySql.Data.MySqlClient.MySqlConnection(mysqlConString)
+            c.Open()
+            Dim r = New MySql.Data.MySqlClient.MySqlCommand("select `pid` from `exam_data` where `eid`='" & eid & "' order by `pid`;", c).ExecuteReader()
+            While r.Read()
+                PaperPids.Add(CInt(r(0)))
+            End While
+        End Using
+    End Function
+
+    ''' <summary>Two units picked: the count follows; the list pages 25 at a time both ways in the
+    ''' sequential order, and follows the wrong-rate and usage orders; units picked anew (as many
+    ''' as before) are listed anew.</summary>
+    <Fact>
+    Public Sub PickedUnitsAreListedInEachOrderAndPaged()
+        UI.Run(
+            Sub()
+                Dim main = StartMain()
+                AddUser("t801", "pw", 1)
+                AddBank(801, "t801")
+                Sql(umysqlConString, "insert into `usage` (`sid`,`pid`,`score`,`access`,`failure`) values (801,3,1,10,9),(801,5,1,20,2);")
+                Login(main, "t801", "pw")
+                Dim q = OpenBank(main, 801, {1, 2})
+                Assert.Equal("本範圍題目數：28", q.Label6.Text)
+                Assert.Equal("目前選擇 2 個單元", q.Label12.Text)
+
+                q.Command1.PerformClick()
+                Assert.Equal(25, q.List1.Items.Count)
+                Assert.Equal("(0-0%)[單]q1", Texts(q.List1)(0))
+                q.Command5.PerformClick()
+                Assert.Equal({"(0-0%)[單]q26", "(0-0%)[單]q27", "(0-0%)[單]q28"}, Texts(q.List1))
+                q.Command5.PerformClick()
+                Assert.Contains("提示: 這是最後一頁了!", UI.Messages)
+                q.Command6.PerformClick()
+                Assert.Equal("(0-0%)[單]q1", Texts(q.List1)(0))
+
+                q.Option1_2.Checked = True
+                q.Command1.PerformClick()
+                Assert.Equal({"(10-90%)[單]q3", "(20-10%)[單]q5"}, Texts(q.List1).Take(2))
+                q.Option1_1.Checked = True
+                q.Command1.PerformClick()
+                Assert.Equal({"(20-10%)[單]q5", "(10-90%)[單]q3"}, Texts(q.List1).Take(2))
+
+                PickUnits(q, {2, 3})
+                Assert.Equal("本範圍題目數：15", q.Label6.Text)
+                q.Command1.PerformClick()
+                Assert.Equal("(0-0%)[單]q16", Texts(q.List1)(0))
+                q.Close()
+                main.Close()
+            End Sub)
+    End Sub
+
+    ''' <summary>Ticked questions count, with the predicted score from the questions used at least 5
+    ''' times; cancelling 存成試卷 writes nothing; saving writes the paper with each pid offset by
+    ''' getPidKey, which students then find among the open papers.</summary>
+    <Fact>
+    Public Sub TickedQuestionsAreSavedAsAPaperStudentsSee()
+        UI.Run(
+            Sub()
+                Dim main = StartMain()
+                AddUser("t802", "pw", 1)
+                AddBank(802, "t802")
+                Sql(umysqlConString, "insert into `usage` (`sid`,`pid`,`score`,`access`,`failure`) values (802,3,1,10,9),(802,5,1,20,2);")
+                Login(main, "t802", "pw")
+                Dim q = OpenBank(main, 802, {1})
+                q.Command10.PerformClick()
+                Tick(q, 0)
+                Tick(q, 2)
+                Tick(q, 4)
+                Assert.Equal("3 題", q.Label4.Text)
+                Assert.Equal("2 題", q.Label10.Text)
+                Assert.Equal("50.0 分", q.Label9.Text)
+                q.Command8.PerformClick()
+                Assert.Equal({"q1", "q3", "q5"}, Texts(q.List1))
+
+                UI.OnShown(Of Form2)(Sub(f) f.Command2.PerformClick())
+                q.Command2.PerformClick()
+                Assert.Equal("", examid)
+                Dim eid = q.Frame2.Text.Split("："c)(1).TrimEnd(")"c)
+                Assert.Equal(0, CInt(Sql(mysqlConString, "select count(*) from `exam_info` where `date`=@p0;", eid)))
+
+                Assert.Equal(eid, SavePaper(q, "期中考802"))
+                Assert.Contains("電子試卷: 電子試卷儲存成功!", UI.Messages)
+                Assert.Equal("t802", Sql(mysqlConString, "select `uid` from `exam_info` where `date`=@p0 and `info`='期中考802' and `del`='0';", eid))
+                Dim key = getPidKey(eid) Mod 10
+                Assert.Equal({1 + key, 3 + key, 5 + key}, PaperPids(eid))
+
+                Dim open As List(Of String) = Nothing
+                UI.OnShown(Of exam2)(
+                    Sub(f)
+                        open = Texts(f.List2)
+                        f.Close()
+                    End Sub)
+                Global.norbelor.My.MyProject.Forms.exam2.ShowDialog()
+                Assert.Contains("測試t802老師 的 期中考802", open)
+                q.Close()
+                main.Close()
+            End Sub)
+    End Sub
+End Class
