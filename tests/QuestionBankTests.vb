@@ -162,4 +162,121 @@ Public Class QuestionBankTests
                 main.Close()
             End Sub)
     End Sub
+    Private Shared Function Newest(ByVal pattern As String) As String
+        Return IO.File.ReadAllText(New IO.DirectoryInfo(tmpdir).GetFiles(pattern).OrderBy(Function(f) f.LastWriteTime).Last().FullName)
+    End Function
+
+    ''' <summary>匯出到檔案 writes the chosen questions, the picture fetched from the attachment
+    ''' server, and the answers: as a web page, and through Word as a Word file; without answers
+    ''' the answer part is left out.</summary>
+    <Fact>
+    Public Sub ChosenQuestionsAreExportedAsPageAndWordFile()
+        UI.Run(
+            Sub()
+                Dim main = StartMain()
+                AddUser("t803", "pw", 1)
+                AddBank(803, "t803")
+                Login(main, "t803", "pw")
+                Dim q = OpenBank(main, 803, {1})
+                q.Command10.PerformClick()
+                Tick(q, 1)
+                Tick(q, 3)
+                IO.File.Delete(tmpdir & "803t2.png")
+
+                q.Command3.PerformClick()
+                Dim page = Newest("examQ-*.html")
+                Assert.Contains("q2<br/>", page)
+                Assert.Contains("803t2.png'/>", page)
+                Assert.Contains("q4<br/>", page)
+                Assert.Contains("參 考 解 答", page)
+                Assert.True(IO.File.Exists(tmpdir & "803t2.png"))
+
+                q.RadioButton2.Checked = True
+                q.Command3.PerformClick()
+                Dim doc = Newest("examQ-*.doc")
+                Assert.Contains("1.【    】q2" & vbLf & "[" & tmpdir & "803t2.png]", doc)
+                Assert.Contains("2.【    】q4", doc)
+                Assert.Contains("參 考 解 答" & vbLf & String.Join(vbTab, Enumerable.Range(1, 10).Select(Function(n) "第" & n & "題")) & vbTab & vbLf & "1" & vbTab & "1" & vbTab, doc)
+                Assert.Equal({"匯出題目: 成功匯出題目!", "匯出題目: 成功匯出題目!"}, UI.Messages)
+
+                Dim exam(1, 100) As String
+                exam(0, 0) = "1" : exam(0, 1) = "803t" : exam(1, 1) = "4"
+                question2word(exam, False)
+                Assert.DoesNotContain("參 考 解 答", Newest("examQ-*.doc"))
+                q.Close()
+                main.Close()
+            End Sub)
+    End Sub
+
+    ''' <summary>試卷管理: a paper opened for editing comes back in QDBbrowser with its questions
+    ''' (the pid offset taken off) and 儲存變更 replaces them; from QDBbrowser's button a paper
+    ''' becomes the template of a new one; a deleted paper leaves the list.</summary>
+    <Fact>
+    Public Sub PapersAreEditedUsedAsTemplateAndDeleted()
+        UI.Run(
+            Sub()
+                Dim main = StartMain()
+                AddUser("t804", "pw", 1)
+                AddBank(804, "t804")
+                Dim eid = "20261201080000"
+                Dim key = getPidKey(eid) Mod 10
+                Sql(mysqlConString, "delete from `exam_info` where `uid`='t804';")
+                Sql(mysqlConString, "insert into `exam_info` (`date`,`uid`,`info`,`stime`,`etime`) values (@p0,'t804','小考804','202601010000','209901010000');", eid)
+                Sql(mysqlConString, "delete from `exam_data` where `eid`=@p0;", eid)
+                Sql(mysqlConString, "insert into `exam_data` (`eid`,`cid`,`pid`) values (@p0,804,@p1),(@p0,804,@p2),(@p0,804,@p3);", eid, 1 + key, 3 + key, 16 + key)
+                Login(main, "t804", "pw")
+
+                UI.OnShown(Of Form1)(
+                    Sub(f)
+                        f.List1.SelectedIndex = Texts(f.List1).FindIndex(Function(t) t.EndsWith("小考804"))
+                        f.Command2.PerformClick()
+                    End Sub)
+                main.Mepaper_admin_Click(main.MEpaper_admin, EventArgs.Empty)
+                Dim q = Global.norbelor.My.MyProject.Forms.QDBbrowser
+                Assert.Equal({"q1", "q3", "q16"}, Texts(q.List1))
+                Assert.False(main.Visible)
+                Tick(q, 1, False)
+                Dim title As String = Nothing
+                UI.OnShown(Of Form2)(
+                    Sub(f)
+                        title = f.Text1.Text
+                        f.Command1.PerformClick()
+                    End Sub)
+                q.Command2.PerformClick()
+                Assert.Equal("小考804", title)
+                Assert.Contains("修改試卷題目: 電子試卷題目變更成功!", UI.Messages)
+                Assert.Equal({1 + key, 16 + key}, PaperPids(eid))
+                q.Close()
+                Assert.True(main.Visible)
+
+                q = OpenBank(main, 804, {1})
+                q.Command10.PerformClick()
+                UI.OnShown(Of Form1)(
+                    Sub(f)
+                        f.List1.SelectedIndex = Texts(f.List1).FindIndex(Function(t) t.EndsWith("小考804"))
+                        f.Command4.PerformClick()
+                    End Sub)
+                q.Command9.PerformClick()
+                Assert.Equal({"q1", "q16"}, Texts(q.List1))
+                Dim copy = SavePaper(q, "範本卷804")
+                Assert.NotEqual(eid, copy)
+                Dim copyKey = getPidKey(copy) Mod 10
+                Assert.Equal({1 + copyKey, 16 + copyKey}, PaperPids(copy))
+                q.Close()
+
+                Dim listed As List(Of String) = Nothing
+                UI.OnShown(Of Form1)(
+                    Sub(f)
+                        f.List1.SelectedIndex = Texts(f.List1).FindIndex(Function(t) t.EndsWith("小考804"))
+                        UI.Answer = DialogResult.Yes
+                        f.Command3.PerformClick()
+                        listed = Texts(f.List1)
+                        f.Close()
+                    End Sub)
+                main.Mepaper_admin_Click(main.MEpaper_admin, EventArgs.Empty)
+                Assert.Equal({ConvertDate(copy, "s") & "  範本卷804"}, listed)
+                Assert.Equal("1", Sql(mysqlConString, "select `del` from `exam_info` where `date`=@p0;", eid))
+                main.Close()
+            End Sub)
+    End Sub
 End Class
