@@ -279,4 +279,95 @@ Public Class QuestionBankTests
                 main.Close()
             End Sub)
     End Sub
+    ''' <summary>The tools on a listed question: right click shows its details, 查看附檔 its
+    ''' picture, 指定新單元 moves it to another unit (its usage too), 編輯本題 saves a change made in
+    ''' FeedBackAdm, 標記本題 stores a feedback for its owner.</summary>
+    <Fact>
+    Public Sub ListedQuestionIsShownMovedEditedAndMarked()
+        UI.Run(
+            Sub()
+                Dim main = StartMain()
+                AddUser("t805", "pw", 1)
+                AddBank(805, "t805")
+                Sql(umysqlConString, "insert into `usage` (`sid`,`pid`,`score`,`access`,`failure`) values (805,1,1,1,0);")
+                Sql(umysqlConString, "delete from `feedback` where `id`='t805';")
+                Login(main, "t805", "pw")
+                Dim q = OpenBank(main, 805, {1})
+                q.Command1.PerformClick()
+
+                Dim details As String = Nothing
+                UI.OnShown(Of qlist)(
+                    Sub(f)
+                        details = f.Text1.Text
+                        f.Close()
+                    End Sub)
+                q.List1.SelectedIndex = 1
+                GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(q.List1, {New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0)})
+                Assert.Equal("題號：805t2" & vbCrLf & "題目：q2" & vbCrLf & "(1) a" & vbCrLf & "(2) b" & vbCrLf & "答案：s1" & vbCrLf & "附檔：png", details)
+                Assert.Empty(Global.norbelor.My.MyProject.Forms.qlist.List1.Items)
+
+                Dim size As Drawing.Size
+                UI.OnShown(Of showpic)(
+                    Sub(f)
+                        size = f.PictureBox1.Image.Size
+                        f.Close()
+                    End Sub)
+                q.Command13.PerformClick()
+                Assert.Equal(New Drawing.Size(6, 4), size)
+
+                q.List1.SelectedIndex = 0
+                q.Combo4.SelectedIndex = q.Combo4.FindStringExact("第三單元")
+                q.Command12.PerformClick()
+                Assert.Equal(3, CInt(Sql(mysqlConString, "select `score` from `805t` where `pid`=1;")))
+                Assert.Equal(3, CInt(Sql(umysqlConString, "select `score` from `usage` where `sid`=805 and `pid`=1;")))
+                Assert.Equal("(0-0%)[單]q2", Texts(q.List1)(0))
+
+                q.List1.SelectedIndex = 0
+                UI.OnShown(Of FeedBackAdm)(
+                    Sub(f)
+                        f.Qbody.Text = "q2改"
+                        f.fastadd.Checked = True
+                        f.addthis.PerformClick()
+                        f.quit_this_form.PerformClick()
+                    End Sub)
+                q.Command14.PerformClick()
+                Assert.Equal("q2改", Sql(mysqlConString, "select `question` from `805t` where `pid`=2;"))
+
+                q.List1.SelectedIndex = 0
+                q.Command4.PerformClick()
+                Assert.Equal("系統標記", Sql(umysqlConString, "select `descript` from `feedback` where `id`='t805' and `sid`=805 and `pid`=2 and `Tid`='t805';"))
+                q.Close()
+                main.Close()
+            End Sub)
+    End Sub
+
+    ''' <summary>A paper takes at most 100 questions: the 101st tick is refused and stays unticked.</summary>
+    <Fact>
+    Public Sub PaperStopsAtOneHundredQuestions()
+        UI.Run(
+            Sub()
+                Dim main = StartMain()
+                AddUser("t806", "pw", 1)
+                AddBank(806, "t806")
+                For n As Integer = 31 To 116
+                    Sql(mysqlConString, "insert into `806t` (`pid`,`score`,`question`,`ans`) values (@p0,1,@p1,'s1');", n, "q" & n)
+                Next
+                Login(main, "t806", "pw")
+                Dim q = OpenBank(main, 806, {1})
+                q.Command10.PerformClick()
+                For page As Integer = 1 To 4
+                    q.Command17.PerformClick()
+                    q.Command5.PerformClick()
+                Next
+                Assert.Equal("100 題", q.Label4.Text)
+                Assert.Equal(100, examtotal)
+                Tick(q, 0)
+                Assert.False(q.List1.GetItemChecked(0))
+                Assert.Equal("100 題", q.Label4.Text)
+                Assert.Contains("錯誤: 請注意! 電子試卷題目數量已達上限(100題)!!", UI.Messages)
+                UI.Answer = DialogResult.Yes
+                q.Close()
+                main.Close()
+            End Sub)
+    End Sub
 End Class
