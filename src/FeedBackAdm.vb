@@ -22,53 +22,8 @@ Friend Class FeedBackAdm
             If MsgBox("確定要變更題目資料嗎? 題目變更會立即生效!!", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "修正題目") = MsgBoxResult.No Then Exit Sub
         End If
 
-        'Check if anything is wrong.
-        Qbody.Text = Trim(Qbody.Text)
-        If Len(Qbody.Text) = 0 Then
-            MsgBox("請先輸入題目本文!", MsgBoxStyle.Critical, "題庫管理")
-            Exit Sub
-        End If
-
-        Dim Myoptmost As Byte '有資料的最後選項
-        Myans = "" '正確答案
-        For i = 1 To 5
-            xOptBody(i).Text = Trim(xOptBody(i).Text)
-            If xAnsOpt(i).Checked = True Then
-                Myans = Myans & CStr(i)
-                If xOptBody(i).Text.Length = 0 Then
-                    MsgBox("抱歉! 本題所勾選的答案選項內沒有資料!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "錯誤")
-                    Exit Sub
-                End If
-            End If
-            If xOptBody(i).Text.Length > 0 Then Myoptmost = i
-        Next
-
-        For i = 1 To Myoptmost
-            If (xOptBody(i).Text.Length = 0) Then
-                MsgBox("抱歉! 答案選項必須連續!!" & Chr(13) & Chr(10) & "例如: 可以前三項有資料, 但不能前二項跟最後一項有資料!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "錯誤")
-                Exit Sub
-            End If
-        Next
-
-        If Myans.Length = 0 Then
-            MsgBox("抱歉，沒有圈選正確答案，請圈選正確答案後再重試一次！", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "警告")
-            Exit Sub
-        Else
-            If Myans.Length > 1 Then
-                Myans = "d" & Myans '一定是複選題的 check buzz
-            Else
-                If _optbody_2.Text.Length = 0 Then  'give default answer if there is no option 2.
-                    Myans = "f" & Myans
-                    _optbody_1.Text = StrConv(_optbody_1.Text, VbStrConv.Narrow, 1028)
-                Else
-                    If _permits_3.Checked = True Then  'it's a hidden feature.
-                        Myans = "d" & Myans
-                    Else
-                        Myans = "s" & Myans
-                    End If
-                End If
-            End If
-        End If
+        Myans = makeAnswer(Qbody, xOptBody, xAnsOpt, _permits_3.Checked)
+        If Myans.Length = 0 Then Exit Sub
 
         ModifyDB(Label3.Tag, thispid, (Qbody.Text), _optbody_1.Text, _optbody_2.Text, _optbody_3.Text, _optbody_4.Text, _optbody_5.Text, Myans, _permits_0.CheckState, _permits_2.CheckState)
 
@@ -144,45 +99,16 @@ Friend Class FeedBackAdm
         'Change Pic here.
         Command7.Enabled = False
         If Command3.Enabled = True Then RmImgV2(Label3.Tag, thispid, Command4.Tag, 1)
-        OpenFileDialog1.Filter = "附檔 (*.gif;*.jpg;*.mp3)|*.gif;*.jpg;*.mp3"
-        OpenFileDialog1.InitialDirectory = tmpdir
-        OpenFileDialog1.Multiselect = False
-        OpenFileDialog1.ReadOnlyChecked = True
-        OpenFileDialog1.ShowDialog()
-        OpenFileDialog1.FileName = OpenFileDialog1.FileName.Trim()
-        If OpenFileDialog1.FileName.Length = 0 Then
+        Dim fname As String = pickAttachment(OpenFileDialog1)
+        If fname.Length = 0 Then
             Command7.Enabled = True
             Exit Sub
         End If
-        If Not System.IO.File.Exists(OpenFileDialog1.FileName) Then
-            MsgBox("抱歉~ 檔案不存在!", MsgBoxStyle.Critical, "檔名錯誤")
-            Command7.Enabled = True
-            Exit Sub
-        End If
-        If InStr(OpenFileDialog1.FileName, " ") > 0 Then
-            MsgBox("抱歉~ 附檔的檔名及路徑不能有空格字元!", MsgBoxStyle.Critical, "檔名錯誤")
-            Command7.Enabled = True
-            Exit Sub
-        End If
-        If FileLen(OpenFileDialog1.FileName) > 1000000 Then
-            MsgBox("抱歉~ 附加檔超過 " & CStr(1000000) & " 位元組, 超過限制!", MsgBoxStyle.Critical, "檔案太大")
-            Command7.Enabled = True
-            Exit Sub
-        End If
-        bRet = uploadimgV2(Label3.Tag, Label1.Tag, OpenFileDialog1.FileName)
-        If bRet = False Then
+        If setAttachment(Label3.Tag, thispid, fname) = False Then
             MsgBox("上傳檔案失敗!!", MsgBoxStyle.Critical, "更換附檔")
             Command7.Enabled = True
             Exit Sub
         End If
-        Dim objCommand2 As New MySql.Data.MySqlClient.MySqlCommand
-        openDB1()
-        objCommand2.Connection = con
-        objCommand2.CommandText = "UPDATE `" & Label3.Tag & "` set `pic`=@pic WHERE `pid` = '" & thispid & "' LIMIT 1;"
-        objCommand2.Parameters.AddWithValue("@pic", Strings.Right(OpenFileDialog1.FileName, 3))
-        objCommand2.ExecuteNonQuery()
-        objCommand2.Dispose()
-        closeDB1()
         MsgBox("更換附檔成功!", MsgBoxStyle.Information, "更換附檔")
         Command7.Enabled = True
         Call Get_New_Question(viewno)

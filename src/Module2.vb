@@ -1044,6 +1044,7 @@ exitpoint:
                 wb.UploadFile("https://exam.school.example/upimg.php?tid=" & tid & "&pid=" & pid, imgfilename)
             Catch ex As Exception
                 MessageBox.Show("Upload failed")
+                Return False
             End Try
         Else
             'Delete online remaining image

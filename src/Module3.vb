@@ -465,6 +465,108 @@ Module Module3
         End If
     End Function
     ''' <summary>
+    ''' 檢查題目與答案選項 (題庫管理與新增題目共用), 傳回答案字串: s 單選, d 複選, f 填充 + 正確選項
+    ''' </summary>
+    ''' <returns>不合格時傳回 ""</returns>
+    Public Function makeAnswer(ByVal Qbody As TextBox, ByVal xOptBody() As TextBox, ByVal xAnsOpt() As CheckBox, ByVal multi As Boolean) As String
+        Dim Myans As String
+
+        'Check if anything is wrong.
+        Qbody.Text = Trim(Qbody.Text)
+        If Len(Qbody.Text) = 0 Then
+            MsgBox("請先輸入題目本文!", MsgBoxStyle.Critical, "題庫管理")
+            Return ""
+        End If
+
+        Dim Myoptmost As Byte '有資料的最後選項
+        Myans = "" '正確答案
+        For i = 1 To 5
+            xOptBody(i).Text = Trim(xOptBody(i).Text)
+            If xAnsOpt(i).Checked = True Then
+                Myans = Myans & CStr(i)
+                If xOptBody(i).Text.Length = 0 Then
+                    MsgBox("抱歉! 本題所勾選的答案選項內沒有資料!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "錯誤")
+                    Return ""
+                End If
+            End If
+            If xOptBody(i).Text.Length > 0 Then Myoptmost = i
+        Next
+
+        For i = 1 To Myoptmost
+            If (xOptBody(i).Text.Length = 0) Then
+                MsgBox("抱歉! 答案選項必須連續!!" & Chr(13) & Chr(10) & "例如: 可以前三項有資料, 但不能前二項跟最後一項有資料!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "錯誤")
+                Return ""
+            End If
+        Next
+
+        If Myans.Length = 0 Then
+            MsgBox("抱歉，沒有圈選正確答案，請圈選正確答案後再重試一次！", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "警告")
+            Return ""
+        Else
+            If Myans.Length > 1 Then
+                Myans = "d" & Myans '一定是複選題的 check buzz
+            Else
+                If xOptBody(2).Text.Length = 0 Then  'give default answer if there is no option 2.
+                    Myans = "f" & Myans
+                    xOptBody(1).Text = StrConv(xOptBody(1).Text, VbStrConv.Narrow, 1028)
+                Else
+                    If multi = True Then  'it's a hidden feature.
+                        Myans = "d" & Myans
+                    Else
+                        Myans = "s" & Myans
+                    End If
+                End If
+            End If
+        End If
+        Return Myans
+    End Function
+    ''' <summary>
+    ''' 選取附檔 (gif, jpg, mp3; 檔名不可有空格; 不超過 1000000 位元組)
+    ''' </summary>
+    ''' <returns>檔名; 取消或不合格時傳回 ""</returns>
+    Public Function pickAttachment(ByVal OpenFileDialog1 As OpenFileDialog) As String
+        OpenFileDialog1.Filter = "附檔 (*.gif;*.jpg;*.mp3)|*.gif;*.jpg;*.mp3"
+        OpenFileDialog1.InitialDirectory = tmpdir
+        OpenFileDialog1.Multiselect = False
+        OpenFileDialog1.ReadOnlyChecked = True
+        OpenFileDialog1.ShowDialog()
+        OpenFileDialog1.FileName = OpenFileDialog1.FileName.Trim()
+        If OpenFileDialog1.FileName.Length = 0 Then
+            Return ""
+        End If
+        If Not System.IO.File.Exists(OpenFileDialog1.FileName) Then
+            MsgBox("抱歉~ 檔案不存在!", MsgBoxStyle.Critical, "檔名錯誤")
+            Return ""
+        End If
+        If InStr(OpenFileDialog1.FileName, " ") > 0 Then
+            MsgBox("抱歉~ 附檔的檔名及路徑不能有空格字元!", MsgBoxStyle.Critical, "檔名錯誤")
+            Return ""
+        End If
+        If FileLen(OpenFileDialog1.FileName) > 1000000 Then
+            MsgBox("抱歉~ 附加檔超過 " & CStr(1000000) & " 位元組, 超過限制!", MsgBoxStyle.Critical, "檔案太大")
+            Return ""
+        End If
+        Return OpenFileDialog1.FileName
+    End Function
+
+    ''' <summary>
+    ''' 上傳附檔並記錄在題目的 pic 欄 (副檔名)
+    ''' </summary>
+    Public Function setAttachment(ByVal tablename As String, ByVal pid As Short, ByVal fname As String) As Boolean
+        bRet = uploadimgV2(tablename, CStr(pid), fname)
+        If bRet = False Then Return False
+        Dim objCommand2 As New MySql.Data.MySqlClient.MySqlCommand
+        openDB1()
+        objCommand2.Connection = con
+        objCommand2.CommandText = "UPDATE `" & tablename & "` set `pic`=@pic WHERE `pid` = '" & pid & "' LIMIT 1;"
+        objCommand2.Parameters.AddWithValue("@pic", Strings.Right(fname, 3))
+        objCommand2.ExecuteNonQuery()
+        objCommand2.Dispose()
+        closeDB1()
+        Return True
+    End Function
+
+    ''' <summary>
     ''' 匯出題目 through Word: what question2HTML writes, typed into a new Word document that is
     ''' saved in tmpdir and opened.
     ''' </summary>
