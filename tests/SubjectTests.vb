@@ -235,4 +235,49 @@ Public Class SubjectTests
                 main.Close()
             End Sub)
     End Sub
+
+    ''' <summary>QDBbrowser's 本題另存成... copies the chosen question, its attachment too, into
+    ''' another unit, owned by the teacher; closing returns to QDBbrowser on its subject. The list
+    ''' is a paper's questions, as the paper editor (Form1) opens QDBbrowser.</summary>
+    <Fact>
+    Public Sub QuestionIsSavedAsCopyInAnotherUnit()
+        UI.Run(
+            Sub()
+                Dim main = StartMain()
+                AddUser("t1905", "pw", 1)
+                AddSubject(1930, "測試科目19己", 3)
+                Login(main, "t1905", "pw")
+                Dim pic = IO.Path.Combine(IO.Path.GetTempPath(), "t1905.jpg")
+                IO.File.WriteAllBytes(pic, {&HFF, &HD8, &HFF, &HE0, 19, 5})
+                Assert.True(uploadimgV2("1930t", "4", pic))
+                Sql(mysqlConString, "update `1930t` set `pic`='jpg' where `pid`=4;")
+                If IO.File.Exists(tmpdir & "1930t4.jpg") Then IO.File.Delete(tmpdir & "1930t4.jpg")
+
+                QDBmode = browserType.restore2DB
+                examid = "19300101000000"
+                exam1(1, 0) = "1930"
+                exam1(1, 1) = "4"
+                examtotal = 1
+                cid = 1930
+                main.Visible = False
+                Dim q = Global.norbelor.My.MyProject.Forms.QDBbrowser
+                q.Show()
+                q.List1.SelectedIndex = 0
+                Steps(Of QuploadAdm)(
+                    Sub(f)
+                        Pick(f.Combo2, "第一單元")
+                        f.addthis.PerformClick()
+                        f.quit_this_form.PerformClick()
+                    End Sub)
+                q.Command15.PerformClick()
+                WaitFor(Function() q.Visible)
+                Check()
+
+                Assert.Equal(1930, CInt(cid))
+                Dim pid = CInt(Sql(mysqlConString, "select `pid` from `1930t` where `question`='q4' and `op2`='b' and `ans`='s2' and `score`=1 and `uid`='t1905' and `pic`='jpg';"))
+                Assert.Equal(IO.File.ReadAllBytes(pic), New Net.WebClient().DownloadData("https://exam.school.example/~oesupload/show.php?bid=1930t" & pid & "&type=jpg"))
+                q.Close()
+                main.Close()
+            End Sub)
+    End Sub
 End Class
