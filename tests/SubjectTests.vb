@@ -100,8 +100,9 @@ Public Class SubjectTests
                 Check()
                 Assert.Equal("測試科目19新", chosen)
 
-                Dim pcid = CInt(Sql(mysqlConString, "select `pcid` from `pclass` where `pcname`='測試科目19改' and `owner`='t1901' and `dept`=3 and `permit`='0' and `open_ans`=1;"))
-                Assert.Equal(0L, CLng(Sql(mysqlConString, "select count(*) from `" & pcid & "t`;")))
+                Dim pcid = Sql(mysqlConString, "select `pcid` from `pclass` where `pcname`='測試科目19改' and `owner`='t1901' and `dept`=3 and `permit`='0' and `open_ans`=1;")
+                Assert.NotNull(pcid)
+                Assert.Equal(0L, CLng(Sql(mysqlConString, "select count(*) from `" & CInt(pcid) & "t`;")))
                 Assert.Equal("單元乙", Sql(mysqlConString, "select `descript` from `score` where `pcid`=@p0 and `sid`=1 and `owner`='t1901' and `spermit`='0';", pcid))
                 main.Check3.Checked = True
                 main._Option2_3.Checked = True
@@ -237,8 +238,7 @@ Public Class SubjectTests
     End Sub
 
     ''' <summary>QDBbrowser's 本題另存成... copies the chosen question, its attachment too, into
-    ''' another unit, owned by the teacher; closing returns to QDBbrowser on its subject. The list
-    ''' is a paper's questions, as the paper editor (Form1) opens QDBbrowser.</summary>
+    ''' another unit, owned by the teacher; closing returns to QDBbrowser on its subject.</summary>
     <Fact>
     Public Sub QuestionIsSavedAsCopyInAnotherUnit()
         UI.Run(
@@ -246,6 +246,7 @@ Public Class SubjectTests
                 Dim main = StartMain()
                 AddUser("t1905", "pw", 1)
                 AddSubject(1930, "測試科目19己", 3)
+                Sql(mysqlConString, "update `pclass` set `owner`='t1905' where `pcid`=1930;")
                 Login(main, "t1905", "pw")
                 Dim pic = IO.Path.Combine(IO.Path.GetTempPath(), "t1905.jpg")
                 IO.File.WriteAllBytes(pic, {&HFF, &HD8, &HFF, &HE0, 19, 5})
@@ -253,16 +254,19 @@ Public Class SubjectTests
                 Sql(mysqlConString, "update `1930t` set `pic`='jpg' where `pid`=4;")
                 If IO.File.Exists(tmpdir & "1930t4.jpg") Then IO.File.Delete(tmpdir & "1930t4.jpg")
 
-                QDBmode = browserType.restore2DB
-                examid = "19300101000000"
-                exam1(1, 0) = "1930"
-                exam1(1, 1) = "4"
-                examtotal = 1
-                cid = 1930
-                main.Visible = False
+                main.Mquestionadm_Click(main.Mquestionadm, EventArgs.Empty)
                 Dim q = Global.norbelor.My.MyProject.Forms.QDBbrowser
-                q.Show()
-                q.List1.SelectedIndex = 0
+                Pick(q.Combo1, "測試科目19己")
+                GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(q.Combo1, {EventArgs.Empty})
+                Steps(Of frmScoreSelection)(
+                    Sub(f)
+                        f.List1.SetItemChecked(f.List1.FindStringExact("第二單元"), True)
+                        f.Command1.PerformClick()
+                    End Sub)
+                q.btnUnitSel.PerformClick()
+                Check()
+                q.Command1.PerformClick()
+                q.List1.SelectedIndex = q.List1.Items.Cast(Of Object).ToList().FindIndex(Function(o) CStr(o.Text).EndsWith("[單]q4"))
                 Steps(Of QuploadAdm)(
                     Sub(f)
                         Pick(f.Combo2, "第一單元")
@@ -270,11 +274,14 @@ Public Class SubjectTests
                         f.quit_this_form.PerformClick()
                     End Sub)
                 q.Command15.PerformClick()
+                Assert.False(q.Visible)
                 WaitFor(Function() q.Visible)
                 Check()
 
                 Assert.Equal(1930, CInt(cid))
-                Dim pid = CInt(Sql(mysqlConString, "select `pid` from `1930t` where `question`='q4' and `op2`='b' and `ans`='s2' and `score`=1 and `uid`='t1905' and `pic`='jpg';"))
+                Assert.Equal("測試科目19己", q.Combo1.Text)
+                Dim pid = Sql(mysqlConString, "select `pid` from `1930t` where `question`='q4' and `op2`='b' and `ans`='s2' and `score`=1 and `uid`='t1905' and `pic`='jpg';")
+                Assert.NotNull(pid)
                 Assert.Equal(IO.File.ReadAllBytes(pic), New Net.WebClient().DownloadData("https://exam.school.example/~oesupload/show.php?bid=1930t" & pid & "&type=jpg"))
                 q.Close()
                 main.Close()
