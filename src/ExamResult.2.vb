@@ -143,6 +143,8 @@ Partial Class ExamResult
             user_list.Add(New KeyValuePair(Of String, Integer)(rs2(0), rs2(1)))
         End While
         rs2.Close()
+        cmd2.CommandText = "delete from `exam_right` where `eid`=@eid;"
+        cmd2.ExecuteNonQuery()
 
         For Each user_item As KeyValuePair(Of String, Integer) In user_list
             sql = ""
@@ -558,12 +560,12 @@ Partial Class ExamResult
         cmd.Parameters.AddWithValue("@eid", examid)
         openDB2()
         cmd.Connection = ucon
-        ' exam_analysis runs only when the exam has no exam_scan rows, while all_exam_analysis
-        ' runs in both cases.
+        ' exam_analysis runs only when the exam has no exam_scan rows; all_exam_analysis runs
+        ' unless that analysis was abandoned.
         If CInt(cmd.ExecuteScalar) = 0 Then
             cmd.Dispose()
             closeDB2()
-            exam_analysis(examid)
+            If Not exam_analysis(examid) Then Return
         Else
             cmd.Dispose()
             closeDB2()

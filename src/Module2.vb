@@ -369,6 +369,7 @@ Module Module2
                 cmd.Dispose()
                 tcmd.Dispose()
                 closeDB()
+                frm_busy.Close()
                 '中斷程式
                 MsgBox("抱歉! 本試卷沒有你的作答記錄!", MsgBoxStyle.Critical, "電子試卷成績")
                 Exit Sub
