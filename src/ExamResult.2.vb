@@ -498,7 +498,8 @@ Partial Class ExamResult
             Return
         End If
         ' The rank labels are filled only when more than 5, or more than 10, students have
-        ' submitted.
+        ' submitted; otherwise they show the designer's blanks again.
+        Label10.Text = "第十名：---" : Label11.Text = "第五名：---" : Label12.Text = "倒十名：---" : Label13.Text = "倒五名：---"
         If i > 5 Then
             Label11.Text = "第五名：" & getIthScore(examid, 5, "Desc") & " 分"
             Label13.Text = "倒五名：" & getIthScore(examid, 5, "Asc") & " 分"

@@ -149,6 +149,7 @@ Partial Friend Class ExamResult
         Dim id As String = studentId("匯出學生考卷")
         If id = "" Then Return
         exam2html(scoreChart, examid, id, True, True, True, True, True, True)
+        If rbWord.Checked Then html2word(tmpdir & LoginId & "-" & examid & ".html", tmpdir & "score.jpg")
         'exam2html 把該生的單元成效畫在 scoreChart 上，全班的圖要重畫
         scoreChart.Tag = "空白"
         TabStrip1_SelectedIndexChanged(TabStrip1, EventArgs.Empty)
@@ -572,10 +573,11 @@ Partial Friend Class ExamResult
         Return tables
     End Function
 
-    Private Sub examResult2html()
+    '測驗結果分析的網頁，傳回檔名；沒有人交卷時傳回空字串
+    Private Function examResultPage() As String
         Dim sb As New System.Text.StringBuilder()
         Dim tables As List(Of String(,)) = examResultTables()
-        If tables Is Nothing Then Return
+        If tables Is Nothing Then Return ""
         sb.AppendLine("<HTML><HEAD><title>電子試卷測驗結果分析</title><meta http-equiv='Content-Type' content='text/html; charset=utf-8'></head><body><center><h3>" & Label3.Text & " 測驗結果分析</h3>")
         For Each arr As String(,) In tables
             sb.AppendLine("<h4>" & arr(0, 0) & "</h4><table border='2' style='border-collapse: collapse' cellpadding='2' cellspacing='0' bordercolorlight='#FF0000'>")
@@ -591,11 +593,33 @@ Partial Friend Class ExamResult
         Next
         sb.AppendLine("</center></body></html>")
         System.IO.File.WriteAllText(tmpdir & "exam_result.html", sb.ToString, System.Text.Encoding.UTF8)
-        openWithDesktop(tmpdir & "exam_result.html")
+        Return tmpdir & "exam_result.html"
+    End Function
+
+    Private Sub examResult2html()
+        Dim fn As String = examResultPage()
+        If fn <> "" Then openWithDesktop(fn)
     End Sub
 
     Private Sub examResult2word()
-        Dim tables As List(Of String(,)) = examResultTables()
-        If tables Is Nothing Then Return
+        Dim fn As String = examResultPage()
+        If fn <> "" Then html2word(fn, "")
+    End Sub
+
+    '網頁的文字 (表格的欄以 Tab 分隔) 及圖片 picture 經由 Word 存成同名的 .doc 並開啟
+    Private Sub html2word(ByVal fn As String, ByVal picture As String)
+        Dim word As Object = CreateObject("Word.Application")
+        Dim doc As Object = word.Documents.Add()
+        Dim text As String = System.Text.RegularExpressions.Regex.Replace(System.IO.File.ReadAllText(fn), "\r?\n", " ")
+        text = System.Text.RegularExpressions.Regex.Replace(text, "</td>|</th>", vbTab)
+        text = System.Text.RegularExpressions.Regex.Replace(text, "<br/>|</h\d>|</div>|</tr>|</li>", vbCrLf)
+        text = System.Text.RegularExpressions.Regex.Replace(text, "<[^>]*>", "")
+        word.Selection.TypeText(System.Net.WebUtility.HtmlDecode(text))
+        If picture <> "" Then word.Selection.InlineShapes.AddPicture(picture)
+        fn = System.IO.Path.ChangeExtension(fn, ".doc")
+        doc.SaveAs(fn)
+        doc.Close()
+        word.Quit()
+        openWithDesktop(fn)
     End Sub
 End Class

@@ -200,6 +200,7 @@ Public Class ExamResultTests
                 Next
                 Assert.Equal(5, Ucount("exam_result", "20250110101005"))
                 Assert.Equal("交卷人數：5", f.Label2.Text)
+                Assert.Equal("第五名：---", f.Label11.Text)
                 f.Close()
                 main.Close()
             End Sub, DialogResult.Yes)
