@@ -54,7 +54,7 @@ Partial Friend Class ExamResult
     ''' Keeps the timer and the manual command button mutually exclusive: automatic refreshing on
     ''' means the button is disabled, and off means the button is enabled.
     ''' </summary>
-    Private Sub Check1_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Check1.CheckStateChanged
+    Private Sub Check1_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Check1.CheckedChanged
         ' A check change made before the checkbox's handle exists is ignored, so it neither starts
         ' the timer nor disables the button.
         If Check1.IsHandleCreated = True Then

@@ -63,8 +63,8 @@ Public Class ExamResultTests
             End Sub)
     End Sub
 
-    ''' <summary>After a key change a trial regrade lists the changed scores and keeps them; the real
-    ''' one writes them.</summary>
+    ''' <summary>After a key change a trial regrade (自動更新 stopped) lists the changed scores and
+    ''' keeps them; the real one writes them.</summary>
     <Fact>
     Public Sub RegradeTrialKeepsScoresAndRealOneWritesThem()
         UI.Run(
@@ -73,8 +73,11 @@ Public Class ExamResultTests
                 AddSixStudentPaper("20250110101002")
                 Sql(mysqlConString, "update `1001t` set `ans`='s2' where `pid`=1;")
                 Dim f = OpenResults("20250110101002")
+                f.Check1.Checked = True
+                Assert.True(f.Timer1.Enabled And Not f.Command3.Enabled)
                 f.Check6.Checked = True
                 f.Command10.PerformClick()
+                Assert.False(f.Timer1.Enabled)
                 Assert.Contains("共有 6 位同學成績異動!(未更新系統分數)", UI.Messages.Last())
                 Assert.Contains("<tr><td>s1006</td><td align='right'>0</td><td align='right'>20</td></tr>", IO.File.ReadAllText(tmpdir & "review.html"))
                 Assert.Equal(0, CInt(Sql(umysqlConString, "select `order` from `exam_result` where `examid`='20250110101002' and `uid`='s1006';")))
