@@ -42,23 +42,35 @@ Public Class ExamResultTests
         Return CInt(Sql(umysqlConString, "select count(*) from `" & table & "` where `" & If(table = "exam_result" Or table = "exam_scan", "examid", "eid") & "`=@p0 and `uid` like @p1;", eid, uid))
     End Function
 
-    ''' <summary>The summary figures and score bands of a paper sat by six students.</summary>
+    ''' <summary>From 試卷管理 the chosen paper's results open with its title, summary figures and
+    ''' score bands, and the next paper chosen shows its own.</summary>
     <Fact>
-    Public Sub SummaryFiguresAndScoreBands()
+    Public Sub ResultsOpenFromThePaperManager()
         UI.Run(
             Sub()
                 Dim main = StartMain()
-                AddSixStudentPaper("20250110101001")
-                Dim f = OpenResults("20250110101001")
-                Assert.Equal("試卷20250110101001", f.Label3.Text)
-                Assert.Equal("考生名單：不限", f.Label16.Text)
-                Assert.Equal("考試人數：6 ( 6 人次)", f.Label1.Text)
-                Assert.Equal("交卷人數：6", f.Label2.Text)
-                Assert.Equal({"最高分：100 分", "最低分：0 分", "平均：50.0 分", "及格：3 人", "第五名：20 分", "倒五名：80 分"},
-                             {f.Label4.Text, f.Label5.Text, f.Label6.Text, f.Label7.Text, f.Label11.Text, f.Label13.Text})
-                Dim bands = Enumerable.Range(0, 11).Select(Function(n) CInt(f.MSChart1.Series(0).Points(n).YValues(0))).ToArray()
-                Assert.Equal({1, 0, 1, 0, 1, 0, 1, 0, 1, 0, 1}, bands)
-                f.Close()
+                AddSixStudentPaper("20250110101008")
+                AddPaper("20250110101009", "N", "s1001 100 s1 s2 s1 s2 s1")
+                Login(main, "t1001", "pw")
+                Dim seen As New List(Of String)
+                For Each eid In {"20250110101008", "20250110101009"}
+                    UI.OnShown(Of Form1)(
+                        Sub(f)
+                            f.List1.SelectedIndex = f.List1.Items.Cast(Of listboxitem).ToList().FindIndex(Function(it) it.Key = eid)
+                            UI.OnShown(Of ExamResult)(
+                                Sub(r)
+                                    seen.Add(String.Join("/", r.Label3.Text, r.Label16.Text, r.Label1.Text, r.Label2.Text, r.Label4.Text, r.Label5.Text,
+                                                         r.Label6.Text, r.Label7.Text, r.Label11.Text, r.Label13.Text,
+                                                         String.Concat(Enumerable.Range(0, 11).Select(Function(n) r.MSChart1.Series(0).Points(n).YValues(0)))))
+                                    r.Close()
+                                End Sub)
+                            f.Command1.PerformClick()
+                            f.Close()
+                        End Sub)
+                    main.Mepaper_admin_Click(main.MEpaper_admin, EventArgs.Empty)
+                Next
+                Assert.Equal({"試卷20250110101008/考生名單：不限/考試人數：6 ( 6 人次)/交卷人數：6/最高分：100 分/最低分：0 分/平均：50.0 分/及格：3 人/第五名：20 分/倒五名：80 分/10101010101",
+                              "試卷20250110101009/考生名單：不限/考試人數：1 ( 1 人次)/交卷人數：1/最高分：100 分/最低分：100 分/平均：100.0 分/及格：1 人/第五名：---/倒五名：---/00000000001"}, seen.ToArray())
                 main.Close()
             End Sub)
     End Sub
@@ -193,6 +205,12 @@ Public Class ExamResultTests
                 Dim paper = IO.File.ReadAllText(tmpdir & "t1001-20250110101005.html")
                 Assert.Contains("應試者：測試s1002", paper)
                 Assert.Contains("<tr><td>第二單元</td><td>2 題</td><td>50%</td></tr>", paper)
+                f.rbWord.Checked = True
+                f.Command8.PerformClick()
+                Dim doc = IO.File.ReadAllText(tmpdir & "t1001-20250110101005.doc")
+                Assert.Contains("應試者：測試s1002", doc)
+                Assert.Contains("第二單元" & vbTab & "2 題" & vbTab & "50%", doc)
+                Assert.Contains("score.jpg]", doc)
 
                 f.Command5.Enabled = True
                 f.Command5.PerformClick()
@@ -209,7 +227,7 @@ Public Class ExamResultTests
             End Sub, DialogResult.Yes)
     End Sub
 
-    ''' <summary>The result analysis as a web page with ranking, addresses and item analysis
+    ''' <summary>The result analysis as a web page and through Word, with ranking, addresses and item analysis
     ''' (discrimination counted once however often it is run), and the grade-book file.</summary>
     <Fact>
     Public Sub AnalysisPageAndGradeBook()
@@ -227,6 +245,10 @@ Public Class ExamResultTests
                 Assert.Contains("<tr><td align='right'>3</td><td align='right'>60</td><td align='right'>s1003</td><td align='center'>測試s1003</td><td align='right'>10.0.0.1</td></tr>", page)
                 ' item 5: right by s1001 only (top group s1001,s1002; bottom s1005,s1006)
                 Assert.Contains("<tr><td align='right'>5</td><td align='left'>第二單元</td><td align='right'>1</td><td align='right'>17%</td><td align='right'>0.25</td><td align='right'>0.50</td></tr>", page)
+
+                f.rbWord2.Checked = True
+                f.Command2.PerformClick()
+                Assert.Contains("3" & vbTab & "60" & vbTab & "s1003" & vbTab & "測試s1003" & vbTab & "10.0.0.1", IO.File.ReadAllText(tmpdir & "exam_result.doc"))
 
                 UI.OnShown(Of Form5)(Sub(g) g.Command1.PerformClick())
                 f.Command6.PerformClick()
