@@ -110,6 +110,8 @@ Partial Friend Class ExamResult
             Command5.Enabled = True
             If scoreChart.Tag Is Nothing OrElse CStr(scoreChart.Tag) = "空白" Then
                 paint_scorechart(examid, scoreChart)
+                '還沒有分析結果時，先分析再畫 (如同全班分析)
+                If CStr(scoreChart.Tag) = "空白" AndAlso exam_analysis(examid) Then paint_scorechart(examid, scoreChart)
             End If
         Else
             Command5.Enabled = False

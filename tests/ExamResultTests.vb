@@ -156,8 +156,8 @@ Public Class ExamResultTests
             End Sub, DialogResult.Yes)
     End Sub
 
-    ''' <summary>Unit analysis: each student's right answers per unit go to exam_scan, the 單元分析
-    ''' chart shows the class's rate per unit, and 全班分析 reports both.</summary>
+    ''' <summary>Unit analysis: the 單元分析 tab analyses and shows the class's rate per unit, 單元重新分析
+    ''' puts each student's right answers per unit in exam_scan again, and 全班分析 reports both.</summary>
     <Fact>
     Public Sub UnitAnalysisPerStudentAndForTheClass()
         UI.Run(
@@ -168,11 +168,13 @@ Public Class ExamResultTests
                 Dim tabs = CType(f.TabPage2.Parent, TabControl)
                 tabs.SelectedIndex = 1
                 Assert.True(f.Command5.Enabled)
+                Assert.Equal({"第一單元", "第二單元"}, {f.scoreChart.Series(0).Points(0).LegendText, f.scoreChart.Series(0).Points(1).LegendText})
+                Assert.Equal({67.0, 25.0}, {f.scoreChart.Series(0).Points(0).YValues(0), f.scoreChart.Series(0).Points(1).YValues(0)})
+                Sql(umysqlConString, "delete from `exam_scan` where `examid`='20250110101004' and `uid`='s1004';")
                 f.Command5.PerformClick()
                 Assert.Equal("2 3", CStr(Sql(umysqlConString, "select concat(`correct`,' ',`total`) from `exam_scan` where `examid`='20250110101004' and `uid`='s1004' and `score`=1;")))
                 Assert.Equal("0 2", CStr(Sql(umysqlConString, "select concat(`correct`,' ',`total`) from `exam_scan` where `examid`='20250110101004' and `uid`='s1004' and `score`=2;")))
-                Assert.Equal({"第一單元", "第二單元"}, {f.scoreChart.Series(0).Points(0).LegendText, f.scoreChart.Series(0).Points(1).LegendText})
-                Assert.Equal({67.0, 25.0}, {f.scoreChart.Series(0).Points(0).YValues(0), f.scoreChart.Series(0).Points(1).YValues(0)})
+                Assert.Equal(67.0, f.scoreChart.Series(0).Points(0).YValues(0))
                 tabs.SelectedIndex = 0
                 Assert.False(f.Command5.Enabled)
 
