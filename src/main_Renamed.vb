@@ -439,6 +439,9 @@ Partial Friend Class main_Renamed
 
     Public Sub Mlogin_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Mlogin.Click
         Form6.ShowDialog()
+        ' Closing a modal dialog does not dispose it; left to the finalizer at exit, it would lay
+        ' itself out with fonts already finalized to let go of the message boxes it showed.
+        Form6.Dispose()
         ' Login cancelled or failed leaves the guest level and changes nothing.
         If LoginLevel = 255 Then Exit Sub
         If isTA Then Me.Text = Me.Text & "(啟用教學助理功能)"
@@ -501,6 +504,8 @@ Partial Friend Class main_Renamed
     Public Sub Mlogout_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Mlogout.Click
         LoginId = "神祕訪客"
         LoginLevel = 255
+        isTA = False
+        Me.Text = Replace(Me.Text, "(啟用教學助理功能)", "")
         chopstate(LoginLevel)
     End Sub
 
@@ -732,16 +737,26 @@ Partial Friend Class main_Renamed
     End Sub
 
     ''' <summary>
-    ''' True keeps the window open. When local practice history is newer than the last sync, the
-    ''' user is asked to sync first: Yes syncs and closes, No closes, Cancel stays.
+    ''' True keeps the window open. When there is local practice history sync_DB would send (the
+    ''' server holds no sync serial for the user yet; the rows from the start of its window on),
+    ''' the user is asked to sync first: Yes syncs and closes, No closes, Cancel stays.
     ''' </summary>
     Private Function CoherenceCheck() As Boolean
         CoherenceCheck = False
         If LoginLevel = 255 Or RunMode = runmodeType.lite Then Exit Function
+        Dim cmd As New MySqlCommand
+        openDB2()
+        cmd.Connection = ucon
+        cmd.CommandText = "select DATE_FORMAT(SUBDATE(now(), INTERVAL 120 DAY),'%Y%m%d') from dual where not exists (select * from `db_sync` where `id`=@uid);"
+        cmd.Parameters.AddWithValue("@uid", LoginId)
+        Dim syncDate As String = Convert.ToString(cmd.ExecuteScalar)
+        cmd.Dispose()
+        closeDB2()
+        If syncDate = "" Then Exit Function
         Dim lcmd As New SqlServerCe.SqlCeCommand
         lcmd.Connection = lcon
-        lcmd.CommandText = "select count(*) from history where date>@stamp;"
-        lcmd.Parameters.AddWithValue("@stamp", readConfigValue("sync_timestamp"))
+        lcmd.CommandText = "select count(*) from history where date>=@d;"
+        lcmd.Parameters.AddWithValue("@d", syncDate)
         Dim lreader As SqlServerCe.SqlCeDataReader = lcmd.ExecuteReader
         lreader.Read()
         Dim newer As Integer = CInt(lreader(0))

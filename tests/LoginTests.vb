@@ -18,6 +18,9 @@ Public Class LoginTests
                 Login(main, "t901", "wrong")
                 Assert.Equal(255, CInt(LoginLevel))
                 Assert.Single(UI.Messages)
+                ' The message box belongs to the dialog: left undisposed, the dialog is finalized at
+                ' exit, lays itself out with finalized fonts to let go of it and ends the process.
+                Assert.True(Global.norbelor.My.MyProject.Forms.m_Form6.IsDisposed)
                 Assert.False(main.Mlogout.Enabled Or main.Command1.Enabled)
 
                 Login(main, "t901", "pw901")
@@ -40,12 +43,13 @@ Public Class LoginTests
 
     ''' <summary>Menus follow the level: the administrator alone manages users, a student gets
     ''' practice, exams, personal data and queries, and a student acting as a course's TA gets the
-    ''' title's note and what the course's flags allow.</summary>
+    ''' title's note and what the course's flags allow, both gone after 登出.</summary>
     <Fact>
     Public Sub MenusFollowLevelAndTeachingAssistantFlags()
         UI.Run(
             Sub()
                 Dim main = StartMain()
+                Dim title As String = main.Text
                 AddUser("a901", "pw", 0)
                 AddUser("s901", "pw", 3)
                 Sql(mysqlConString, "delete from `course` where `co_sid`='s901';")
@@ -74,6 +78,9 @@ Public Class LoginTests
                 Assert.Contains("(啟用教學助理功能)", main.Text)
                 Assert.True(main.Madm.Enabled And main.MstuManager.Enabled And main.mAddEpaper.Enabled)
                 Assert.False(main.Mdupload.Enabled Or main.MEpaper_admin.Enabled Or main.Mquestionadm.Enabled Or main.Museradm.Enabled)
+                main.Mlogout_Click(main.Mlogout, EventArgs.Empty)
+                Assert.Equal(title, main.Text)
+                Assert.False(isTA)
                 main.Close()
             End Sub)
     End Sub

@@ -10,7 +10,8 @@ Public Class SyncAndCloseTests
     End Sub
 
     ''' <summary>With auto sync on, the local practice history reaches user_history at login, and a
-    ''' machine whose local database is empty gets it back, with the subject's record table.</summary>
+    ''' machine whose local database is empty gets it back, with the subject's record table; closing
+    ''' right after the sync does not ask to sync.</summary>
     <Fact>
     Public Sub AutoSyncSendsHistoryAndAnEmptyMachineGetsItBack()
         UI.Run(
@@ -33,14 +34,18 @@ Public Class SyncAndCloseTests
                 Assert.Equal(2, CInt(Local("select count(*) from history where subject=906;")))
                 Assert.Equal(2, CInt(Local("select count(*) from t906t;")))
                 Assert.Equal("測試科目丙", Local("select description from table_info where table_name='906t';"))
+                main.Close()
+                Assert.False(main.Visible)
+                Assert.DoesNotContain(UI.Messages, Function(m) m.Contains("同步"))
+                lcon.Open()
                 Local("delete from config where Sname='optAutoSync';")
                 Local("delete from history;")
-                main.Close()
+                lcon.Close()
             End Sub)
     End Sub
 
-    ''' <summary>Closing with local history newer than the sync stamp asks first, and Cancel keeps
-    ''' the window open; every eleventh close compacts the local database.</summary>
+    ''' <summary>Closing with local history the server has not got (no sync serial yet) asks first,
+    ''' and Cancel keeps the window open; every eleventh close compacts the local database.</summary>
     <Fact>
     Public Sub ClosingAsksToSyncFirstAndEveryEleventhCompacts()
         UI.Run(
@@ -48,8 +53,7 @@ Public Class SyncAndCloseTests
                 Dim main = StartMain()
                 AddUser("s907", "pw", 3)
                 Login(main, "s907", "pw")
-                Local("delete from config where Sname='sync_timestamp';")
-                Local("insert into config (Sname,Svalue) values ('sync_timestamp','20000101000000');")
+                Sql(umysqlConString, "delete from `db_sync` where `id`='s907';")
                 Local("insert into history (date,subject,pid,access,failure) values (@p0,1,1,1,0);", Format(Now, "yyyyMMddHHmmss"))
                 UI.Answer = DialogResult.Cancel
                 main.Close()
