@@ -98,12 +98,12 @@ Friend Class FeedBackAdm
     Private Sub Command7_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command7.Click
         'Change Pic here.
         Command7.Enabled = False
-        If Command3.Enabled = True Then RmImgV2(Label3.Tag, thispid, Command4.Tag, 1)
         Dim fname As String = pickAttachment(OpenFileDialog1)
         If fname.Length = 0 Then
             Command7.Enabled = True
             Exit Sub
         End If
+        If Command3.Enabled = True Then RmImgV2(Label3.Tag, thispid, Command4.Tag, 1)
         If setAttachment(Label3.Tag, thispid, fname) = False Then
             MsgBox("上傳檔案失敗!!", MsgBoxStyle.Critical, "更換附檔")
             Command7.Enabled = True
@@ -237,7 +237,7 @@ Friend Class FeedBackAdm
             objCommand2.Dispose()
             closeDB1()
             If MsgBox("抱歉! 相關科目可能已經被刪除了, 是否直接刪除此學生提問?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "問題反應") = MsgBoxResult.Yes Then
-                Call rmfeedback.PerformClick()
+                Call rmfeedback_Click(rmfeedback, New System.EventArgs())
             End If
             Exit Sub '## If there is no pcname then quit question display.
         End If
@@ -255,7 +255,7 @@ Friend Class FeedBackAdm
             objCommand2.Dispose()
             closeDB1()
             If MsgBox("抱歉! 這道試題可能已經被刪除了, 是否直接刪除此學生提問?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "問題反應") = MsgBoxResult.Yes Then
-                Call rmfeedback.PerformClick()
+                Call rmfeedback_Click(rmfeedback, New System.EventArgs())
             End If
             Exit Sub
         End If

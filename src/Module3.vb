@@ -529,7 +529,7 @@ Module Module3
         OpenFileDialog1.InitialDirectory = tmpdir
         OpenFileDialog1.Multiselect = False
         OpenFileDialog1.ReadOnlyChecked = True
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then OpenFileDialog1.FileName = ""
         OpenFileDialog1.FileName = OpenFileDialog1.FileName.Trim()
         If OpenFileDialog1.FileName.Length = 0 Then
             Return ""

@@ -19,8 +19,9 @@ Public Class add_stu_list
         FileOpen(fn, tmpdir + "toStuList.txt", OpenMode.Output)
         PrintLine(fn, Today & "==== 考生名單錯誤檢查回報 ====")
         ' Splits on CR and LF separately; RemoveEmptyEntries drops the empty pieces between them
-        ' and any blank lines, so report row numbers count only non-empty entries.
-        strArray = TextBox1.Text.Split(vbCrLf.ToCharArray, StringSplitOptions.RemoveEmptyEntries)
+        ' and any blank lines, so report row numbers count only non-empty entries. Each number is
+        ' kept trimmed and once.
+        strArray = TextBox1.Text.Split(vbCrLf.ToCharArray, StringSplitOptions.RemoveEmptyEntries).Select(Function(x) x.Trim).Distinct.ToArray
         error_flag = 0
         For i = 0 To strArray.Length - 1
             StatusBar1.Text = "檢查第 " & i & " 列資料中..."
@@ -38,7 +39,7 @@ Public Class add_stu_list
                 PrintLine(fn, "第 " & i + 1 & " 列: 學號欄內有不合法字元(如單引號或反斜線)!")
             End If
             If IsNumeric(s) = False Then
-                error_flag = 2
+                If error_flag <> 1 Then error_flag = 2
                 PrintLine(fn, "第 " & i + 1 & " 列: 「學號欄」格式可能有問題!")
             End If
         Next
@@ -76,7 +77,6 @@ Public Class add_stu_list
             cmd.Parameters.Add("@sid", MySql.Data.MySqlClient.MySqlDbType.String).Value = "1"
             For i = 0 To strArray.Length - 1
                 StatusBar1.Text = "上傳第 " & i & " 列資料中..."
-                ' Stores the entry as split, not the trimmed value that was checked.
                 cmd.Parameters("@sid").Value = strArray(i)
                 cmd.ExecuteNonQuery()
             Next

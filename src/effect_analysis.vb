@@ -86,8 +86,6 @@ Friend Class effect_analysis
             Exit Sub
         End If
 
-        ' The form stays hidden while the page is built and is shown again modally at the end.
-        Me.Hide()
         frm_busy.Show()
         Dim sbuf As System.IO.StreamWriter
         ' Every run overwrites the same file, so only the last chart is kept.
@@ -201,7 +199,6 @@ Friend Class effect_analysis
         openWithDesktop(tmpdir & "usage.htm")
         frm_busy.Close()
         MsgBox("自我練習成效成析完成!", vbOKOnly + vbInformation, "學習成效分析")
-        Me.ShowDialog()
 
     End Sub
     Private Sub Option2_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Option2.CheckedChanged

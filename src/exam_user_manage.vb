@@ -186,7 +186,7 @@ Friend Class exam_user_manage
             Loop
             dr.Close()
             If Len(Command2.Tag) > 0 Then
-                If MsgBox(Command2.Tag, MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo, "刪除名單") = MsgBoxResult.No Then Exit Sub
+                If MsgBox(Command2.Tag, MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo, "刪除名單") = MsgBoxResult.No Then closeDB1() : Exit Sub
                 qcmd.CommandText = "update `exam_info` set `auth`='0' where `auth`=@id;"
                 qcmd.ExecuteNonQuery()
             End If
@@ -261,7 +261,7 @@ Friend Class exam_user_manage
 
     Private Sub Command7_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command7.Click
         '顯示使用統計父視窗
-        If Me.Height = 365 Then
+        If Me.Height <> 587 Then
             Me.Height = 587
             Command7.Text = "隱藏統計<"
         Else
@@ -389,18 +389,18 @@ Friend Class exam_user_manage
             End If
         Else
             Combo3.Tag = Format(DTPicker1.Value, "yyyyMMddHHmm00") & " <= `date` and " & _
-                Format(DTPicker2.Value, "yyyyMMddHHmm59") & ">= `date` and " & _
+                Format(DTPicker2.Value, "yyyyMMdd235959") & ">= `date` and " & _
                 Combo4.Tag & _
                 " and `quantity` >=" & Val(Combo1.Text) & ";"
             If Combo2.SelectedIndex > 0 Then
                 Combo2.Tag = Format(DTPicker1.Value, "yyyyMMddHHmm00") & " <= `date` and " & _
-                   Format(DTPicker2.Value, "yyyyMMddHHmm59") & ">= `date` and " & _
+                   Format(DTPicker2.Value, "yyyyMMdd235959") & ">= `date` and " & _
                   Combo4.Tag & _
                     " and `quantity` >=" & Val(Combo1.Text) & _
                      " order by `degree` DESC limit " & Val(Combo2.Text) & ";"
             Else
                 Combo2.Tag = Format(DTPicker1.Value, "yyyyMMddHHmm00") & " <= `date` and " & _
-                    Format(DTPicker2.Value, "yyyyMMddHHmm59") & ">= `date` and " & _
+                    Format(DTPicker2.Value, "yyyyMMdd235959") & ">= `date` and " & _
                     Combo4.Tag & _
                     " and `quantity` >=" & Val(Combo1.Text) & " order by `ser` ASC;"
             End If
@@ -450,6 +450,7 @@ Friend Class exam_user_manage
 
         frm_busy.Close()
         openWithDesktop(tmpdir & "usage.htm")
+        Me.Show()
     End Sub
 
     Private Sub Command9_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command9.Click
@@ -516,8 +517,10 @@ Friend Class exam_user_manage
         End If
         GetSubjectList_v3(Combo4, "請選擇欲統計的科目...", 0, True, False)
 
+        Combo5.Items.Clear()
         Combo5.Items.Add(New ComboboxItem("請選擇想統計的單元...", 0))
 
+        Combo3.Items.Clear()
         Combo3.Items.Add(New ComboboxItem("請選擇統計範圍...", 0))
         Combo3.Items.Add(New ComboboxItem("最近一天", 1))
         Combo3.Items.Add(New ComboboxItem("最近三天", 3))

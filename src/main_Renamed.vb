@@ -292,8 +292,8 @@ Partial Friend Class main_Renamed
 
     Public Sub feedback_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles feedback.Click
         feedbackMode = EditfeedbackType.fb
-        FeedBackAdm.Show()
         Me.Visible = False
+        FeedBackAdm.Show()
     End Sub
     Private Sub main_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         ' Forces en-US number and date formatting and parsing on this thread for all later code,
