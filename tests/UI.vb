@@ -8,12 +8,15 @@ Friend Module UI
     Private ReadOnly steps As New Dictionary(Of Type, Action(Of Form))
     Private ReadOnly handled As New HashSet(Of Form)
     Public Answer As DialogResult
+    ''' <summary>Answers for the next message boxes, in turn, before Answer.</summary>
+    Public ReadOnly Answers As New Queue(Of DialogResult)
 
     Public Sub Run(ByVal body As Action, Optional ByVal answerWith As DialogResult = DialogResult.OK)
         Dim failure As Exception = Nothing
         Messages.Clear()
         steps.Clear()
         handled.Clear()
+        Answers.Clear()
         Answer = answerWith
         Dim t As New Thread(
             Sub()
@@ -52,7 +55,7 @@ Friend Module UI
                 If Not handled.Add(f) Then Continue For
                 Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Messages.Add(f.Text & ": " & If(text Is Nothing, "", CStr(text.GetValue(f))))
-                f.DialogResult = Answer
+                f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), Answer)
             ElseIf steps.ContainsKey(f.GetType()) Then
                 Dim act = steps(f.GetType())
                 steps.Remove(f.GetType())

@@ -8,7 +8,7 @@ dotnet build tests/norbelor.Tests.vbproj -nologo -v q -clp:ErrorsOnly
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 data=$(mktemp -d)
 set +e
-xvfb-run -a -s "-screen 0 1024x768x24" env MONO_IOMAP=all tmp=/tmp XDG_DATA_HOME="$data" \
+xvfb-run -a -s "-screen 0 1024x768x24" env MONO_IOMAP=all tmp="$data" XDG_DATA_HOME="$data" \
     mono "$runner" tests/bin/Debug/net48/norbelor.Tests.dll -noshadow "$@" 2>&1 | tee "$data/out.txt"
 rc=${PIPESTATUS[0]}
 set -e
