@@ -1,6 +1,6 @@
 #!/usr/bin/env bash
 # Prepares the machine (setup.sh: MariaDB, the attachment web server), builds and runs the tests
-# under Mono and Xvfb, with a fresh local database folder.
+# under Mono and Xvfb, with a fresh local database and temp folder.
 set -euo pipefail
 cd "$(dirname "$0")/.."
 bash setup.sh
