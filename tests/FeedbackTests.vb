@@ -2,13 +2,48 @@ Imports norbelor
 
 Public Class FeedbackTests
 
+    ''' <summary>Answers the file dialog once shown: the file chosen, or Cancel for Nothing.</summary>
+    Private Shared Sub ChooseFile(ByVal dlg As FileDialog, ByVal path As String)
+        Dim field = Function(n As String) GetType(FileDialog).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dlg)
+        Dim choose As Action(Of Form) =
+            Sub(f)
+                If path Is Nothing Then
+                    CType(field("cancelButton"), Button).PerformClick()
+                Else
+                    CType(field("fileNameComboBox"), ComboBox).Text = path
+                    CType(field("openSaveButton"), Button).PerformClick()
+                End If
+            End Sub
+        Dim dialogForm = GetType(CommonDialog).GetNestedType("DialogForm", Reflection.BindingFlags.NonPublic)
+        GetType(UI).GetMethod("OnShown").MakeGenericMethod(dialogForm).Invoke(Nothing, {choose})
+    End Sub
+
+    Private Shared Function Picture(ByVal name As String, ByVal width As Integer) As String
+        Picture = IO.Path.Combine(IO.Path.GetTempPath(), name)
+        Using b As New Drawing.Bitmap(width, 4)
+            b.Save(Picture, Drawing.Imaging.ImageFormat.Gif)
+        End Using
+    End Function
+
+    Private Shared Function Shown(ByVal f As FeedBackAdm) As Drawing.Size
+        Dim size As Drawing.Size
+        UI.OnShown(Of showpic)(
+            Sub(p)
+                size = p.PictureBox1.Image.Size
+                p.Close()
+            End Sub)
+        f.Command3.PerformClick()
+        Return size
+    End Function
+
     Private Shared Sub AddFeedback(ByVal tid As String, ByVal sid As Integer, ByVal pid As Integer, ByVal text As String)
         Sql(umysqlConString, "insert into `feedback` (`id`,`sid`,`pid`,`descript`,`date`,`Tid`,`email`) values ('s1110',@p0,@p1,@p2,'20260101101010',@p3,'');", sid, pid, text, tid)
     End Sub
 
-    ''' <summary>學生問題回應: the owner's students' questions are read newest first and paged, a
-    ''' question fixed in the bank, and the feedback deleted, the other one shown; leaving shows the
-    ''' main window again.</summary>
+    ''' <summary>學生問題回應: the owner's students' questions (標記本題) are read newest first and
+    ''' paged; a question fixed in the bank; its attachment viewed, kept when choosing a new one is
+    ''' cancelled, replaced and deleted; the feedback deleted, the other one shown; leaving shows
+    ''' the main window again.</summary>
     <Fact>
     Public Sub FeedbackIsReadFixedAndDeleted()
         UI.Run(
@@ -18,8 +53,10 @@ Public Class FeedbackTests
                 AddSubject(1103, "回應科目", 3)
                 Sql(mysqlConString, "update `1103t` set `uid`='t1104';")
                 Sql(umysqlConString, "delete from `feedback` where `Tid`='t1104';")
-                AddFeedback("t1104", 1103, 1, "第一題答案錯了")
-                AddFeedback("t1104", 1103, 2, "第二題看不懂")
+                feedback("s1110", 1103, 1, "第一題答案錯了", "")
+                feedback("s1110", 1103, 2, "第二題看不懂", "")
+                uploadimgV2("1103t", "1", Picture("s1110a.gif", 12))
+                Sql(mysqlConString, "update `1103t` set `pic`='gif' where `pid`=1;")
                 Login(main, "t1104", "pw")
                 main.feedback_Click(main.feedback, EventArgs.Empty)
                 Dim f = Global.norbelor.My.MyProject.Forms.FeedBackAdm
@@ -29,11 +66,23 @@ Public Class FeedbackTests
                 f.Command2.PerformClick()
                 Assert.Equal("第一題答案錯了", f.Label1.Text)
                 Assert.Equal("q1", f.Qbody.Text)
+                Assert.Equal(New Drawing.Size(12, 4), Shown(f))
 
                 UI.Answer = DialogResult.Yes
                 f.Qbody.Text = "q1 修正"
                 f.addthis.PerformClick()
                 Assert.Equal("q1 修正", CStr(Sql(mysqlConString, "select `question` from `1103t` where `pid`=1;")))
+
+                ChooseFile(f.OpenFileDialog1, Nothing)
+                f.Command7.PerformClick()
+                Assert.Equal("gif", CStr(Sql(mysqlConString, "select `pic` from `1103t` where `pid`=1;")))
+                ChooseFile(f.OpenFileDialog1, Picture("s1110b.gif", 6))
+                f.Command7.PerformClick()
+                Assert.Equal(New Drawing.Size(6, 4), Shown(f))
+                f.Command4.PerformClick()
+                Assert.Equal("", CStr(Sql(mysqlConString, "select `pic` from `1103t` where `pid`=1;")))
+                Assert.False(f.Command3.Enabled)
+                Assert.False(IO.File.Exists("/srv/exam.school.example/files/1103t1.gif"))
                 f.rmfeedback.PerformClick()
                 Assert.Equal("第二題看不懂", f.Label1.Text)
                 Assert.Equal(1L, CLng(Sql(umysqlConString, "select count(*) from `feedback` where `Tid`='t1104';")))
