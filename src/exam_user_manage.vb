@@ -261,11 +261,12 @@ Friend Class exam_user_manage
 
     Private Sub Command7_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command7.Click
         '顯示使用統計父視窗
-        If Me.Height <> 587 Then
-            Me.Height = 587
+        ' the window's height is the statistics frame's, as the fonts scale it
+        If Me.ClientSize.Height < Frame1.Bottom Then
+            Me.ClientSize = New Size(Me.ClientSize.Width, Frame1.Bottom + 4)
             Command7.Text = "隱藏統計<"
         Else
-            Me.Height = 365
+            Me.ClientSize = New Size(Me.ClientSize.Width, Frame1.Top - 1)
             Command7.Text = "使用統計>"
         End If
     End Sub

@@ -28,8 +28,8 @@ Partial Class self_statisitc
 		Me.Label1 = New System.Windows.Forms.Label
 		Me.Command1 = New System.Windows.Forms.Button
 		Me.SuspendLayout()
-		Me.ListView1.Columns.Add("日　期", 150)
-		Me.ListView1.Columns.Add("科　目", 170)
+		Me.ListView1.Columns.Add("日　期", 175)
+		Me.ListView1.Columns.Add("科　目", 145)
 		Me.ListView1.Columns.Add("題數", 60)
 		Me.ListView1.Columns.Add("得分", 60)
 		Me.ListView1.Columns.Add("使用模式", 90)

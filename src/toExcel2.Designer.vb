@@ -60,7 +60,7 @@ Partial Class toExcel2
 		Me.MinimizeBox = False
 		Me.Name = "toExcel2"
 		Me.ShowInTaskbar = False
-		Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+		Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
 		Me.Text = "匯出結果到成績冊"
 		Me.ResumeLayout(False)
 

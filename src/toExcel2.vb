@@ -11,7 +11,7 @@ Friend Class toExcel2
 	
 	Private Sub toExcel2_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		With exam_user_manage
-			Label1.Text = "名單：" & .List1.Text & vbCrLf & "科目：" & .Combo4.Text & "　" & .Combo5.Text & vbCrLf
+			Label1.Text = "名單：" & .List1.Text & vbCrLf & "科目：" & .Combo4.Text & "　" & If(.Combo5.SelectedIndex > 0, .Combo5.Text, "") & vbCrLf
 			If ._Option1_0.Checked Then
 				Label1.Text = Label1.Text & "期間：" & .Combo3.Text & vbCrLf
 			Else

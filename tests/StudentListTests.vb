@@ -200,7 +200,7 @@ Public Class StudentListTests
                     Sub() main.MstuManager_Click(main.MstuManager, EventArgs.Empty),
                     Sub(f)
                         f.Command7.PerformClick()
-                        Assert.Equal(587, f.Height)
+                        Assert.True(f.ClientSize.Height > f.Frame1.Bottom)
                         Commit(f.Combo3, "最近七天")
                         Commit(f.Combo4, "統計科目")
                         f.Combo1.SelectedIndex = f.Combo1.FindStringExact("10 題")
