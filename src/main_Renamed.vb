@@ -373,6 +373,12 @@ Partial Friend Class main_Renamed
 
         showpic.Close()
         qlist.Close()
+        ' Dialogs are closed, not disposed; left to the finalizer at exit, one would lay itself out
+        ' with fonts already finalized to let go of the message boxes it showed.
+        For Each f In My.Forms.GetType().GetFields()
+            Dim dialog As Form = f.GetValue(My.Forms)
+            If dialog IsNot Nothing AndAlso dialog IsNot Me Then dialog.Dispose()
+        Next
 
         If RunMode <> runmodeType.lite Then
             Dim lcmd As New System.Data.SqlServerCe.SqlCeCommand
@@ -439,9 +445,6 @@ Partial Friend Class main_Renamed
 
     Public Sub Mlogin_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Mlogin.Click
         Form6.ShowDialog()
-        ' Closing a modal dialog does not dispose it; left to the finalizer at exit, it would lay
-        ' itself out with fonts already finalized to let go of the message boxes it showed.
-        Form6.Dispose()
         ' Login cancelled or failed leaves the guest level and changes nothing.
         If LoginLevel = 255 Then Exit Sub
         If isTA Then Me.Text = Me.Text & "(啟用教學助理功能)"

@@ -7,7 +7,8 @@ Public Class LoginTests
     End Function
 
     ''' <summary>A wrong password is refused and the window stays the guest's; the teacher logs in
-    ''' with the staff menus and the login counted, and 登出 returns to the guest's menus.</summary>
+    ''' with the staff menus and the login counted, 變更密碼 refuses unequal new passwords, 登出
+    ''' returns to the guest's menus, and closing the window disposes the dialogs.</summary>
     <Fact>
     Public Sub TeacherLogsInAndOut()
         UI.Run(
@@ -18,9 +19,6 @@ Public Class LoginTests
                 Login(main, "t901", "wrong")
                 Assert.Equal(255, CInt(LoginLevel))
                 Assert.Single(UI.Messages)
-                ' The message box belongs to the dialog: left undisposed, the dialog is finalized at
-                ' exit, lays itself out with finalized fonts to let go of it and ends the process.
-                Assert.True(Global.norbelor.My.MyProject.Forms.m_Form6.IsDisposed)
                 Assert.False(main.Mlogout.Enabled Or main.Command1.Enabled)
 
                 Login(main, "t901", "pw901")
@@ -33,11 +31,23 @@ Public Class LoginTests
                             main.Command1.Enabled)
                 Assert.False(main.Mlogin.Enabled Or main.Museradm.Enabled)
 
+                UI.OnShown(Of changpwd)(
+                    Sub(f)
+                        f.newpwd.Text = "a"
+                        f.cmdOK.PerformClick()
+                        f.Close()
+                    End Sub)
+                main.Mchpw_Click(main.Mchpw, EventArgs.Empty)
+                Assert.Contains("不一致", UI.Messages.Last())
+
                 main.Mlogout_Click(main.Mlogout, EventArgs.Empty)
                 Assert.Equal(255, CInt(LoginLevel))
                 Assert.True(main.Mlogin.Enabled)
                 Assert.False(main.Mlogout.Enabled Or main.Madm.Enabled Or main.menuEpaper.Enabled Or main.Command1.Enabled)
                 main.Close()
+                ' The dialogs go with the window: one left to the finalizer at exit would lay itself
+                ' out with finalized fonts to let go of the message box it showed, and end the process.
+                Assert.True(Global.norbelor.My.MyProject.Forms.m_changpwd.IsDisposed)
             End Sub)
     End Sub
 
