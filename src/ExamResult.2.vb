@@ -165,7 +165,7 @@ Partial Class ExamResult
                 End While
 
                 If myRecords(i, 2) = rs2.GetString("pid") And myRecords(i, 1) = rs2.GetString("sid") Then
-                    If myRecords(i, 3) = rs2.GetString("ans") Then
+                    If LCase(myRecords(i, 3)) = LCase(rs2.GetString("ans")) Then
                         ' Parameter names carry the position i so that every value tuple in the
                         ' single multi-row insert has distinct names, while @eid and @uid are
                         ' shared. Only matched answers are inserted.
@@ -296,7 +296,7 @@ Partial Class ExamResult
                 ' question stops the whole run, and scores already updated for earlier students
                 ' stay changed.
                 If myRecords(i, 2) = rs("pid").ToString And myRecords(i, 1) = rs("sid").ToString Then
-                    If myRecords(i, 3) = rs("ans").ToString Then
+                    If LCase(myRecords(i, 3)) = LCase(rs("ans").ToString) Then
                         total_change = total_change + 1
                     End If
                 Else

@@ -272,7 +272,7 @@ Partial Friend Class ExamResult
     Private Function isRight(ByVal answers As Dictionary(Of String, String), ByVal uid As String, ByVal item As String()) As Boolean
         Dim ans As String = ""
         answers.TryGetValue(uid & "|" & item(0) & "|" & item(1), ans)
-        Return ans = item(2)
+        Return LCase(ans) = LCase(item(2))
     End Function
 
     '交卷考生 {帳號, 學號, 姓名, 成績}，依成績由高到低

@@ -627,7 +627,7 @@ Module Module2
                         'Compute qnumber
                         tcid = CShort(((i - 1) * 5) + tmps)
 
-                        If Len(Trim(answer(1, tcid))) > 0 Then
+                        If tcid <= testnum And Len(Trim(answer(1, tcid))) > 0 Then
                             sb.Append("<td>" & WebUtility.HtmlEncode(answer(1, tcid)) & "</td>")
                         ElseIf tcid <= testnum Then
                             sb.Append("<td>未作答</td>")
@@ -677,7 +677,7 @@ Module Module2
                     sb.Append("<tr>")
                     For tmps = 1 To 5
                         tcid = CShort(((i - 1) * 5) + tmps)
-                        sb.Append("<td>" & WebUtility.HtmlEncode(answer(0, tcid)) & "</td>")
+                        sb.Append("<td>" & WebUtility.HtmlEncode(If(tcid <= testnum, answer(0, tcid), "")) & "</td>")
                     Next tmps
                     sb.AppendLine("</tr>")
                     i = CShort(i + 1)

@@ -531,6 +531,7 @@ Friend Class QDBbrowser
             .Combo1.SelectedIndex = Me.Combo1.SelectedIndex
 
             .ShowDialog()
+            .Dispose()
         End With
 
 

@@ -26,6 +26,7 @@ Friend Class effect_analysis
 
         ' Each key is a number of days that goes straight into the SQL interval. Index 0 is only a
         ' prompt, and analysis_drawing rejects it.
+        Combo3.Items.Clear()
         Combo3.Items.Add(New ComboboxItem("請選擇統計範圍...", 0))
         Combo3.Items.Add(New ComboboxItem("最近一天", 1))
         Combo3.Items.Add(New ComboboxItem("最近三天", 3))
@@ -116,17 +117,16 @@ Friend Class effect_analysis
             Select Case mode
                 Case 0
                     sbuf.WriteLine("</head><BODY><center><h2>單次學習成效分析</h2>")
-                    ' The seconds 00 and 59 make both ends inclusive to the minute. For example,
-                    ' 09:30 to 10:15 matches 093000 through 101559.
-                    SQL = " " & Format(DTPicker1.Value, "yyyyMMddHHmm00") & " <= `date` and " & Format(DTPicker2.Value, "yyyyMMddHHmm59") & ">= `date` "
+                    ' The range runs from the start's minute to the end of its last day.
+                    SQL = " " & Format(DTPicker1.Value, "yyyyMMddHHmm00") & " <= `date` and " & Format(DTPicker2.Value, "yyyyMMdd235959") & ">= `date` "
                 Case 1
                     sbuf.WriteLine("</head><BODY><center><h2>日平均學習成效分析</h2>")
-                    SQL = " " & Format(DTPicker1.Value, "yyyyMMddHHmm00") & " <= `date` and " & Format(DTPicker2.Value, "yyyyMMddHHmm59") & ">= `date` "
+                    SQL = " " & Format(DTPicker1.Value, "yyyyMMddHHmm00") & " <= `date` and " & Format(DTPicker2.Value, "yyyyMMdd235959") & ">= `date` "
                 Case 2
                     sbuf.WriteLine("</head><BODY><center><h2>月平均學習成效分析</h2>")
-                    SQL = " " & Format(DTPicker1.Value, "yyyyMMddHHmm00") & " <= `date` and " & Format(DTPicker2.Value, "yyyyMMddHHmm59") & ">= `date` "
+                    SQL = " " & Format(DTPicker1.Value, "yyyyMMddHHmm00") & " <= `date` and " & Format(DTPicker2.Value, "yyyyMMdd235959") & ">= `date` "
             End Select
-            sbuf.WriteLine("<h3>" & Format(DTPicker1.Value, "yyyy-MM-dd HH:mm") & " 至 " & Format(DTPicker2.Value, "yyyy-MM-dd HH:mm") & " 間，練習 " & Combo4.Text & "，題數 " & Combo1.Text & "(含)以上的學習成效分析</h3>")
+            sbuf.WriteLine("<h3>" & Format(DTPicker1.Value, "yyyy-MM-dd HH:mm") & " 至 " & Format(DTPicker2.Value, "yyyy-MM-dd 23:59") & " 間，練習 " & Combo4.Text & "，題數 " & Combo1.Text & "(含)以上的學習成效分析</h3>")
         End If
 
         sbuf.WriteLine("<div id='placeholder' style='width:650px;height:300px;'></div>")

@@ -526,6 +526,7 @@ Partial Friend Class main_Renamed
 
     Public Sub MSS_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MSS.Click
         Subject_manager.ShowDialog()
+        Subject_manager.Dispose()
         GetSubjectList_v3(Combo1, "請選擇想複習的科目...", Frame4.Tag, Check3.Checked, False)
     End Sub
 

@@ -301,9 +301,10 @@ Partial Class useradm
     ''' <summary>
     ''' Asks for a new value of the picked account's field and saves it; False when cancelled.
     ''' </summary>
-    Private Function ChangeField(ByVal caption As String, ByVal onUser As Boolean, ByVal text As String, Optional ByVal current As String = "") As Boolean
+    Private Function ChangeField(ByVal caption As String, ByVal onUser As Boolean, ByVal text As String, Optional ByVal current As String = "", Optional ByVal number As Boolean = False) As Boolean
         Dim s As String = Trim(InputBox("請輸入帳號 " & picked("id") & " 新的" & Mid(caption, 3), caption, current))
         If Len(s) = 0 Then Return False
+        If number Then s = CStr(Val(s))
         Rows(onUser, text, picked("id"), s)
         ShowUser(picked("id"))
         Return True
@@ -319,7 +320,7 @@ Partial Class useradm
 
     Private Sub Command13_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command13.Click
         ' user permits are kept in tenths of a use
-        ChangeField("補充可用次數", True, "update `user` set `permits`=`permits`+10*@p1 where `id`=@p0;")
+        ChangeField("補充可用次數", True, "update `user` set `permits`=`permits`+10*@p1 where `id`=@p0;", "", True)
     End Sub
 
     Private Sub Command7_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command7.Click

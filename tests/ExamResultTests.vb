@@ -75,7 +75,8 @@ Public Class ExamResultTests
             End Sub)
     End Sub
 
-    ''' <summary>After a key change a trial regrade (自動更新 stopped) lists the changed scores and
+    ''' <summary>A trial regrade (自動更新 stopped) with the key unchanged changes nothing, a fill-in
+    ''' answered in other case being right; after a key change it lists the changed scores and
     ''' keeps them; the real one writes them.</summary>
     <Fact>
     Public Sub RegradeTrialKeepsScoresAndRealOneWritesThem()
@@ -83,11 +84,16 @@ Public Class ExamResultTests
             Sub()
                 Dim main = StartMain()
                 AddSixStudentPaper("20250110101002")
-                Sql(mysqlConString, "update `1001t` set `ans`='s2' where `pid`=1;")
+                ' item 5 a fill-in, which only s1001 got right, in other case
+                Sql(mysqlConString, "update `1001t` set `ans`='f1',`op1`='cat' where `pid`=5;")
+                Sql(umysqlConString, "update `exam_data` set `ans`='fCat' where `eid`='20250110101002' and `uid`='s1001' and `pid`=5;")
                 Dim f = OpenResults("20250110101002")
                 f.Check1.Checked = True
                 Assert.True(f.Timer1.Enabled And Not f.Command3.Enabled)
                 f.Check6.Checked = True
+                f.Command10.PerformClick()
+                Assert.Contains("共有 0 位同學成績異動!(未更新系統分數)", UI.Messages.Last())
+                Sql(mysqlConString, "update `1001t` set `ans`='s2' where `pid`=1;")
                 f.Command10.PerformClick()
                 Assert.False(f.Timer1.Enabled)
                 Assert.Contains("共有 6 位同學成績異動!(未更新系統分數)", UI.Messages.Last())
@@ -103,7 +109,8 @@ Public Class ExamResultTests
     End Sub
 
     ''' <summary>設定 moves the paper through 考試進行中, 開放成績查詢 and (confirmed) 考試結束; the
-    ''' student's own records offer the answers only once the paper has ended.</summary>
+    ''' student's own records offer the answers only once the paper has ended. A paper exported
+    ''' after a longer one shows no record or answer past its own questions.</summary>
     <Fact>
     Public Sub StateMovesAndTheStudentSeesAnswersOnlyAtTheEnd()
         UI.Run(
@@ -142,6 +149,7 @@ Public Class ExamResultTests
                 Assert.Contains("參 考 解 答", IO.File.ReadAllText(tmpdir & "s1001-20250110101003.html"))
 
                 Sql(mysqlConString, "update `exam_info` set `finished`='H' where `date`='20250110101003';")
+                Sql(umysqlConString, "delete from `exam_data` where `eid`='20250110101003' and `uid`='s1001' and `pid`>3;")
                 UI.OnShown(Of Sexam)(
                     Sub(s)
                         s.List1.SelectedIndex = Array.FindIndex(items, Function(t) t.Contains("試卷20250110101003"))
@@ -152,6 +160,19 @@ Public Class ExamResultTests
                 main.Mrecall_Click(main.Mrecall, EventArgs.Empty)
                 Assert.False(offered)
                 Assert.DoesNotContain("參 考 解 答", IO.File.ReadAllText(tmpdir & "s1001-20250110101003.html"))
+                Assert.Contains("<tr><td>1</td><td>2</td><td>1</td></tr>", IO.File.ReadAllText(tmpdir & "s1001-20250110101003.html"))
+
+                ' three questions now, after the paper of five: no cell past the third
+                Sql(mysqlConString, "update `exam_info` set `finished`='Y' where `date`='20250110101003';")
+                UI.OnShown(Of Sexam)(
+                    Sub(s)
+                        s.List1.SelectedIndex = Array.FindIndex(items, Function(t) t.Contains("試卷20250110101003"))
+                        s.Check3.Checked = True
+                        s.Command1.PerformClick()
+                        s.Close()
+                    End Sub)
+                main.Mrecall_Click(main.Mrecall, EventArgs.Empty)
+                Assert.Contains("<tr><td>1</td><td>2</td><td>1</td><td></td><td></td></tr>", IO.File.ReadAllText(tmpdir & "s1001-20250110101003.html"))
                 main.Close()
             End Sub, DialogResult.Yes)
     End Sub
@@ -188,7 +209,7 @@ Public Class ExamResultTests
     End Sub
 
     ''' <summary>A student number that isn't there is said so; a found one gives the score, the
-    ''' student's paper, and (confirmed) its deletion from every table the paper is in.</summary>
+    ''' student's paper with its unit chart, and (confirmed) its deletion from every table the paper is in.</summary>
     <Fact>
     Public Sub StudentNumberScorePaperAndDeletion()
         UI.Run(
@@ -203,7 +224,9 @@ Public Class ExamResultTests
                 f.Text1.Text = "s1002"
                 f.Command7.PerformClick()
                 Assert.Equal("查詢學生分數: 學號「s1002」的成績：80 分", UI.Messages.Last())
+                IO.File.Delete(tmpdir & "score.jpg")
                 f.Command8.PerformClick()
+                Assert.True(IO.File.Exists(tmpdir & "score.jpg"))
                 Dim paper = IO.File.ReadAllText(tmpdir & "t1001-20250110101005.html")
                 Assert.Contains("應試者：測試s1002", paper)
                 Assert.Contains("<tr><td>第二單元</td><td>2 題</td><td>50%</td></tr>", paper)

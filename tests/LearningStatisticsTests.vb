@@ -39,7 +39,15 @@ Public Class LearningStatisticsTests
                         f.DTPicker2.Value = Today.AddDays(-20)
                         f.Command5.PerformClick()
                         Assert.Contains("var data1 = []", TmpFile("usage.htm"))
+                        f.DTPicker1.Value = Today.AddDays(-1)
+                        f.DTPicker2.Value = Today
+                        f.Command5.PerformClick()
+                        Assert.Contains("var data1 = [[1,80],[2,60]]", TmpFile("usage.htm"))
+                        Assert.Contains(" 至 " & Today.ToString("yyyy-MM-dd") & " 23:59 間", TmpFile("usage.htm"))
                     End Sub)
+                InDialog(Of effect_analysis)(
+                    Sub() main.mEffect_Click(main.mEffect, EventArgs.Empty),
+                    Sub(f) Assert.Equal(9, f.Combo3.Items.Count))
                 Local("delete from table_info where table_name='1102t';")
                 main.Close()
             End Sub)

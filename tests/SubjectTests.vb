@@ -99,6 +99,16 @@ Public Class SubjectTests
                 main.MSS_Click(main.MSS, EventArgs.Empty)
                 Check()
                 Assert.Equal("測試科目19新", chosen)
+                Sql(mysqlConString, "replace into `pclass` (`pcid`,`pcname`,`owner`) values (1951,'測試科目19後','t1901');")
+                Dim listed As List(Of String) = Nothing
+                Steps(Of Subject_manager)(
+                    Sub(f)
+                        listed = Items(f.Combo1)
+                        f.Close()
+                    End Sub)
+                main.MSS_Click(main.MSS, EventArgs.Empty)
+                Check()
+                Assert.Contains(listed, Function(t) t.StartsWith("測試科目19後"))
 
                 Dim pcid = Sql(mysqlConString, "select `pcid` from `pclass` where `pcname`='測試科目19改' and `owner`='t1901' and `dept`=3 and `permit`='0' and `open_ans`=1;")
                 Assert.NotNull(pcid)

@@ -29,12 +29,16 @@ Friend Module UI
                     failure = ex
                 End Try
                 timer.Stop()
-                ' The thread's forms, shown or hidden dialogs alike, go with it: left to the
-                ' finalizer, a form lays out its disposed owner and ends the process.
+                ' The thread's forms, shown or hidden dialogs alike and those a failed step
+                ' left open, go with it: left to the finalizer, a form lays out its disposed
+                ' owner and ends the process.
                 Dim forms = Global.norbelor.My.MyProject.Forms
                 For Each field In forms.GetType().GetFields(Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                     Dim f = TryCast(field.GetValue(forms), Form)
                     If f IsNot Nothing Then f.Dispose()
+                Next
+                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                    f.Dispose()
                 Next
             End Sub)
         t.SetApartmentState(ApartmentState.STA)

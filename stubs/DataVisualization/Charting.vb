@@ -62,7 +62,10 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 Using g As Graphics = Graphics.FromImage(bmp)
                     Draw(g, bmp.Width, bmp.Height)
                 End Using
-                bmp.Save(imageFileName, format)
+                ' through a managed stream, so the path is taken as the program's own file calls take it
+                Using file As New IO.FileStream(imageFileName, IO.FileMode.Create)
+                    bmp.Save(file, format)
+                End Using
             End Using
         End Sub
 
