@@ -44,6 +44,10 @@ Friend Module UI
         t.SetApartmentState(ApartmentState.STA)
         t.Start()
         t.Join()
+        ' The test's fonts are finalized between tests, not while the next test's windows make
+        ' theirs: a run once ended mid-suite in libgdiplus freeing a font twice (GdipDeleteFont).
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         If failure IsNot Nothing Then Throw New Exception(failure.ToString(), failure)
     End Sub
 
