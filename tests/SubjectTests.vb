@@ -99,7 +99,7 @@ Public Class SubjectTests
                 main.MSS_Click(main.MSS, EventArgs.Empty)
                 Check()
                 Assert.Equal("測試科目19新", chosen)
-                Sql(mysqlConString, "replace into `pclass` (`pcid`,`pcname`,`owner`) values (1951,'測試科目19後','t1901');")
+                Sql(mysqlConString, "replace into `pclass` (`pcid`,`pcname`,`owner`) values (1949,'測試科目19後','t1901');")
                 Dim listed As List(Of String) = Nothing
                 Steps(Of Subject_manager)(
                     Sub(f)
