@@ -380,6 +380,7 @@ Partial Friend Class main_Renamed
             If dialog IsNot Nothing AndAlso dialog IsNot Me Then dialog.Dispose()
         Next
 
+        i = 0
         If RunMode <> runmodeType.lite Then
             Dim lcmd As New System.Data.SqlServerCe.SqlCeCommand
             lcmd.Connection = lcon
@@ -401,7 +402,7 @@ Partial Friend Class main_Renamed
         End If
 
         If lcon.State = ConnectionState.Open Then lcon.Close()
-        ' i is only set above when RunMode is not lite and a usage row exists.
+        ' i stays 0 unless RunMode is not lite and a usage row exists.
         If i = 10 Then
             maintainDB()
         End If

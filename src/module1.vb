@@ -23,14 +23,15 @@ Module Module1
     Public Const webhost As String = "examserver.example"
     Public Const userDir As String = "/~ftpuser"
     Public Const reg_url As String = "https://dept.school.example/register.php?Lang=zh-tw"
-    Public Const ftpUid As String = "ftpuser"
-    Public Const ftpPwd As String = "<FTP_PASSWORD>"
+    ' The accounts come from the program's settings (App.config), not from the code.
+    Public ReadOnly ftpUid As String = Configuration.ConfigurationManager.AppSettings("ftpUid")
+    Public ReadOnly ftpPwd As String = Configuration.ConfigurationManager.AppSettings("ftpPwd")
     Public Const ftpDir As String = "/data/ftpuser/"
 
-    Public Const userid As String = "demouser"
-    Public Const userpwd As String = "<USER_PASSWORD>"
-    Public Const admuserid As String = "adminuser"
-    Public Const admuserpwd As String = "<ADMIN_PASSWORD>"
+    Public ReadOnly userid As String = Configuration.ConfigurationManager.AppSettings("userid")
+    Public ReadOnly userpwd As String = Configuration.ConfigurationManager.AppSettings("userpwd")
+    Public ReadOnly admuserid As String = Configuration.ConfigurationManager.AppSettings("admuserid")
+    Public ReadOnly admuserpwd As String = Configuration.ConfigurationManager.AppSettings("admuserpwd")
     Public Const docurl As String = "https://docs.school.example/html/"
 
     Public Const maxq As Integer = 100  '數字大元素最多

@@ -16,7 +16,7 @@ Imports MySql.Data.MySqlClient
 
 Module Server
     Public Const Home As String = "/srv/exam.school.example"
-    ' The user database, as the program reaches it (Module1's dbhost, admuserid, admuserpwd).
+    ' The user database, as the program reaches it (Module1's dbhost, admuserid and admuserpwd from its App.config).
     Const umysqlConString As String = "server=examserver.example;user id=adminuser;password=<ADMIN_PASSWORD>;database=exam_u;charset=utf8mb4"
 
     Dim cert As X509Certificate2
