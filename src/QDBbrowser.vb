@@ -12,7 +12,7 @@ Friend Class QDBbrowser
     Dim rsize As Byte
     Dim recall As Boolean
     Const pgsize As Short = 25
-    Dim hit(29, 2) As Short
+    Dim hit(101, 2) As Short
     Const hlevel As Short = 5
     Dim tmps As String
     Dim eff_num As Short
@@ -65,8 +65,6 @@ Friend Class QDBbrowser
         End While
         reader.Close()
         closeMysql(con1)
-        con1 = openMysql2()
-        cmd1.Connection = con1
 
         list已答過題目.Clear()
 
@@ -115,8 +113,6 @@ Friend Class QDBbrowser
         End While
         reader.Close()
         closeMysql(con1)
-        con1 = openMysql2()
-        cmd1.Connection = con1
 
         list已答過題目.Clear()
 
@@ -169,8 +165,6 @@ Friend Class QDBbrowser
         End While
         reader.Close()
         closeMysql(con1)
-        con1 = openMysql2()
-        cmd1.Connection = con1
 
         list已答過題目.Clear()
     End Sub
@@ -189,8 +183,6 @@ Friend Class QDBbrowser
         Dim levelz As String
         Dim kk As Short
 
-        recall = True
-
 
         If Combo1.SelectedIndex = 0 Then Exit Sub
 
@@ -204,6 +196,7 @@ Friend Class QDBbrowser
             Exit Sub
         End If
 
+        recall = True
         Me.Command1.Enabled = False
 
         If List1.Enabled = False And Me.Command1.Tag = "W" Then
@@ -362,7 +355,7 @@ Friend Class QDBbrowser
 
     Private Sub Command10_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command10.Click
 
-        If unitCount = 0 Then
+        If unitCount = 0 And QDBmode <> browserType.restore2DB Then
             MsgBox("還沒有選擇單元，請先選擇單元再建立新試卷", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
@@ -408,7 +401,7 @@ Friend Class QDBbrowser
 
         If List1.SelectedIndex = -1 Then Exit Sub
 
-        If Combo4.SelectedIndex = 0 Then
+        If Combo4.SelectedIndex <= 0 Then
             MsgBox("請先選擇合適的新單元!!", MsgBoxStyle.Exclamation, "更換單元錯誤")
             Combo4.Focus()
             Exit Sub
@@ -794,7 +787,7 @@ Friend Class QDBbrowser
 
         If QDBmode = browserType.restore2DB Then
             dateid = examid
-            Me.Command10.PerformClick()
+            Call Command10_Click(Command10, New System.EventArgs())
             Me.Command8.Tag = "all"
             Me.Label4.Text = examtotal & " 題"
             Me.Command2.Text = "儲存變更"
@@ -977,6 +970,7 @@ Friend Class QDBbrowser
 
             cpid(i, 1) = exam1(i, 0)
             cpid(i, 2) = exam1(i, 1)
+            hit(z, 1) = 0
 
             List1.SetItemChecked(z, True)
             reader2.Close()
@@ -1048,7 +1042,7 @@ Friend Class QDBbrowser
     End Sub
 
     Private Sub Combo1_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles Combo1.SelectionChangeCommitted
-        If Combo1.SelectedIndex = 0 Then
+        If Combo1.SelectedIndex = 0 Or Val(Combo1.SelectedItem.key) <= 0 Then
             btnUnitSel.Enabled = False
             Exit Sub
         Else

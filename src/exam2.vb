@@ -76,7 +76,7 @@ Partial Friend Class exam2
 			' NOW()+0 returns the server time as a digit string; its first 12 digits keep year
 			' through minute, and @now is compared against stime and etime in that form.
 			tmps = cmd.ExecuteScalar.ToString.Substring(0, 12)
-			cmd.CommandText = "SELECT count(*) from `exam_info` " & " where `stime`<=@now and `etime` >@now and `del`='0';"
+			cmd.CommandText = "SELECT count(*) from `exam_info` inner join `user_info` on `exam_info`.`uid`=`user_info`.`id`" & " where `stime`<=@now and `etime` >@now and `del`='0';"
 			cmd.Parameters.AddWithValue("@now", tmps)
 
             i = CInt(cmd.ExecuteScalar)

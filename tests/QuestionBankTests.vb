@@ -73,9 +73,15 @@ Public Class QuestionBankTests
         End Using
     End Function
 
+    ''' <summary>Connections the program has taken from the pool and not given back.</summary>
+    Private Shared Function InUse() As Integer
+        Dim pools = CType(GetType(MySql.Data.MySqlClient.MySqlConnection).Assembly.GetType("MySql.Data.MySqlClient.MySqlPoolManager").GetField("Pools", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), IDictionary)
+        Return pools.Values.Cast(Of Object).Sum(Function(p) CType(p.GetType().GetField("_inUsePool", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(p), ICollection).Count)
+    End Function
+
     ''' <summary>Two units picked: the count follows; the list pages 25 at a time both ways in the
-    ''' sequential order, and follows the wrong-rate and usage orders; units picked anew (as many
-    ''' as before) are listed anew.</summary>
+    ''' sequential order, and follows the wrong-rate and usage orders, each list made without
+    ''' keeping a connection; units picked anew (as many as before) are listed anew.</summary>
     <Fact>
     Public Sub PickedUnitsAreListedInEachOrderAndPaged()
         UI.Run(
@@ -88,6 +94,7 @@ Public Class QuestionBankTests
                 Dim q = OpenBank(main, 801, {1, 2})
                 Assert.Equal("本範圍題目數：28", q.Label6.Text)
                 Assert.Equal("目前選擇 2 個單元", q.Label12.Text)
+                Dim used = InUse()
 
                 q.Command1.PerformClick()
                 Assert.Equal(25, q.List1.Items.Count)
@@ -105,6 +112,7 @@ Public Class QuestionBankTests
                 q.Option1_1.Checked = True
                 q.Command1.PerformClick()
                 Assert.Equal({"(20-10%)[單]q5", "(10-90%)[單]q3"}, Texts(q.List1).Take(2))
+                Assert.Equal(used, InUse())
 
                 PickUnits(q, {2, 3})
                 Assert.Equal("本範圍題目數：15", q.Label6.Text)
@@ -116,8 +124,9 @@ Public Class QuestionBankTests
     End Sub
 
     ''' <summary>Ticked questions count, with the predicted score from the questions used at least 5
-    ''' times; cancelling 存成試卷 writes nothing; saving writes the paper with each pid offset by
-    ''' getPidKey, which students then find among the open papers.</summary>
+    ''' times, also after 下載題目 is pressed with no subject chosen; cancelling 存成試卷 writes
+    ''' nothing; saving writes the paper with each pid offset by getPidKey, which students then
+    ''' find among the open papers.</summary>
     <Fact>
     Public Sub TickedQuestionsAreSavedAsAPaperStudentsSee()
         UI.Run(
@@ -131,6 +140,8 @@ Public Class QuestionBankTests
                 q.Command10.PerformClick()
                 Tick(q, 0)
                 Tick(q, 2)
+                q.Check2.CheckState = CheckState.Unchecked
+                q.Command1.PerformClick()
                 Tick(q, 4)
                 Assert.Equal("3 題", q.Label4.Text)
                 Assert.Equal("2 題", q.Label10.Text)
@@ -209,8 +220,9 @@ Public Class QuestionBankTests
     End Sub
 
     ''' <summary>試卷管理: a paper opened for editing comes back in QDBbrowser with its questions
-    ''' (the pid offset taken off) and 儲存變更 replaces them; from QDBbrowser's button a paper
-    ''' becomes the template of a new one; a deleted paper leaves the list.</summary>
+    ''' (the pid offset taken off), its number and export, 指定新單元 asking for a unit first, and
+    ''' 儲存變更 replaces them; from QDBbrowser's button a paper becomes the template of a new one;
+    ''' a deleted paper leaves the list.</summary>
     <Fact>
     Public Sub PapersAreEditedUsedAsTemplateAndDeleted()
         UI.Run(
@@ -235,6 +247,12 @@ Public Class QuestionBankTests
                 Dim q = Global.norbelor.My.MyProject.Forms.QDBbrowser
                 Assert.Equal({"q1", "q3", "q16"}, Texts(q.List1))
                 Assert.False(main.Visible)
+                Assert.DoesNotContain(UI.Messages, Function(m) m.Contains("還沒有選擇單元"))
+                Assert.Equal("試卷資訊(卷號：" & eid & ")", q.Frame2.Text)
+                Assert.True(q.Command3.Enabled)
+                q.List1.SelectedIndex = 0
+                q.Command12.PerformClick()
+                Assert.Contains("更換單元錯誤: 請先選擇合適的新單元!!", UI.Messages)
                 Tick(q, 1, False)
                 Dim title As String = Nothing
                 UI.OnShown(Of Form2)(
@@ -341,7 +359,8 @@ Public Class QuestionBankTests
             End Sub)
     End Sub
 
-    ''' <summary>A paper takes at most 100 questions: the 101st tick is refused and stays unticked.</summary>
+    ''' <summary>A paper takes at most 100 questions: the 101st tick is refused and stays unticked;
+    ''' listed alone, a question far down is unticked and ticked again.</summary>
     <Fact>
     Public Sub PaperStopsAtOneHundredQuestions()
         UI.Run(
@@ -365,7 +384,42 @@ Public Class QuestionBankTests
                 Assert.False(q.List1.GetItemChecked(0))
                 Assert.Equal("100 題", q.Label4.Text)
                 Assert.Contains("錯誤: 請注意! 電子試卷題目數量已達上限(100題)!!", UI.Messages)
+                q.Command8.PerformClick()
+                Tick(q, 40, False)
+                Tick(q, 40)
+                Assert.Equal("100 題", q.Label4.Text)
+                Assert.Equal(100, examtotal)
                 UI.Answer = DialogResult.Yes
+                q.Close()
+                main.Close()
+            End Sub)
+    End Sub
+
+    ''' <summary>A TA listing every subject picks another teacher's closed one: it is not opened,
+    ''' and its units cannot be picked.</summary>
+    <Fact>
+    Public Sub AssistantPicksAClosedSubject()
+        UI.Run(
+            Sub()
+                Dim main = StartMain()
+                AddUser("t807", "pw", 1)
+                AddUser("s807", "pw", 3)
+                AddSubject(808, "題庫808", 1)
+                Sql(mysqlConString, "update `pclass` set `permit`='0',`owner`='t808' where `pcid`=808;")
+                Sql(mysqlConString, "delete from `course` where `co_sid`='s807';")
+                Sql(mysqlConString, "insert into `course` (`tid`,`tname`,`cos_name`,`co_sid`,`create`) values ('t807','測試t807','課程807','s807',1);")
+                UI.OnShown(Of selTA)(
+                    Sub(s)
+                        s.ListBox1.SelectedIndex = 0
+                        s.Command1.PerformClick()
+                    End Sub)
+                Login(main, "s807", "pw")
+                main.mAddEpaper_Click(main.mAddEpaper, EventArgs.Empty)
+                Dim q = Global.norbelor.My.MyProject.Forms.QDBbrowser
+                q.Check2.CheckState = CheckState.Unchecked
+                q.Combo1.SelectedIndex = q.Combo1.FindStringExact("題庫808→※暫不開放※")
+                GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(q.Combo1, {EventArgs.Empty})
+                Assert.False(q.btnUnitSel.Enabled)
                 q.Close()
                 main.Close()
             End Sub)
