@@ -22,6 +22,11 @@ Friend Class changpwd
 			newpwd.Focus()
 			Exit Sub
 		End If
+		If Len(newpwd.Text) = 0 Then
+			MsgBox("新密碼不能空白，請再重新輸入一次", MsgBoxStyle.Critical)
+			newpwd.Focus()
+			Exit Sub
+		End If
 		
 		'add for lost '\' special characters in sql statement
 		If Not (isOkString(oldpwd.Text)) Or Not (isOkString(newpwd.Text)) Then MsgBox("抱歉~~密碼不能使用特殊字元。如：' (單引號)或 \ (反斜線)!", MsgBoxStyle.Exclamation) : Exit Sub

@@ -7,8 +7,8 @@ Public Class LoginTests
     End Function
 
     ''' <summary>A wrong password is refused and the window stays the guest's; the teacher logs in
-    ''' with the staff menus and the login counted, 變更密碼 refuses unequal new passwords, 登出
-    ''' returns to the guest's menus, and closing the window disposes the dialogs.</summary>
+    ''' with the staff menus and the login counted, 變更密碼 refuses unequal or empty new passwords,
+    ''' 登出 returns to the guest's menus, and closing the window disposes the dialogs.</summary>
     <Fact>
     Public Sub TeacherLogsInAndOut()
         UI.Run(
@@ -39,6 +39,17 @@ Public Class LoginTests
                     End Sub)
                 main.Mchpw_Click(main.Mchpw, EventArgs.Empty)
                 Assert.Contains("不一致", UI.Messages.Last())
+                UI.OnShown(Of changpwd)(
+                    Sub(f)
+                        f.oldpwd.Text = "pw901"
+                        f.newpwd.Text = ""
+                        f.newpwd2.Text = ""
+                        f.cmdOK.PerformClick()
+                        f.Close()
+                    End Sub)
+                main.Mchpw_Click(main.Mchpw, EventArgs.Empty)
+                Assert.DoesNotContain("成功變更密碼", UI.Messages.Last())
+                Assert.Equal(1L, CLng(Sql(umysqlConString, "select count(*) from `user` where `id`='t901' and `passwd2`=PASSWORD('pw901');")))
 
                 main.Mlogout_Click(main.Mlogout, EventArgs.Empty)
                 Assert.Equal(255, CInt(LoginLevel))
