@@ -76,7 +76,7 @@ Friend Class FeedBackAdm
             openDB1()
             objCommand2.Connection = con
             objCommand2.CommandText = "select `sid`,`email` from `user_info` where `id`=@id LIMIT 1;"
-            objCommand2.Parameters.AddWithValue("@id", Luploadid.Text)
+            objCommand2.Parameters.AddWithValue("@id", Split(Luploadid.Text, " -- ")(0))
             objReader = objCommand2.ExecuteReader
             If objReader.HasRows = False Then
                 MsgBox("抱歉! 此使用者沒有連絡 email 信箱!", MsgBoxStyle.Exclamation)
@@ -103,12 +103,14 @@ Friend Class FeedBackAdm
             Command7.Enabled = True
             Exit Sub
         End If
-        If Command3.Enabled = True Then RmImgV2(Label3.Tag, thispid, Command4.Tag, 1)
         If setAttachment(Label3.Tag, thispid, fname) = False Then
             MsgBox("上傳檔案失敗!!", MsgBoxStyle.Critical, "更換附檔")
             Command7.Enabled = True
             Exit Sub
         End If
+        'The old file goes only once the new one is stored; one of the same type was written over, and only its cached copy goes.
+        If Command3.Enabled = True And LCase(Command4.Tag) <> LCase(Strings.Right(fname, 3)) Then RmImgV2(Label3.Tag, thispid, Command4.Tag, 0)
+        If Command3.Enabled = True Then System.IO.File.Delete(tmpdir & Label3.Tag & thispid & "." & Command4.Tag)
         MsgBox("更換附檔成功!", MsgBoxStyle.Information, "更換附檔")
         Command7.Enabled = True
         Call Get_New_Question(viewno)
@@ -206,7 +208,13 @@ Friend Class FeedBackAdm
         objCommand2.CommandText = "SELECT * FROM `feedback` where " & filter & " Order By `fid` DESC LIMIT " & no & ",1;"
         objCommand2.Parameters.AddWithValue("@tid", LoginId)
         objReader2 = objCommand2.ExecuteReader()
-        objReader2.Read()
+        If Not objReader2.Read() Then
+            objReader2.Close()
+            objCommand2.Dispose()
+            closeDB2()
+            MsgBox("抱歉! 這道學生提問可能已經被刪除了!", MsgBoxStyle.Exclamation, "問題反應")
+            Exit Sub
+        End If
         Label3.Tag = Trim(objReader2("sid")) '科目代號
         Label1.Tag = Trim(objReader2("pid")) '題目代號
         Label6.Tag = objReader2("email") '提問者 email

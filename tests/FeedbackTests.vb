@@ -42,8 +42,8 @@ Public Class FeedbackTests
 
     ''' <summary>學生問題回應: the owner's students' questions (標記本題) are read newest first and
     ''' paged; a question fixed in the bank; its attachment viewed, kept when choosing a new one is
-    ''' cancelled, replaced and deleted; the feedback deleted, the other one shown; leaving shows
-    ''' the main window again.</summary>
+    ''' cancelled or its upload fails, replaced and deleted; the feedback deleted, the other one
+    ''' shown; leaving shows the main window again.</summary>
     <Fact>
     Public Sub FeedbackIsReadFixedAndDeleted()
         UI.Run(
@@ -76,6 +76,18 @@ Public Class FeedbackTests
                 ChooseFile(f.OpenFileDialog1, Nothing)
                 f.Command7.PerformClick()
                 Assert.Equal("gif", CStr(Sql(mysqlConString, "select `pic` from `1103t` where `pid`=1;")))
+                ' The web server unreachable: the upload fails and the attachment is kept.
+                Dim proxy = Net.WebRequest.DefaultWebProxy
+                Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:9")
+                Try
+                    ChooseFile(f.OpenFileDialog1, Picture("s1110c.gif", 8))
+                    f.Command7.PerformClick()
+                Finally
+                    Net.WebRequest.DefaultWebProxy = proxy
+                End Try
+                Assert.Contains("上傳檔案失敗", UI.Messages.Last())
+                Assert.Equal("gif", CStr(Sql(mysqlConString, "select `pic` from `1103t` where `pid`=1;")))
+                Assert.True(IO.File.Exists("/srv/exam.school.example/files/1103t1.gif"))
                 ChooseFile(f.OpenFileDialog1, Picture("s1110b.gif", 6))
                 f.Command7.PerformClick()
                 Assert.Equal(New Drawing.Size(6, 4), Shown(f))
@@ -88,6 +100,37 @@ Public Class FeedbackTests
                 Assert.Equal(1L, CLng(Sql(umysqlConString, "select count(*) from `feedback` where `Tid`='t1104';")))
                 f.quit_this_form.PerformClick()
                 Assert.True(main.Visible)
+                main.Close()
+            End Sub)
+    End Sub
+
+    ''' <summary>回覆 a student who wrote no e-mail with the feedback goes to the reply page when the
+    ''' student has an account; a feedback deleted elsewhere while the window is open is not read
+    ''' when paged to.</summary>
+    <Fact>
+    Public Sub FeedbackIsRepliedAndOneDeletedElsewhereIsSkipped()
+        UI.Run(
+            Sub()
+                Dim main = StartMain()
+                AddUser("t1106", "pw", 1)
+                AddUser("s1110", "pw", 3)
+                AddSubject(1105, "回應科目丙", 3)
+                Sql(umysqlConString, "delete from `feedback` where `Tid`='t1106';")
+                AddFeedback("t1106", 1105, 1, "甲")
+                AddFeedback("t1106", 1105, 2, "乙")
+                Login(main, "t1106", "pw")
+                main.feedback_Click(main.feedback, EventArgs.Empty)
+                Dim f = Global.norbelor.My.MyProject.Forms.FeedBackAdm
+                Assert.Equal("乙", f.Label1.Text)
+                f.Command5.PerformClick()
+                Assert.DoesNotContain(UI.Messages, Function(m) m.Contains("沒有連絡 email"))
+
+                Sql(umysqlConString, "delete from `feedback` where `Tid`='t1106' and `descript`='甲';")
+                f.Command2.PerformClick()
+                Assert.Contains("已經被刪除", UI.Messages.Last())
+                Assert.Equal("乙", f.Label1.Text)
+                Assert.True(f.Visible)
+                f.quit_this_form.PerformClick()
                 main.Close()
             End Sub)
     End Sub
