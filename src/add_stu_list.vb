@@ -62,6 +62,8 @@ Public Class add_stu_list
             cmd = New MySql.Data.MySqlClient.MySqlCommand
             conn = openMysql1()
             cmd.Connection = conn
+            ' One transaction: an insert that fails leaves no part of the list.
+            cmd.Transaction = conn.BeginTransaction()
             cmd.CommandText = "insert into `exam_rule_table` (`uid`,`des`) values(@uid,@des);"
             cmd.Parameters.AddWithValue("@uid", LoginId)
             cmd.Parameters.Add("@des", MySql.Data.MySqlClient.MySqlDbType.String).Value = Text3.Text
@@ -80,6 +82,7 @@ Public Class add_stu_list
                 cmd.Parameters("@sid").Value = strArray(i)
                 cmd.ExecuteNonQuery()
             Next
+            cmd.Transaction.Commit()
             cmd.Dispose()
             closeMysql(conn)
             StatusBar1.Text = "學號資料上傳完成!!"
