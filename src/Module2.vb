@@ -726,6 +726,12 @@ Module Module2
             openWithDesktop(fn)
         Else
             frm_busy.Close()
+            If allInfo Then
+                sb.AppendLine("</div></body></html>")
+                Dim fn As String = tmpdir & LoginId & "-" & examid & ".html"
+                System.IO.File.WriteAllText(fn, sb.ToString(), System.Text.Encoding.UTF8)
+                openWithDesktop(fn)
+            End If
         End If
 
         cmd.Dispose()
@@ -961,7 +967,7 @@ Module Module2
             cmd.Dispose()
             closeDB1()
             Application.Exit()
-
+            Exit Function
         End If
         GetLevelpermits = CType(ds(0), Short)
         ds.Close()
@@ -1315,6 +1321,7 @@ exitpoint:
             If ret = MsgBoxResult.Cancel Then
                 End
             End If
+            openDB1()
 
         End Try
 
@@ -1349,6 +1356,7 @@ exitpoint:
             If ret = MsgBoxResult.Cancel Then
                 End
             End If
+            openDB2()
         End Try
     End Sub
 
@@ -1449,9 +1457,9 @@ exitpoint:
         cmd.Connection = lcon
 
         If begin = "0" Then
-            cmd.CommandText = "delete from `history`  where `subject`=" & sid & ";"
+            cmd.CommandText = "delete from history  where subject=" & sid & ";"
         Else
-            cmd.CommandText = "delete from `history`  where `subject`=" & sid & " and `date`>=@begin;"
+            cmd.CommandText = "delete from history  where subject=" & sid & " and date>=@begin;"
             cmd.Parameters.AddWithValue("@begin", begin)
         End If
 
@@ -1554,7 +1562,7 @@ exitpoint:
 
 
         s_cmd.Connection = lcon
-        s_cmd.CommandText = "SELECT description,table_name FROM `table_info` where 1 order by `description`;"
+        s_cmd.CommandText = "SELECT description,table_name FROM table_info where 1=1 order by description;"
 
 
         Try
@@ -1675,6 +1683,7 @@ exitpoint:
             If ret = MsgBoxResult.Cancel Then
                 End
             End If
+            Return openMysql1()
         End Try
 
         Return (mysqlcon)
@@ -1716,6 +1725,7 @@ exitpoint:
             If ret = MsgBoxResult.Cancel Then
                 End
             End If
+            Return openMysql2()
         End Try
 
         Return (mysqlcon)

@@ -431,9 +431,15 @@ Module Module3
         ' closeMysql.
         myCon2 = openMysql1()
         cmd1.Connection = myCon2     '設定查詢資料
-        cmd1.CommandText = "select `eid` from `exam_data` where `cid`='" + CStr(cid) + "' and `pid`='" + CStr(pid) + "' limit 1;"
+        ' A paper stores each pid plus its offset (getPidKey Mod 10, as ExamResult reads it).
+        cmd1.CommandText = "select `eid`,`pid` from `exam_data` where `cid`='" + CStr(cid) + "' and `pid` between @pid and @pid+9;"
+        cmd1.Parameters.AddWithValue("@pid", pid)
         dr1 = cmd1.ExecuteReader
-        If Not dr1.Read Then
+        Dim found As Boolean = False
+        While Not found AndAlso dr1.Read
+            found = (CInt(dr1("pid")) - getPidKey(dr1("eid").ToString) Mod 10 = pid)
+        End While
+        If Not found Then
             isPidInExam = False
             dr1.Close()
         Else
@@ -443,8 +449,8 @@ Module Module3
             cmd1.Parameters.AddWithValue("@eid", dr1("eid").ToString)
             dr1.Close()
             dr1 = cmd1.ExecuteReader
-            dr1.Read()
-            s1 = "抱歉, 本試題被部份試卷引用中, 無法刪除!!" + vbCrLf + "使用試卷：" + dr1("name").ToString + " - " + dr1("info").ToString
+            s1 = "抱歉, 本試題被部份試卷引用中, 無法刪除!!"
+            If dr1.Read() Then s1 = s1 + vbCrLf + "使用試卷：" + dr1("name").ToString + " - " + dr1("info").ToString
             dr1.Close()
             ' The message is shown here, so callers only act on the returned value.
             MsgBox(s1, MsgBoxStyle.Exclamation, "刪除題目")

@@ -284,4 +284,21 @@ Public Class ExamResultTests
                 main.Close()
             End Sub, DialogResult.Yes)
     End Sub
+
+    ''' <summary>The class summary exported without the paper is written to the export file.</summary>
+    <Fact>
+    Public Sub ClassSummaryAloneIsWritten()
+        UI.Run(
+            Sub()
+                Dim main = StartMain()
+                AddSixStudentPaper("20250110101050")
+                Login(main, "t1001", "pw")
+                Dim fn As String = tmpdir & "t1001-20250110101050.html"
+                IO.File.Delete(fn)
+                exam2html(New System.Windows.Forms.DataVisualization.Charting.Chart(), "20250110101050", "s1002", True, False, False, False, False, False)
+                Assert.Contains("全班成績概要已經匯出完成", UI.Messages.Last())
+                Assert.Contains("平均分數：50.0分", IO.File.ReadAllText(fn))
+                main.Close()
+            End Sub)
+    End Sub
 End Class

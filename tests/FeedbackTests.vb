@@ -111,4 +111,34 @@ Public Class FeedbackTests
                 main.Close()
             End Sub, DialogResult.Yes)
     End Sub
+
+    ''' <summary>A question on a paper, which keeps it as its pid plus the paper's offset, is not
+    ''' deleted: the teacher is told which paper uses it.</summary>
+    <Fact>
+    Public Sub QuestionOnAPaperIsNotDeleted()
+        UI.Run(
+            Sub()
+                Dim main = StartMain()
+                AddUser("t1150", "pw", 1)
+                AddSubject(1150, "引用科目", 3)
+                Sql(mysqlConString, "update `1150t` set `uid`='t1150';")
+                Sql(umysqlConString, "delete from `feedback` where `Tid`='t1150';")
+                ' offset 8
+                Dim eid As String = "20250110101150"
+                Sql(mysqlConString, "delete from `exam_info` where `date`=@p0; delete from `exam_data` where `eid`=@p0;", eid)
+                Sql(mysqlConString, "insert into `exam_info` (`date`,`uid`,`info`) values (@p0,'t1150','引用試卷');", eid)
+                Sql(mysqlConString, "insert into `exam_data` (`eid`,`cid`,`pid`) values (@p0,1150,@p1);", eid, 3 + getPidKey(eid) Mod 10)
+                feedback("s1110", 1150, 3, "第三題", "")
+                Login(main, "t1150", "pw")
+                main.feedback_Click(main.feedback, EventArgs.Empty)
+                Dim f = Global.norbelor.My.MyProject.Forms.FeedBackAdm
+                Assert.Equal("q3", f.Qbody.Text)
+                UI.Answer = DialogResult.Yes
+                f.rmthis.PerformClick()
+                Assert.Contains("使用試卷：測試t1150 - 引用試卷", UI.Messages.Last())
+                Assert.Equal(1L, CLng(Sql(mysqlConString, "select count(*) from `1150t` where `pid`=3;")))
+                f.quit_this_form.PerformClick()
+                main.Close()
+            End Sub)
+    End Sub
 End Class

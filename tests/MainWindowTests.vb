@@ -105,4 +105,52 @@ Public Class MainWindowTests
                 main.Close()
             End Sub)
     End Sub
+
+    ''' <summary>A connection that fails is tried again on Retry until the server answers: the
+    ''' shared and the private connections of both databases.</summary>
+    <Fact>
+    Public Sub RetryOpensTheConnectionOnceTheServerAnswers()
+        UI.Run(
+            Sub()
+                Dim main = StartMain()
+                Dim good1 As String = mysqlConString, good2 As String = umysqlConString
+                Dim bad = Function(s As String) New MySql.Data.MySqlClient.MySqlConnectionStringBuilder(s) With {.Port = 1}.ConnectionString
+                ' the server answers again while the Retry box is up
+                Dim fix As New System.Windows.Forms.Timer With {.Interval = 20}
+                Dim answers As Action =
+                    Sub()
+                        mysqlConString = good1
+                        umysqlConString = good2
+                        con.ConnectionString = good1
+                        ucon.ConnectionString = good2
+                    End Sub
+                AddHandler fix.Tick, Sub() If Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType().Name = "MessageBoxForm") Then answers()
+                UI.Answer = DialogResult.Retry
+                fix.Start()
+                Try
+                    con.ConnectionString = bad(good1)
+                    openDB1()
+                    Assert.Equal(ConnectionState.Open, con.State)
+                    closeDB1()
+                    ucon.ConnectionString = bad(good2)
+                    openDB2()
+                    Assert.Equal(ConnectionState.Open, ucon.State)
+                    closeDB2()
+                    mysqlConString = bad(good1)
+                    Dim c = openMysql1()
+                    Assert.Equal(ConnectionState.Open, c.State)
+                    closeMysql(c)
+                    umysqlConString = bad(good2)
+                    c = openMysql2()
+                    Assert.Equal(ConnectionState.Open, c.State)
+                    closeMysql(c)
+                Finally
+                    fix.Stop()
+                    answers()
+                End Try
+                Assert.True(UI.Messages.Count >= 4)
+                Assert.All(UI.Messages, Sub(m) Assert.Contains("資枓庫連線失敗", m))
+                main.Close()
+            End Sub)
+    End Sub
 End Class
