@@ -65,6 +65,9 @@ Friend Class QDBbrowser
         End While
         reader.Close()
         closeMysql(con1)
+        con1 = openMysql2()
+        cmd1.Connection = con1
+        closeMysql(con1)
 
         list已答過題目.Clear()
 
@@ -112,6 +115,9 @@ Friend Class QDBbrowser
             End If
         End While
         reader.Close()
+        closeMysql(con1)
+        con1 = openMysql2()
+        cmd1.Connection = con1
         closeMysql(con1)
 
         list已答過題目.Clear()
@@ -164,6 +170,9 @@ Friend Class QDBbrowser
 
         End While
         reader.Close()
+        closeMysql(con1)
+        con1 = openMysql2()
+        cmd1.Connection = con1
         closeMysql(con1)
 
         list已答過題目.Clear()
@@ -722,7 +731,7 @@ Friend Class QDBbrowser
             dateid = GetSysDate()
             Dim con1 As SqlCeCommand = New SqlCeCommand
             Dim con2 As SqlCeCommand = New SqlCeCommand
-            con1.CommandText = "SELECT `subject`,`pid` FROM `exam_gen` WHERE `date`=@date;"
+            con1.CommandText = "SELECT subject,pid FROM exam_gen WHERE date=@date;"
             con1.Parameters.AddWithValue("@date", CStr(Me.Tag))
             con1.Connection = lcon
             con2.Connection = lcon
@@ -731,7 +740,7 @@ Friend Class QDBbrowser
             While reader.Read
 
                 con2.Parameters.Clear()
-                con2.CommandText = "INSERT INTO `exam_gen` (`date`,`subject`,`pid`) VALUES (@date,@subject,@pid);"
+                con2.CommandText = "INSERT INTO exam_gen (date,subject,pid) VALUES (@date,@subject,@pid);"
                 con2.Parameters.AddWithValue("@date", dateid)
                 con2.Parameters.AddWithValue("@subject", reader.Item("subject").ToString)
                 con2.Parameters.AddWithValue("@pid", reader.Item("pid").ToString)
@@ -739,10 +748,10 @@ Friend Class QDBbrowser
 
             End While
             reader.Close()
-            con1.CommandText = "SELECT `info` FROM `exam_info` WHERE `date`=@date;"
+            con1.CommandText = "SELECT info FROM exam_info WHERE date=@date;"
             reader = con1.ExecuteReader
             reader.Read()
-            con1.CommandText = "INSERT INTO `exam_info` (`date`,`info`) VALUES (@newdate,@info);"
+            con1.CommandText = "INSERT INTO exam_info (date,info) VALUES (@newdate,@info);"
             con1.Parameters.Clear()
             con1.Parameters.AddWithValue("@newdate", dateid)
             con1.Parameters.AddWithValue("@info", reader.Item("info").ToString)
