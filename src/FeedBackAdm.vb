@@ -109,8 +109,9 @@ Friend Class FeedBackAdm
             Exit Sub
         End If
         'The old file goes only once the new one is stored; one of the same type was written over, and only its cached copy goes.
-        If Command3.Enabled = True And LCase(Command4.Tag) <> LCase(Strings.Right(fname, 3)) Then RmImgV2(Label3.Tag, thispid, Command4.Tag, 0)
-        If Command3.Enabled = True Then System.IO.File.Delete(tmpdir & Label3.Tag & thispid & "." & Command4.Tag)
+        If Command3.Enabled = True Then
+            If LCase(Command4.Tag) <> LCase(Strings.Right(fname, 3)) Then RmImgV2(Label3.Tag, thispid, Command4.Tag, 0) Else System.IO.File.Delete(tmpdir & Label3.Tag & thispid & "." & Command4.Tag)
+        End If
         MsgBox("更換附檔成功!", MsgBoxStyle.Information, "更換附檔")
         Command7.Enabled = True
         Call Get_New_Question(viewno)
