@@ -170,6 +170,6 @@ INSERT IGNORE INTO `depart` (`id`, `depart`) VALUES
   (7, '通識中心'),
   (8, '視光科');
 
--- this build's version (Module1.version) and the download page (main_Renamed.2.vb)
+-- this build's version (Module1.version) and the download page (main_Renamed.SyncAndSelection.vb)
 INSERT IGNORE INTO `app_version` (`id`, `version`, `url`) VALUES
   (1, 'T211222', 'http://downloads.example/html/down-oes.html');

@@ -10,12 +10,6 @@ Partial Class main_Renamed
 
     Inherits System.Windows.Forms.Form
 
-#Region "Windows Form 設計工具產生的程式碼 "
-
-
-
-
-#End Region
     ''' <summary>
     ''' Val then CLng keep only the numeric part of sid, so the name is always "t", digits, "t"; sid
     ''' "12" gives "t12t".
