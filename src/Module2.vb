@@ -742,7 +742,7 @@ Module Module2
 
     Public Function GetDBnumber(ByVal cid As Short, ByVal ScoreString As String) As Short
         If cid = -1 Then
-            Return CShort(0)
+            Return 0
         End If
 
         Try
@@ -756,7 +756,7 @@ Module Module2
             closeDB1()
         Catch ex As Exception
             closeDB1()
-            GetDBnumber = CShort(0)
+            GetDBnumber = 0
         End Try
 
     End Function
@@ -897,7 +897,7 @@ Module Module2
         openDB1()
         cmd.Connection = con
 
-        GetLevelTime = CByte(50)
+        GetLevelTime = 50
         cmd.CommandText = "SELECT `time` from `level` WHERE `level`='" & Level & "' LIMIT 1;"
 
         ds = cmd.ExecuteReader
@@ -930,7 +930,7 @@ Module Module2
         Dim cmd As New MySqlClient.MySqlCommand
         Dim ds As MySqlClient.MySqlDataReader
 
-        GetLevelQuantity = CByte(50)
+        GetLevelQuantity = 50
         openDB1()
         cmd.Connection = con
 
@@ -1020,7 +1020,7 @@ exitpoint:
             GetPermits = CShort(Val(ds(0)) / 10)
         Else
             MsgBox("抱歉~ 無法取得使用者 " & uid & " 的權限資料, 請跟志明反應!", MsgBoxStyle.Critical, "預設權限")
-            GetPermits = CType(0, Short)
+            GetPermits = 0
         End If
         ds.Close()
         cmd.Dispose()
@@ -1136,14 +1136,14 @@ exitpoint:
                         'Exclude students in case somebody change permiss to 3
                         cb.Items.Add(New listboxitem(score("descript").ToString & "→※暫不對學生開放※", CStr(CInt(score("sid")))))
                     Else
-                        cb.Items.Add(New listboxitem(score("descript").ToString & "→※暫不開放※", CStr(-1)))
+                        cb.Items.Add(New listboxitem(score("descript").ToString & "→※暫不開放※", "-1"))
                     End If
                 End If
             Loop
             .Close()
             cmd.Dispose()
             closeDB1()
-            If addall Then cb.Items.Insert(0, New listboxitem("全部範圍", CStr(0)))
+            If addall Then cb.Items.Insert(0, New listboxitem("全部範圍", "0"))
             cb.EndUpdate()
         End With
     End Sub
@@ -1186,7 +1186,7 @@ exitpoint:
 
 
         'Exam
-        examAddUser = CShort(0)
+        examAddUser = 0
         eCmd = New MySqlClient.MySqlCommand
         openDB2()
         ecmd.Connection = ucon
@@ -1276,7 +1276,7 @@ exitpoint:
             read_open_ans = CShort(ds(0))
         Else
             'error
-            read_open_ans = CShort(-1)
+            read_open_ans = -1
         End If
         ds.Close()
         closeDB1()
@@ -1558,7 +1558,7 @@ exitpoint:
         Dim s_ds As SqlServerCe.SqlCeDataReader
 
         cb.Items.Clear()
-        cb.Items.Add(New listboxitem(prompt, CStr(0)))
+        cb.Items.Add(New listboxitem(prompt, "0"))
 
 
         s_cmd.Connection = lcon
