@@ -29,7 +29,6 @@ Module Module2
     Public Sub quickViewExamResult(ByVal examid As String, ByVal eName As String)
         Dim ecmd As New MySqlClient.MySqlCommand
         Dim ds As MySqlClient.MySqlDataReader
-        Dim strSql As String
         Dim sid As String
         Dim auth As String
         Dim score As String
@@ -103,8 +102,7 @@ Module Module2
         Dim exlist As New Dictionary(Of String, Byte)
         ecmd = New MySqlClient.MySqlCommand
         ecmd.Connection = ucon
-        strSql = "select `uid`,`order` from `exam_result` where `examid`=@examid order by `uid` asc;"
-        ecmd.CommandText = strSql
+        ecmd.CommandText = "select `uid`,`order` from `exam_result` where `examid`=@examid order by `uid` asc;"
         ecmd.Parameters.AddWithValue("@examid", examid)
         ds = ecmd.ExecuteReader
         While ds.Read
@@ -152,8 +150,7 @@ Module Module2
         End If
 
         Dim wb As New System.Net.WebClient
-        Dim ret As String
-        ret = wb.DownloadString("https://exam.school.example/rmimg.php?tid=" & Tname & "&m=d&pid=" & pid & "&t=" & itype)
+        wb.DownloadString("https://exam.school.example/rmimg.php?tid=" & Tname & "&m=d&pid=" & pid & "&t=" & itype)
         Try
             If System.IO.File.Exists(tmpdir & "/" & Tname & pid & "." & itype) Then System.IO.File.Delete(tmpdir & "/" & Tname & pid & "." & itype)
         Catch ex As Exception
@@ -1102,8 +1099,7 @@ exitpoint:
 
         'After the record was insert, A http request was send to OES server, wake up it to notifycation the teacher who owner the question
         Dim wb As New System.Net.WebClient
-        Dim buyreturn As String
-        buyreturn = wb.DownloadString("http://exam.school.example/~oesupload/fbmail.php?f=" & owner)
+        wb.DownloadString("http://exam.school.example/~oesupload/fbmail.php?f=" & owner)
 
     End Sub
 
