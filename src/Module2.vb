@@ -166,7 +166,7 @@ Module Module2
 
         Dim multiScore() As String
         Dim sum As Integer
-        Dim score2 As Integer
+        Dim scoreCount As Integer
         Dim i As Integer
 
         'Split the string by comma
@@ -176,8 +176,8 @@ Module Module2
         For i = multiScore.Length - 1 To 0 Step -1
             If multiScore(i).Trim.Length = 0 Then Continue For
 
-            If dictScoreCount.TryGetValue(CInt(multiScore(i).Trim), score2) Then
-                sum += score2
+            If dictScoreCount.TryGetValue(CInt(multiScore(i).Trim), scoreCount) Then
+                sum += scoreCount
             End If
         Next i
 
@@ -259,14 +259,14 @@ Module Module2
         Dim ScoreString As String
         Dim score As String
         Dim totalpage As Short
-        Dim tmpscore As Integer
+        Dim rank As Integer
         Dim datapoint As Integer
 
         Dim tmps As Short
         Dim tmpc As Short
         Dim qnum As Short
         Dim recno As String
-        Dim tcid As Short
+        Dim qnumber As Short
         Dim mtmp As Short
         Dim Order As Integer
 
@@ -346,9 +346,9 @@ Module Module2
 
             frm_busy.wait()
 
-            For tmpscore = 1 To i Step 5
-                sb.AppendLine("<tr><td>第" & CStr(tmpscore) & "名</td><td>" & CStr(getIthScore(examid, CShort(tmpscore), "DESC")) & " 分</td></tr>")
-            Next tmpscore
+            For rank = 1 To i Step 5
+                sb.AppendLine("<tr><td>第" & CStr(rank) & "名</td><td>" & CStr(getIthScore(examid, CShort(rank), "DESC")) & " 分</td></tr>")
+            Next rank
             sb.AppendLine("</table>")
 
             frm_busy.wait()
@@ -613,8 +613,8 @@ Module Module2
                     sb.Append("<tr>")
                     For tmps = 1 To 5
                         'compute qnumber
-                        tcid = CShort(((i - 1) * 5) + tmps)
-                        sb.Append("<th>第" & CStr(tcid) & "題</th>")
+                        qnumber = CShort(((i - 1) * 5) + tmps)
+                        sb.Append("<th>第" & CStr(qnumber) & "題</th>")
                     Next tmps
                     sb.AppendLine("</tr>")
 
@@ -622,11 +622,11 @@ Module Module2
                     sb.Append("<tr>")
                     For tmps = 1 To 5
                         'Compute qnumber
-                        tcid = CShort(((i - 1) * 5) + tmps)
+                        qnumber = CShort(((i - 1) * 5) + tmps)
 
-                        If tcid <= testnum And Len(Trim(answer(1, tcid))) > 0 Then
-                            sb.Append("<td>" & WebUtility.HtmlEncode(answer(1, tcid)) & "</td>")
-                        ElseIf tcid <= testnum Then
+                        If qnumber <= testnum And Len(Trim(answer(1, qnumber))) > 0 Then
+                            sb.Append("<td>" & WebUtility.HtmlEncode(answer(1, qnumber)) & "</td>")
+                        ElseIf qnumber <= testnum Then
                             sb.Append("<td>未作答</td>")
                         End If
                     Next tmps
@@ -665,16 +665,16 @@ Module Module2
                     ' Generate first (question) row - 5 columns
                     sb.Append("<tr>")
                     For tmps = 1 To 5
-                        tcid = CShort(((i - 1) * 5) + tmps)
-                        sb.Append("<th>第" & CStr(tcid) & "題</th>")
+                        qnumber = CShort(((i - 1) * 5) + tmps)
+                        sb.Append("<th>第" & CStr(qnumber) & "題</th>")
                     Next tmps
                     sb.AppendLine("</tr>")
 
                     ' Generate 2nd row
                     sb.Append("<tr>")
                     For tmps = 1 To 5
-                        tcid = CShort(((i - 1) * 5) + tmps)
-                        sb.Append("<td>" & WebUtility.HtmlEncode(If(tcid <= testnum, answer(0, tcid), "")) & "</td>")
+                        qnumber = CShort(((i - 1) * 5) + tmps)
+                        sb.Append("<td>" & WebUtility.HtmlEncode(If(qnumber <= testnum, answer(0, qnumber), "")) & "</td>")
                     Next tmps
                     sb.AppendLine("</tr>")
                     i = CShort(i + 1)
