@@ -492,7 +492,7 @@ Friend Class QDBbrowser
         '題目交易標準化
         cname = LoginId
         x_cpid = cpid(List1.SelectedItem.key, 1)
-        x_pid = CInt(cpid(List1.SelectedItem.key, 2))
+        x_pid = cpid(List1.SelectedItem.key, 2)
         ZiMU = "#sys#"
         email = "admin@qbank.example"
         feedback(cname, x_cpid, x_pid, ZiMU, email)
@@ -618,7 +618,7 @@ Friend Class QDBbrowser
 
         Dim cname As String = LoginId
         Dim x_cpid As Int16 = cpid(List1.SelectedItem.key, 1)
-        Dim x_pid As Int16 = CShort(CStr(cpid(List1.SelectedItem.key, 2)))
+        Dim x_pid As Int16 = cpid(List1.SelectedItem.key, 2)
         Dim email As String = "系統標記"
         Dim contact As String = "admin@qbank.example"
         feedback(cname, x_cpid, x_pid, email, contact)
@@ -1059,7 +1059,7 @@ Friend Class QDBbrowser
         End If
 
         cid = Combo1.SelectedItem.key
-        cidtable = CShort(cid) & "t"
+        cidtable = cid & "t"
         Command1.Tag = "W" '切換科目時,應重設可使用功能
         '新增顯示科目目前總題數及範圍內題數 20100209
         Label5.Tag = getScoreCount(cid) '全科目
