@@ -445,14 +445,14 @@ Friend Class QDBbrowser
     Private Sub Command13_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command13.Click
 
         If List1.SelectedIndex = -1 Then Exit Sub
-        Dim con4 As MySql.Data.MySqlClient.MySqlCommand
+        Dim cmd As MySql.Data.MySqlClient.MySqlCommand
         Dim reader2 As MySqlDataReader
 
-        con4 = New MySql.Data.MySqlClient.MySqlCommand
-        con4.CommandText = "select `pic` from `" & cpid(List1.SelectedItem.key, 1) & "t` WHERE `pid`='" & cpid(List1.SelectedItem.key, 2) & "';"
+        cmd = New MySql.Data.MySqlClient.MySqlCommand
+        cmd.CommandText = "select `pic` from `" & cpid(List1.SelectedItem.key, 1) & "t` WHERE `pid`='" & cpid(List1.SelectedItem.key, 2) & "';"
         openDB1()
-        con4.Connection = con
-        reader2 = con4.ExecuteReader()
+        cmd.Connection = con
+        reader2 = cmd.ExecuteReader()
         reader2.Read()
         If reader2.Item("pic").ToString.Length > 0 Then
             showpicid = cpid(List1.SelectedItem.key, 1) & "t" & cpid(List1.SelectedItem.key, 2) & "." & reader2.Item("pic").ToString
@@ -460,7 +460,7 @@ Friend Class QDBbrowser
             showpicid = ""
         End If
         reader2.Close()
-        con4.Dispose()
+        cmd.Dispose()
         closeDB1()
 
 
@@ -729,36 +729,36 @@ Friend Class QDBbrowser
 
         If Me.Tag <> dateid Then 'Me.tag 有改變, 視為有新試卷要新建立 2007/7/16
             dateid = GetSysDate()
-            Dim con1 As SqlCeCommand = New SqlCeCommand
-            Dim con2 As SqlCeCommand = New SqlCeCommand
-            con1.CommandText = "SELECT subject,pid FROM exam_gen WHERE date=@date;"
-            con1.Parameters.AddWithValue("@date", CStr(Me.Tag))
-            con1.Connection = lcon
-            con2.Connection = lcon
-            Dim reader As SqlCeDataReader = con1.ExecuteReader
+            Dim cmd1 As SqlCeCommand = New SqlCeCommand
+            Dim cmd2 As SqlCeCommand = New SqlCeCommand
+            cmd1.CommandText = "SELECT subject,pid FROM exam_gen WHERE date=@date;"
+            cmd1.Parameters.AddWithValue("@date", CStr(Me.Tag))
+            cmd1.Connection = lcon
+            cmd2.Connection = lcon
+            Dim reader As SqlCeDataReader = cmd1.ExecuteReader
 
             While reader.Read
 
-                con2.Parameters.Clear()
-                con2.CommandText = "INSERT INTO exam_gen (date,subject,pid) VALUES (@date,@subject,@pid);"
-                con2.Parameters.AddWithValue("@date", dateid)
-                con2.Parameters.AddWithValue("@subject", reader.Item("subject").ToString)
-                con2.Parameters.AddWithValue("@pid", reader.Item("pid").ToString)
-                con2.ExecuteNonQuery()
+                cmd2.Parameters.Clear()
+                cmd2.CommandText = "INSERT INTO exam_gen (date,subject,pid) VALUES (@date,@subject,@pid);"
+                cmd2.Parameters.AddWithValue("@date", dateid)
+                cmd2.Parameters.AddWithValue("@subject", reader.Item("subject").ToString)
+                cmd2.Parameters.AddWithValue("@pid", reader.Item("pid").ToString)
+                cmd2.ExecuteNonQuery()
 
             End While
             reader.Close()
-            con1.CommandText = "SELECT info FROM exam_info WHERE date=@date;"
-            reader = con1.ExecuteReader
+            cmd1.CommandText = "SELECT info FROM exam_info WHERE date=@date;"
+            reader = cmd1.ExecuteReader
             reader.Read()
-            con1.CommandText = "INSERT INTO exam_info (date,info) VALUES (@newdate,@info);"
-            con1.Parameters.Clear()
-            con1.Parameters.AddWithValue("@newdate", dateid)
-            con1.Parameters.AddWithValue("@info", reader.Item("info").ToString)
+            cmd1.CommandText = "INSERT INTO exam_info (date,info) VALUES (@newdate,@info);"
+            cmd1.Parameters.Clear()
+            cmd1.Parameters.AddWithValue("@newdate", dateid)
+            cmd1.Parameters.AddWithValue("@info", reader.Item("info").ToString)
             reader.Close()
-            con1.ExecuteNonQuery()
-            con1.Dispose()
-            con2.Dispose()
+            cmd1.ExecuteNonQuery()
+            cmd1.Dispose()
+            cmd2.Dispose()
 
             Me.Command2.Tag = "S"
             Me.Label4.Text = reload_exam_no()
@@ -961,18 +961,18 @@ Friend Class QDBbrowser
 
     Private Sub list_exam()
         Dim i, z As Short
-        Dim con1 As New MySql.Data.MySqlClient.MySqlCommand
+        Dim cmd As New MySql.Data.MySqlClient.MySqlCommand
         Dim reader2 As MySqlDataReader
 
         recall = True
 
         List1.Items.Clear()
         openDB1()
-        con1.Connection = con
+        cmd.Connection = con
 
         For i = 1 To examtotal
-            con1.CommandText = "select `question` from `" & exam1(i, 0) & "t` WHERE `pid`='" & exam1(i, 1) & "';"
-            reader2 = con1.ExecuteReader()
+            cmd.CommandText = "select `question` from `" & exam1(i, 0) & "t` WHERE `pid`='" & exam1(i, 1) & "';"
+            reader2 = cmd.ExecuteReader()
             reader2.Read()
 
             z = List1.Items.Add(New listboxitem(reader2.Item("question").ToString, i))
@@ -984,7 +984,7 @@ Friend Class QDBbrowser
             List1.SetItemChecked(z, True)
             reader2.Close()
         Next i
-        con1.Dispose()
+        cmd.Dispose()
         closeDB1()
         recall = False
     End Sub
@@ -1031,18 +1031,18 @@ Friend Class QDBbrowser
     End Sub
     Private Function checkQowner(ByRef table As String, ByRef pid As String, ByRef uid As String) As Boolean
 
-        Dim con1 As New MySql.Data.MySqlClient.MySqlCommand
+        Dim cmd As New MySql.Data.MySqlClient.MySqlCommand
 
-        con1.CommandText = "select `uid` from `" & table & "` WHERE `pid`='" & pid & "';"
+        cmd.CommandText = "select `uid` from `" & table & "` WHERE `pid`='" & pid & "';"
         openDB1()
-        con1.Connection = con
+        cmd.Connection = con
 
-        If uid <> con1.ExecuteScalar.ToString() Then
+        If uid <> cmd.ExecuteScalar.ToString() Then
             checkQowner = False
         Else
             checkQowner = True
         End If
-        con1.Dispose()
+        cmd.Dispose()
         closeDB1()
     End Function
 
