@@ -26,7 +26,7 @@ Friend Class QDBbrowser
     Private list題號列表 As New List(Of Integer())
     Private int範圍條件是否異動 As Int16 = 0
 
-    Private Sub get錯誤率列表(ByVal cid As String, ByVal sidkey As String, ByVal timeInterval As Integer)
+    Private Sub get錯誤率列表(ByVal table As String, ByVal sidkey As String, ByVal timeInterval As Integer)
 
         Dim con1 As MySql.Data.MySqlClient.MySqlConnection
         Dim cmd1 As New MySql.Data.MySqlClient.MySqlCommand
@@ -38,9 +38,9 @@ Friend Class QDBbrowser
         con1 = openMysql2()
         cmd1.Connection = con1
         If Combo3.SelectedIndex = 0 Then    '不限定時間
-            cmd1.CommandText = "select `pid`,sum(`failure`) as fkey,sum(`access`) As skey,sum(`failure`)/sum(`access`) As askey from `usage` WHERE `sid`='" & Val(cid) & "' and `score` in (" & sidkey & ") GROUP By `pid` ORDER BY askey desc, skey desc;"
+            cmd1.CommandText = "select `pid`,sum(`failure`) as fkey,sum(`access`) As skey,sum(`failure`)/sum(`access`) As askey from `usage` WHERE `sid`='" & Val(table) & "' and `score` in (" & sidkey & ") GROUP By `pid` ORDER BY askey desc, skey desc;"
         Else
-            cmd1.CommandText = "select `pid`,sum(`failure`) as fkey,sum(`access`) As skey,sum(`failure`)/sum(`access`) As askey from `usage` WHERE `sid`='" & Val(cid) & "' and `score` in (" & sidkey & ") and DATE_SUB(CURDATE(),INTERVAL " & timeInterval & " DAY)+0 <= `date` GROUP By `pid` ORDER BY askey desc, skey desc;"
+            cmd1.CommandText = "select `pid`,sum(`failure`) as fkey,sum(`access`) As skey,sum(`failure`)/sum(`access`) As askey from `usage` WHERE `sid`='" & Val(table) & "' and `score` in (" & sidkey & ") and DATE_SUB(CURDATE(),INTERVAL " & timeInterval & " DAY)+0 <= `date` GROUP By `pid` ORDER BY askey desc, skey desc;"
         End If
 
         reader = cmd1.ExecuteReader()
@@ -55,7 +55,7 @@ Friend Class QDBbrowser
         '再來列出沒答過題目
         con1 = openMysql1()
         cmd1.Connection = con1
-        cmd1.CommandText = "select `pid` from `" & cid & "` WHERE `score` in (" & sidkey & ") ;"
+        cmd1.CommandText = "select `pid` from `" & table & "` WHERE `score` in (" & sidkey & ") ;"
         reader = cmd1.ExecuteReader()
         While reader.Read()
             If Not list已答過題目.ContainsKey(CType(reader.Item(0), Int32)) Then
@@ -73,7 +73,7 @@ Friend Class QDBbrowser
 
     End Sub
 
-    Private Sub get循序列表(ByVal cid As String, ByVal sidkey As String, ByVal timeInterval As Integer)
+    Private Sub get循序列表(ByVal table As String, ByVal sidkey As String, ByVal timeInterval As Integer)
 
         Dim con1 As MySql.Data.MySqlClient.MySqlConnection
         Dim cmd1 As New MySql.Data.MySqlClient.MySqlCommand
@@ -85,9 +85,9 @@ Friend Class QDBbrowser
         con1 = openMysql2()
         cmd1.Connection = con1
         If Combo3.SelectedIndex = 0 Then    '不限定時間
-            cmd1.CommandText = "select `pid`,sum(`failure`) as fkey,sum(`access`) As skey,sum(`failure`)/sum(`access`) As askey from `usage` WHERE `sid`='" & Val(cid) & "' and `score` in (" & sidkey & ") GROUP By `pid` ORDER BY skey desc, `pid` asc;"
+            cmd1.CommandText = "select `pid`,sum(`failure`) as fkey,sum(`access`) As skey,sum(`failure`)/sum(`access`) As askey from `usage` WHERE `sid`='" & Val(table) & "' and `score` in (" & sidkey & ") GROUP By `pid` ORDER BY skey desc, `pid` asc;"
         Else
-            cmd1.CommandText = "select `pid`,sum(`failure`) as fkey,sum(`access`) As skey,sum(`failure`)/sum(`access`) As askey from `usage` WHERE `sid`='" & Val(cid) & "' and `score` in (" & sidkey & ") and DATE_SUB(CURDATE(),INTERVAL " & timeInterval & " DAY)+0 <= `date` GROUP By `pid` ORDER BY skey desc, `pid` asc;"
+            cmd1.CommandText = "select `pid`,sum(`failure`) as fkey,sum(`access`) As skey,sum(`failure`)/sum(`access`) As askey from `usage` WHERE `sid`='" & Val(table) & "' and `score` in (" & sidkey & ") and DATE_SUB(CURDATE(),INTERVAL " & timeInterval & " DAY)+0 <= `date` GROUP By `pid` ORDER BY skey desc, `pid` asc;"
         End If
 
 
@@ -102,7 +102,7 @@ Friend Class QDBbrowser
         '再來列出沒答過題目
         con1 = openMysql1()
         cmd1.Connection = con1
-        cmd1.CommandText = "select `pid` from `" & cid & "` WHERE `score` in (" & sidkey & ") order by `pid` asc;"
+        cmd1.CommandText = "select `pid` from `" & table & "` WHERE `score` in (" & sidkey & ") order by `pid` asc;"
         reader = cmd1.ExecuteReader()
 
         Dim tempRow As Int32() = {0, 0, 0}
@@ -131,7 +131,7 @@ Friend Class QDBbrowser
     End Sub
 
 
-    Private Sub get使用次數列表(ByVal cid As String, ByVal sidkey As String, ByVal timeInterval As Integer)
+    Private Sub get使用次數列表(ByVal table As String, ByVal sidkey As String, ByVal timeInterval As Integer)
 
         Dim con1 As MySql.Data.MySqlClient.MySqlConnection
         Dim cmd1 As New MySql.Data.MySqlClient.MySqlCommand
@@ -143,9 +143,9 @@ Friend Class QDBbrowser
         con1 = openMysql2()
         cmd1.Connection = con1
         If Combo3.SelectedIndex = 0 Then    '不限定時間
-            cmd1.CommandText = "select `pid`,sum(`failure`) as fkey,sum(`access`) As skey,sum(`failure`)/sum(`access`) As askey from `usage` WHERE `sid`='" & Val(cid) & "' and `score` in (" & sidkey & ") GROUP By `pid` ORDER BY skey desc, askey desc;"
+            cmd1.CommandText = "select `pid`,sum(`failure`) as fkey,sum(`access`) As skey,sum(`failure`)/sum(`access`) As askey from `usage` WHERE `sid`='" & Val(table) & "' and `score` in (" & sidkey & ") GROUP By `pid` ORDER BY skey desc, askey desc;"
         Else
-            cmd1.CommandText = "select `pid`,sum(`failure`) as fkey,sum(`access`) As skey,sum(`failure`)/sum(`access`) As askey from `usage` WHERE `sid`='" & Val(cid) & "' and `score` in (" & sidkey & ") and DATE_SUB(CURDATE(),INTERVAL " & timeInterval & " DAY)+0 <= `date` GROUP By `pid` ORDER BY skey desc, askey desc;"
+            cmd1.CommandText = "select `pid`,sum(`failure`) as fkey,sum(`access`) As skey,sum(`failure`)/sum(`access`) As askey from `usage` WHERE `sid`='" & Val(table) & "' and `score` in (" & sidkey & ") and DATE_SUB(CURDATE(),INTERVAL " & timeInterval & " DAY)+0 <= `date` GROUP By `pid` ORDER BY skey desc, askey desc;"
         End If
 
 
@@ -161,7 +161,7 @@ Friend Class QDBbrowser
         '再來列出沒答過題目
         con1 = openMysql1()
         cmd1.Connection = con1
-        cmd1.CommandText = "select `pid` from `" & cid & "` WHERE `score` in (" & sidkey & ") ;"
+        cmd1.CommandText = "select `pid` from `" & table & "` WHERE `score` in (" & sidkey & ") ;"
         reader = cmd1.ExecuteReader()
         While reader.Read()
             If Not list已答過題目.ContainsKey(CType(reader.Item(0), Int32)) Then
