@@ -619,9 +619,9 @@ Friend Class QDBbrowser
         Dim cname As String = LoginId
         Dim x_cpid As Int16 = cpid(List1.SelectedItem.key, 1)
         Dim x_pid As Int16 = cpid(List1.SelectedItem.key, 2)
-        Dim email As String = "系統標記"
-        Dim contact As String = "admin@qbank.example"
-        feedback(cname, x_cpid, x_pid, email, contact)
+        Dim descript As String = "系統標記"
+        Dim email As String = "admin@qbank.example"
+        feedback(cname, x_cpid, x_pid, descript, email)
         Command4.Enabled = True
     End Sub
 
