@@ -189,7 +189,7 @@ Friend Class QDBbrowser
 
         Dim cmd1 As New MySql.Data.MySqlClient.MySqlCommand
         Dim reader As MySqlDataReader
-        Dim levelz As String
+        Dim kindMark As String
         Dim kk As Short
 
 
@@ -234,16 +234,16 @@ Friend Class QDBbrowser
         List1.BeginUpdate()
 
         If Me.Frame4.Tag = "ASC" Then
-            Dim New_last_pid As Short '每頁最後一題題號
+            Dim lastOnPage As Short '每頁最後一題題號
             If list題號列表.Count > viewno + pgsize Then
-                New_last_pid = viewno + pgsize
+                lastOnPage = viewno + pgsize
             Else
-                New_last_pid = list題號列表.Count
+                lastOnPage = list題號列表.Count
             End If
 
 
             Dim start As Integer = list題號列表.Count - viewno - 1
-            Dim last As Integer = list題號列表.Count - New_last_pid
+            Dim last As Integer = list題號列表.Count - lastOnPage
             Dim cchoice As Int16 = 0
 
             '調整cpid陣列內容
@@ -261,19 +261,19 @@ Friend Class QDBbrowser
 
                 Select Case LCase(reader.Item("ans").ToString.Substring(0, 1))
                     Case "s"
-                        levelz = "[單]"
+                        kindMark = "[單]"
                     Case "d"
-                        levelz = "[複]"
+                        kindMark = "[複]"
                     Case "f"
-                        levelz = "[填]"
+                        kindMark = "[填]"
                 End Select
 
                 cchoice += 1
 
                 If Me.Check1.CheckState = CheckState.Checked Then
-                    kk = List1.Items.Add(New listboxitem("(" & list題號列表(j)(2) & "-" & list題號列表(j)(3) & "%)" & levelz & reader.Item("question"), cchoice))
+                    kk = List1.Items.Add(New listboxitem("(" & list題號列表(j)(2) & "-" & list題號列表(j)(3) & "%)" & kindMark & reader.Item("question"), cchoice))
                 Else
-                    kk = List1.Items.Add(New listboxitem(levelz & reader.Item("question"), cchoice))
+                    kk = List1.Items.Add(New listboxitem(kindMark & reader.Item("question"), cchoice))
                 End If
 
                 cpid(cchoice, 1) = Val(cidtable)
@@ -296,11 +296,11 @@ Friend Class QDBbrowser
 
         Else
 
-            Dim New_last_pid As Short '每頁最後一題題號
+            Dim lastOnPage As Short '每頁最後一題題號
             If list題號列表.Count > viewno + pgsize Then
-                New_last_pid = viewno + pgsize - 1
+                lastOnPage = viewno + pgsize - 1
             Else
-                New_last_pid = list題號列表.Count - 1
+                lastOnPage = list題號列表.Count - 1
             End If
 
 
@@ -314,7 +314,7 @@ Friend Class QDBbrowser
             cmd1.Connection = con
 
 
-            For j As Integer = viewno To New_last_pid
+            For j As Integer = viewno To lastOnPage
                 cmd1.CommandText = "select `question`,`ans` from `" & cidtable & "` WHERE `pid`='" & list題號列表(j)(0) & "' LIMIT 1;"
                 reader = cmd1.ExecuteReader()
                 reader.Read()
@@ -322,19 +322,19 @@ Friend Class QDBbrowser
 
                 Select Case LCase(reader.Item("ans").ToString.Substring(0, 1))
                     Case "s"
-                        levelz = "[單]"
+                        kindMark = "[單]"
                     Case "d"
-                        levelz = "[複]"
+                        kindMark = "[複]"
                     Case "f"
-                        levelz = "[填]"
+                        kindMark = "[填]"
                 End Select
 
                 cchoice += 1
 
                 If Me.Check1.CheckState = CheckState.Checked Then
-                    kk = List1.Items.Add(New listboxitem("(" & list題號列表(j)(2) & "-" & list題號列表(j)(3) & "%)" & levelz & reader.Item("question"), cchoice))
+                    kk = List1.Items.Add(New listboxitem("(" & list題號列表(j)(2) & "-" & list題號列表(j)(3) & "%)" & kindMark & reader.Item("question"), cchoice))
                 Else
-                    kk = List1.Items.Add(New listboxitem(levelz & reader.Item("question"), cchoice))
+                    kk = List1.Items.Add(New listboxitem(kindMark & reader.Item("question"), cchoice))
                 End If
 
                 cpid(cchoice, 1) = Val(cidtable)
