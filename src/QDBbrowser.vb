@@ -911,16 +911,16 @@ Friend Class QDBbrowser
 
     End Sub
 
-    Private Sub exam_add_v2(ByRef sid As Short, ByRef pid As Short, ByRef expectKey As Byte)
+    Private Sub exam_add_v2(ByRef sid As Short, ByRef pid As Short, ByRef listIndex As Byte)
 
         examtotal += 1
         exam1(examtotal, 0) = sid
         exam1(examtotal, 1) = pid
 
-        If hit(expectKey, 1) < hlevel Then
+        If hit(listIndex, 1) < hlevel Then
             Module1.exam2(examtotal) = -1
         Else
-            Module1.exam2(examtotal) = (hit(expectKey, 1) - hit(expectKey, 2)) / hit(expectKey, 1)
+            Module1.exam2(examtotal) = (hit(listIndex, 1) - hit(listIndex, 2)) / hit(listIndex, 1)
             examtotal2 = examtotal2 + 1
         End If
 
