@@ -518,7 +518,7 @@ Friend Class QDBbrowser
         For i = 0 To List1.Items.Count - 1
             Me.List1.SelectedIndex = i
             Me.List1.SetItemChecked(i, True)
-            If Val(Me.Label4.Text) >= 100 Then Exit For
+            If Val(Me.Label4.Text) >= pgsize * 4 Then Exit For
         Next
         List1.EndUpdate()
 
