@@ -26,7 +26,7 @@ Friend Class QDBbrowser
     Private list題號列表 As New List(Of Integer())
     Private int範圍條件是否異動 As Int16 = 0
 
-    Private Sub get錯誤率列表(ByVal cid As String, ByVal sidkey As String, ByVal timeInterval As Integer)
+    Private Sub get錯誤率列表(ByVal table As String, ByVal sidkey As String, ByVal timeInterval As Integer)
 
         Dim con1 As MySql.Data.MySqlClient.MySqlConnection
         Dim cmd1 As New MySql.Data.MySqlClient.MySqlCommand
@@ -38,9 +38,9 @@ Friend Class QDBbrowser
         con1 = openMysql2()
         cmd1.Connection = con1
         If Combo3.SelectedIndex = 0 Then    '不限定時間
-            cmd1.CommandText = "select `pid`,sum(`failure`) as fkey,sum(`access`) As skey,sum(`failure`)/sum(`access`) As askey from `usage` WHERE `sid`='" & Val(cid) & "' and `score` in (" & sidkey & ") GROUP By `pid` ORDER BY askey desc, skey desc;"
+            cmd1.CommandText = "select `pid`,sum(`failure`) as fkey,sum(`access`) As skey,sum(`failure`)/sum(`access`) As askey from `usage` WHERE `sid`='" & Val(table) & "' and `score` in (" & sidkey & ") GROUP By `pid` ORDER BY askey desc, skey desc;"
         Else
-            cmd1.CommandText = "select `pid`,sum(`failure`) as fkey,sum(`access`) As skey,sum(`failure`)/sum(`access`) As askey from `usage` WHERE `sid`='" & Val(cid) & "' and `score` in (" & sidkey & ") and DATE_SUB(CURDATE(),INTERVAL " & timeInterval & " DAY)+0 <= `date` GROUP By `pid` ORDER BY askey desc, skey desc;"
+            cmd1.CommandText = "select `pid`,sum(`failure`) as fkey,sum(`access`) As skey,sum(`failure`)/sum(`access`) As askey from `usage` WHERE `sid`='" & Val(table) & "' and `score` in (" & sidkey & ") and DATE_SUB(CURDATE(),INTERVAL " & timeInterval & " DAY)+0 <= `date` GROUP By `pid` ORDER BY askey desc, skey desc;"
         End If
 
         reader = cmd1.ExecuteReader()
@@ -55,7 +55,7 @@ Friend Class QDBbrowser
         '再來列出沒答過題目
         con1 = openMysql1()
         cmd1.Connection = con1
-        cmd1.CommandText = "select `pid` from `" & cid & "` WHERE `score` in (" & sidkey & ") ;"
+        cmd1.CommandText = "select `pid` from `" & table & "` WHERE `score` in (" & sidkey & ") ;"
         reader = cmd1.ExecuteReader()
         While reader.Read()
             If Not list已答過題目.ContainsKey(CType(reader.Item(0), Int32)) Then
@@ -73,7 +73,7 @@ Friend Class QDBbrowser
 
     End Sub
 
-    Private Sub get循序列表(ByVal cid As String, ByVal sidkey As String, ByVal timeInterval As Integer)
+    Private Sub get循序列表(ByVal table As String, ByVal sidkey As String, ByVal timeInterval As Integer)
 
         Dim con1 As MySql.Data.MySqlClient.MySqlConnection
         Dim cmd1 As New MySql.Data.MySqlClient.MySqlCommand
@@ -85,9 +85,9 @@ Friend Class QDBbrowser
         con1 = openMysql2()
         cmd1.Connection = con1
         If Combo3.SelectedIndex = 0 Then    '不限定時間
-            cmd1.CommandText = "select `pid`,sum(`failure`) as fkey,sum(`access`) As skey,sum(`failure`)/sum(`access`) As askey from `usage` WHERE `sid`='" & Val(cid) & "' and `score` in (" & sidkey & ") GROUP By `pid` ORDER BY skey desc, `pid` asc;"
+            cmd1.CommandText = "select `pid`,sum(`failure`) as fkey,sum(`access`) As skey,sum(`failure`)/sum(`access`) As askey from `usage` WHERE `sid`='" & Val(table) & "' and `score` in (" & sidkey & ") GROUP By `pid` ORDER BY skey desc, `pid` asc;"
         Else
-            cmd1.CommandText = "select `pid`,sum(`failure`) as fkey,sum(`access`) As skey,sum(`failure`)/sum(`access`) As askey from `usage` WHERE `sid`='" & Val(cid) & "' and `score` in (" & sidkey & ") and DATE_SUB(CURDATE(),INTERVAL " & timeInterval & " DAY)+0 <= `date` GROUP By `pid` ORDER BY skey desc, `pid` asc;"
+            cmd1.CommandText = "select `pid`,sum(`failure`) as fkey,sum(`access`) As skey,sum(`failure`)/sum(`access`) As askey from `usage` WHERE `sid`='" & Val(table) & "' and `score` in (" & sidkey & ") and DATE_SUB(CURDATE(),INTERVAL " & timeInterval & " DAY)+0 <= `date` GROUP By `pid` ORDER BY skey desc, `pid` asc;"
         End If
 
 
@@ -102,7 +102,7 @@ Friend Class QDBbrowser
         '再來列出沒答過題目
         con1 = openMysql1()
         cmd1.Connection = con1
-        cmd1.CommandText = "select `pid` from `" & cid & "` WHERE `score` in (" & sidkey & ") order by `pid` asc;"
+        cmd1.CommandText = "select `pid` from `" & table & "` WHERE `score` in (" & sidkey & ") order by `pid` asc;"
         reader = cmd1.ExecuteReader()
 
         Dim tempRow As Int32() = {0, 0, 0}
@@ -131,7 +131,7 @@ Friend Class QDBbrowser
     End Sub
 
 
-    Private Sub get使用次數列表(ByVal cid As String, ByVal sidkey As String, ByVal timeInterval As Integer)
+    Private Sub get使用次數列表(ByVal table As String, ByVal sidkey As String, ByVal timeInterval As Integer)
 
         Dim con1 As MySql.Data.MySqlClient.MySqlConnection
         Dim cmd1 As New MySql.Data.MySqlClient.MySqlCommand
@@ -143,9 +143,9 @@ Friend Class QDBbrowser
         con1 = openMysql2()
         cmd1.Connection = con1
         If Combo3.SelectedIndex = 0 Then    '不限定時間
-            cmd1.CommandText = "select `pid`,sum(`failure`) as fkey,sum(`access`) As skey,sum(`failure`)/sum(`access`) As askey from `usage` WHERE `sid`='" & Val(cid) & "' and `score` in (" & sidkey & ") GROUP By `pid` ORDER BY skey desc, askey desc;"
+            cmd1.CommandText = "select `pid`,sum(`failure`) as fkey,sum(`access`) As skey,sum(`failure`)/sum(`access`) As askey from `usage` WHERE `sid`='" & Val(table) & "' and `score` in (" & sidkey & ") GROUP By `pid` ORDER BY skey desc, askey desc;"
         Else
-            cmd1.CommandText = "select `pid`,sum(`failure`) as fkey,sum(`access`) As skey,sum(`failure`)/sum(`access`) As askey from `usage` WHERE `sid`='" & Val(cid) & "' and `score` in (" & sidkey & ") and DATE_SUB(CURDATE(),INTERVAL " & timeInterval & " DAY)+0 <= `date` GROUP By `pid` ORDER BY skey desc, askey desc;"
+            cmd1.CommandText = "select `pid`,sum(`failure`) as fkey,sum(`access`) As skey,sum(`failure`)/sum(`access`) As askey from `usage` WHERE `sid`='" & Val(table) & "' and `score` in (" & sidkey & ") and DATE_SUB(CURDATE(),INTERVAL " & timeInterval & " DAY)+0 <= `date` GROUP By `pid` ORDER BY skey desc, askey desc;"
         End If
 
 
@@ -161,7 +161,7 @@ Friend Class QDBbrowser
         '再來列出沒答過題目
         con1 = openMysql1()
         cmd1.Connection = con1
-        cmd1.CommandText = "select `pid` from `" & cid & "` WHERE `score` in (" & sidkey & ") ;"
+        cmd1.CommandText = "select `pid` from `" & table & "` WHERE `score` in (" & sidkey & ") ;"
         reader = cmd1.ExecuteReader()
         While reader.Read()
             If Not list已答過題目.ContainsKey(CType(reader.Item(0), Int32)) Then
@@ -189,7 +189,7 @@ Friend Class QDBbrowser
 
         Dim cmd1 As New MySql.Data.MySqlClient.MySqlCommand
         Dim reader As MySqlDataReader
-        Dim levelz As String
+        Dim kindMark As String
         Dim kk As Short
 
 
@@ -234,16 +234,16 @@ Friend Class QDBbrowser
         List1.BeginUpdate()
 
         If Me.Frame4.Tag = "ASC" Then
-            Dim New_last_pid As Short '每頁最後一題題號
+            Dim lastOnPage As Short '每頁最後一題題號
             If list題號列表.Count > viewno + pgsize Then
-                New_last_pid = viewno + pgsize
+                lastOnPage = viewno + pgsize
             Else
-                New_last_pid = list題號列表.Count
+                lastOnPage = list題號列表.Count
             End If
 
 
             Dim start As Integer = list題號列表.Count - viewno - 1
-            Dim last As Integer = list題號列表.Count - New_last_pid
+            Dim last As Integer = list題號列表.Count - lastOnPage
             Dim cchoice As Int16 = 0
 
             '調整cpid陣列內容
@@ -261,19 +261,19 @@ Friend Class QDBbrowser
 
                 Select Case LCase(reader.Item("ans").ToString.Substring(0, 1))
                     Case "s"
-                        levelz = "[單]"
+                        kindMark = "[單]"
                     Case "d"
-                        levelz = "[複]"
+                        kindMark = "[複]"
                     Case "f"
-                        levelz = "[填]"
+                        kindMark = "[填]"
                 End Select
 
                 cchoice += 1
 
                 If Me.Check1.CheckState = CheckState.Checked Then
-                    kk = List1.Items.Add(New listboxitem("(" & list題號列表(j)(2) & "-" & list題號列表(j)(3) & "%)" & levelz & reader.Item("question"), cchoice))
+                    kk = List1.Items.Add(New listboxitem("(" & list題號列表(j)(2) & "-" & list題號列表(j)(3) & "%)" & kindMark & reader.Item("question"), cchoice))
                 Else
-                    kk = List1.Items.Add(New listboxitem(levelz & reader.Item("question"), cchoice))
+                    kk = List1.Items.Add(New listboxitem(kindMark & reader.Item("question"), cchoice))
                 End If
 
                 cpid(cchoice, 1) = Val(cidtable)
@@ -296,11 +296,11 @@ Friend Class QDBbrowser
 
         Else
 
-            Dim New_last_pid As Short '每頁最後一題題號
+            Dim lastOnPage As Short '每頁最後一題題號
             If list題號列表.Count > viewno + pgsize Then
-                New_last_pid = viewno + pgsize - 1
+                lastOnPage = viewno + pgsize - 1
             Else
-                New_last_pid = list題號列表.Count - 1
+                lastOnPage = list題號列表.Count - 1
             End If
 
 
@@ -314,7 +314,7 @@ Friend Class QDBbrowser
             cmd1.Connection = con
 
 
-            For j As Integer = viewno To New_last_pid
+            For j As Integer = viewno To lastOnPage
                 cmd1.CommandText = "select `question`,`ans` from `" & cidtable & "` WHERE `pid`='" & list題號列表(j)(0) & "' LIMIT 1;"
                 reader = cmd1.ExecuteReader()
                 reader.Read()
@@ -322,19 +322,19 @@ Friend Class QDBbrowser
 
                 Select Case LCase(reader.Item("ans").ToString.Substring(0, 1))
                     Case "s"
-                        levelz = "[單]"
+                        kindMark = "[單]"
                     Case "d"
-                        levelz = "[複]"
+                        kindMark = "[複]"
                     Case "f"
-                        levelz = "[填]"
+                        kindMark = "[填]"
                 End Select
 
                 cchoice += 1
 
                 If Me.Check1.CheckState = CheckState.Checked Then
-                    kk = List1.Items.Add(New listboxitem("(" & list題號列表(j)(2) & "-" & list題號列表(j)(3) & "%)" & levelz & reader.Item("question"), cchoice))
+                    kk = List1.Items.Add(New listboxitem("(" & list題號列表(j)(2) & "-" & list題號列表(j)(3) & "%)" & kindMark & reader.Item("question"), cchoice))
                 Else
-                    kk = List1.Items.Add(New listboxitem(levelz & reader.Item("question"), cchoice))
+                    kk = List1.Items.Add(New listboxitem(kindMark & reader.Item("question"), cchoice))
                 End If
 
                 cpid(cchoice, 1) = Val(cidtable)
@@ -445,14 +445,14 @@ Friend Class QDBbrowser
     Private Sub Command13_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command13.Click
 
         If List1.SelectedIndex = -1 Then Exit Sub
-        Dim con4 As MySql.Data.MySqlClient.MySqlCommand
+        Dim cmd As MySql.Data.MySqlClient.MySqlCommand
         Dim reader2 As MySqlDataReader
 
-        con4 = New MySql.Data.MySqlClient.MySqlCommand
-        con4.CommandText = "select `pic` from `" & cpid(List1.SelectedItem.key, 1) & "t` WHERE `pid`='" & cpid(List1.SelectedItem.key, 2) & "';"
+        cmd = New MySql.Data.MySqlClient.MySqlCommand
+        cmd.CommandText = "select `pic` from `" & cpid(List1.SelectedItem.key, 1) & "t` WHERE `pid`='" & cpid(List1.SelectedItem.key, 2) & "';"
         openDB1()
-        con4.Connection = con
-        reader2 = con4.ExecuteReader()
+        cmd.Connection = con
+        reader2 = cmd.ExecuteReader()
         reader2.Read()
         If reader2.Item("pic").ToString.Length > 0 Then
             showpicid = cpid(List1.SelectedItem.key, 1) & "t" & cpid(List1.SelectedItem.key, 2) & "." & reader2.Item("pic").ToString
@@ -460,7 +460,7 @@ Friend Class QDBbrowser
             showpicid = ""
         End If
         reader2.Close()
-        con4.Dispose()
+        cmd.Dispose()
         closeDB1()
 
 
@@ -492,7 +492,7 @@ Friend Class QDBbrowser
         '題目交易標準化
         cname = LoginId
         x_cpid = cpid(List1.SelectedItem.key, 1)
-        x_pid = CInt(cpid(List1.SelectedItem.key, 2))
+        x_pid = cpid(List1.SelectedItem.key, 2)
         ZiMU = "#sys#"
         email = "admin@qbank.example"
         feedback(cname, x_cpid, x_pid, ZiMU, email)
@@ -518,7 +518,7 @@ Friend Class QDBbrowser
         For i = 0 To List1.Items.Count - 1
             Me.List1.SelectedIndex = i
             Me.List1.SetItemChecked(i, True)
-            If Val(Me.Label4.Text) >= 100 Then Exit For
+            If Val(Me.Label4.Text) >= pgsize * 4 Then Exit For
         Next
         List1.EndUpdate()
 
@@ -618,10 +618,10 @@ Friend Class QDBbrowser
 
         Dim cname As String = LoginId
         Dim x_cpid As Int16 = cpid(List1.SelectedItem.key, 1)
-        Dim x_pid As Int16 = CShort(CStr(cpid(List1.SelectedItem.key, 2)))
-        Dim email As String = "系統標記"
-        Dim contact As String = "admin@qbank.example"
-        feedback(cname, x_cpid, x_pid, email, contact)
+        Dim x_pid As Int16 = cpid(List1.SelectedItem.key, 2)
+        Dim descript As String = "系統標記"
+        Dim email As String = "admin@qbank.example"
+        feedback(cname, x_cpid, x_pid, descript, email)
         Command4.Enabled = True
     End Sub
 
@@ -729,36 +729,36 @@ Friend Class QDBbrowser
 
         If Me.Tag <> dateid Then 'Me.tag 有改變, 視為有新試卷要新建立 2007/7/16
             dateid = GetSysDate()
-            Dim con1 As SqlCeCommand = New SqlCeCommand
-            Dim con2 As SqlCeCommand = New SqlCeCommand
-            con1.CommandText = "SELECT subject,pid FROM exam_gen WHERE date=@date;"
-            con1.Parameters.AddWithValue("@date", CStr(Me.Tag))
-            con1.Connection = lcon
-            con2.Connection = lcon
-            Dim reader As SqlCeDataReader = con1.ExecuteReader
+            Dim cmd1 As SqlCeCommand = New SqlCeCommand
+            Dim cmd2 As SqlCeCommand = New SqlCeCommand
+            cmd1.CommandText = "SELECT subject,pid FROM exam_gen WHERE date=@date;"
+            cmd1.Parameters.AddWithValue("@date", CStr(Me.Tag))
+            cmd1.Connection = lcon
+            cmd2.Connection = lcon
+            Dim reader As SqlCeDataReader = cmd1.ExecuteReader
 
             While reader.Read
 
-                con2.Parameters.Clear()
-                con2.CommandText = "INSERT INTO exam_gen (date,subject,pid) VALUES (@date,@subject,@pid);"
-                con2.Parameters.AddWithValue("@date", dateid)
-                con2.Parameters.AddWithValue("@subject", reader.Item("subject").ToString)
-                con2.Parameters.AddWithValue("@pid", reader.Item("pid").ToString)
-                con2.ExecuteNonQuery()
+                cmd2.Parameters.Clear()
+                cmd2.CommandText = "INSERT INTO exam_gen (date,subject,pid) VALUES (@date,@subject,@pid);"
+                cmd2.Parameters.AddWithValue("@date", dateid)
+                cmd2.Parameters.AddWithValue("@subject", reader.Item("subject").ToString)
+                cmd2.Parameters.AddWithValue("@pid", reader.Item("pid").ToString)
+                cmd2.ExecuteNonQuery()
 
             End While
             reader.Close()
-            con1.CommandText = "SELECT info FROM exam_info WHERE date=@date;"
-            reader = con1.ExecuteReader
+            cmd1.CommandText = "SELECT info FROM exam_info WHERE date=@date;"
+            reader = cmd1.ExecuteReader
             reader.Read()
-            con1.CommandText = "INSERT INTO exam_info (date,info) VALUES (@newdate,@info);"
-            con1.Parameters.Clear()
-            con1.Parameters.AddWithValue("@newdate", dateid)
-            con1.Parameters.AddWithValue("@info", reader.Item("info").ToString)
+            cmd1.CommandText = "INSERT INTO exam_info (date,info) VALUES (@newdate,@info);"
+            cmd1.Parameters.Clear()
+            cmd1.Parameters.AddWithValue("@newdate", dateid)
+            cmd1.Parameters.AddWithValue("@info", reader.Item("info").ToString)
             reader.Close()
-            con1.ExecuteNonQuery()
-            con1.Dispose()
-            con2.Dispose()
+            cmd1.ExecuteNonQuery()
+            cmd1.Dispose()
+            cmd2.Dispose()
 
             Me.Command2.Tag = "S"
             Me.Label4.Text = reload_exam_no()
@@ -911,16 +911,16 @@ Friend Class QDBbrowser
 
     End Sub
 
-    Private Sub exam_add_v2(ByRef sid As Short, ByRef pid As Short, ByRef expectKey As Byte)
+    Private Sub exam_add_v2(ByRef sid As Short, ByRef pid As Short, ByRef listIndex As Byte)
 
         examtotal += 1
         exam1(examtotal, 0) = sid
         exam1(examtotal, 1) = pid
 
-        If hit(expectKey, 1) < hlevel Then
+        If hit(listIndex, 1) < hlevel Then
             Module1.exam2(examtotal) = -1
         Else
-            Module1.exam2(examtotal) = (hit(expectKey, 1) - hit(expectKey, 2)) / hit(expectKey, 1)
+            Module1.exam2(examtotal) = (hit(listIndex, 1) - hit(listIndex, 2)) / hit(listIndex, 1)
             examtotal2 = examtotal2 + 1
         End If
 
@@ -961,18 +961,18 @@ Friend Class QDBbrowser
 
     Private Sub list_exam()
         Dim i, z As Short
-        Dim con1 As New MySql.Data.MySqlClient.MySqlCommand
+        Dim cmd As New MySql.Data.MySqlClient.MySqlCommand
         Dim reader2 As MySqlDataReader
 
         recall = True
 
         List1.Items.Clear()
         openDB1()
-        con1.Connection = con
+        cmd.Connection = con
 
         For i = 1 To examtotal
-            con1.CommandText = "select `question` from `" & exam1(i, 0) & "t` WHERE `pid`='" & exam1(i, 1) & "';"
-            reader2 = con1.ExecuteReader()
+            cmd.CommandText = "select `question` from `" & exam1(i, 0) & "t` WHERE `pid`='" & exam1(i, 1) & "';"
+            reader2 = cmd.ExecuteReader()
             reader2.Read()
 
             z = List1.Items.Add(New listboxitem(reader2.Item("question").ToString, i))
@@ -984,7 +984,7 @@ Friend Class QDBbrowser
             List1.SetItemChecked(z, True)
             reader2.Close()
         Next i
-        con1.Dispose()
+        cmd.Dispose()
         closeDB1()
         recall = False
     End Sub
@@ -1031,18 +1031,18 @@ Friend Class QDBbrowser
     End Sub
     Private Function checkQowner(ByRef table As String, ByRef pid As String, ByRef uid As String) As Boolean
 
-        Dim con1 As New MySql.Data.MySqlClient.MySqlCommand
+        Dim cmd As New MySql.Data.MySqlClient.MySqlCommand
 
-        con1.CommandText = "select `uid` from `" & table & "` WHERE `pid`='" & pid & "';"
+        cmd.CommandText = "select `uid` from `" & table & "` WHERE `pid`='" & pid & "';"
         openDB1()
-        con1.Connection = con
+        cmd.Connection = con
 
-        If uid <> con1.ExecuteScalar.ToString() Then
+        If uid <> cmd.ExecuteScalar.ToString() Then
             checkQowner = False
         Else
             checkQowner = True
         End If
-        con1.Dispose()
+        cmd.Dispose()
         closeDB1()
     End Function
 
@@ -1059,7 +1059,7 @@ Friend Class QDBbrowser
         End If
 
         cid = Combo1.SelectedItem.key
-        cidtable = CShort(cid) & "t"
+        cidtable = cid & "t"
         Command1.Tag = "W" '切換科目時,應重設可使用功能
         '新增顯示科目目前總題數及範圍內題數 20100209
         Label5.Tag = getScoreCount(cid) '全科目
