@@ -56,7 +56,7 @@ Partial Class main_Renamed
         DbReader = DbCmd.ExecuteReader
         frm_busy.wait()
         ' No remote sync row yet: a '00000000' row is stored and "NULL" marks the serial as
-        ' missing for the branch at 109.
+        ' missing for the branch below.
         If Not DbReader.Read Then
             DbReader.Close()
             DbCmd.CommandText = "insert into `db_sync` (`id`,`serial`) values (@uid,'00000000');"
@@ -106,7 +106,7 @@ Partial Class main_Renamed
                     Cmd.CommandText = "select * from history where date>= @d;"
                     Cmd.Parameters.AddWithValue("@d", syncDate)
                     ' Scrollable result set, read once to create each subject's table and then
-                    ' again at 137 for the count updates.
+                    ' again below for the count updates.
                     LDr = Cmd.ExecuteResultSet(ResultSetOptions.Scrollable)
                     If LDr.HasRows Then
                         i = 0
@@ -367,7 +367,7 @@ Partial Class main_Renamed
         End If
 
         ' Kind 3 keeps the current cid in modeselect.Tag and clears cid. Leaving kind 3 gives it
-        ' back at 361. An empty Tag converts to 0, so there is nothing to give back.
+        ' back below. An empty Tag converts to 0, so there is nothing to give back.
         If _testkind = 3 Then
             modeselect.Tag = cid
             rand_q.Enabled = False
