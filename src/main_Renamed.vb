@@ -343,10 +343,9 @@ Partial Friend Class main_Renamed
             nRet = GetWindowLong(nMainhWnd, GWL_HWNDPARENT)
         Loop
         Dim i As Integer
-        ' &H7F is WM_GETICON and &H80 is WM_SETICON, so this form's large icon is copied onto that
-        ' top owner window.
-        i = SendMessage(CInt(Me.Handle.ToInt32), &H7F, ICON_BIG, 0)
-        SendMessage(nMainhWnd, &H80, ICON_BIG, i)
+        ' This form's large icon is copied onto that top owner window.
+        i = SendMessage(Me.Handle.ToInt32, WM_GETICON, ICON_BIG, 0)
+        SendMessage(nMainhWnd, WM_SETICON, ICON_BIG, i)
         If Environ("tmp").Length = 0 Then
             tmpdir = "c:\"
         Else
