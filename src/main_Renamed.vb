@@ -104,12 +104,12 @@ Partial Friend Class main_Renamed
         ' testkind 3 is the online exam; it skips the subject, scope and cid checks because the
         ' paper decides those.
         If Combo1.SelectedIndex = 0 And testkind <> 3 Then
-            MsgBox("您尚未勾選要練習的科目，請重新勾選!", 0 & 16, "錯誤")
+            MsgBox("您尚未勾選要練習的科目，請重新勾選!", MsgBoxStyle.Critical, "錯誤")
             Combo1.Focus()
             Exit Sub
         End If
         If Len(ScoreString) = 0 And testkind <> 3 Then
-            MsgBox("您尚未勾選要練習的範圍，請重新勾選!", 0 & 16, "錯誤")
+            MsgBox("您尚未勾選要練習的範圍，請重新勾選!", MsgBoxStyle.Critical, "錯誤")
             Exit Sub
         End If
         If cid <= 0 And testkind <> 3 Then
