@@ -336,7 +336,6 @@ Partial Class main_Renamed
     Private Sub checkPost()
         Dim DbCmd As New MySqlCommand
         Dim DbReader As MySqlDataReader
-        Dim tmpSid As String
 
         openDB2()
         DbCmd.Connection = ucon
@@ -346,8 +345,7 @@ Partial Class main_Renamed
         ' Only the first notice row is used to open the page.
         If DbReader.Read Then
             MsgBox("系統有老師的留言通告，請仔細閱讀!!", vbInformation, "留言通告")
-            tmpSid = DbReader("sid").ToString
-            openWithDesktop("https://exam.example/view_post.php?u=" & LoginId & "&s=" & tmpSid)
+            openWithDesktop("https://exam.example/view_post.php?u=" & LoginId & "&s=" & DbReader("sid").ToString)
         End If
         DbReader.Close()
         DbCmd.Dispose()

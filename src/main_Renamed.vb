@@ -362,7 +362,6 @@ Partial Friend Class main_Renamed
 
     Private Sub main_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim Cancel As Boolean = eventArgs.Cancel
-        Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
         If Len(LoginId) > 0 Then
             Cancel = CoherenceCheck()
             If Cancel Then eventArgs.Cancel = Cancel : Exit Sub
