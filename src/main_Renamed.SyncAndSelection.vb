@@ -27,7 +27,7 @@ Partial Class main_Renamed
         Return "(" & p & "d,@uid," & p & "s," & p & "p," & p & "a," & p & "f)"
     End Function
     Private Sub sync_DB()
-        Dim localSyncStamp, tmpSerial, eDate, syncDate, tmpCidTable As String
+        Dim localSyncStamp, remoteSerial, eDate, syncDate, tmpCidTable As String
         Dim Cmd As New System.Data.SqlServerCe.SqlCeCommand
         Dim Cmd2 As New System.Data.SqlServerCe.SqlCeCommand
         Dim LDr, ldr2 As System.Data.SqlServerCe.SqlCeDataReader
@@ -61,9 +61,9 @@ Partial Class main_Renamed
             DbReader.Close()
             DbCmd.CommandText = "insert into `db_sync` (`id`,`serial`) values (@uid,'00000000');"
             DbCmd.ExecuteNonQuery()
-            tmpSerial = "NULL"
+            remoteSerial = "NULL"
         Else
-            tmpSerial = DbReader(0).ToString
+            remoteSerial = DbReader(0).ToString
             DbReader.Close()
         End If
         closeDB2()
@@ -87,7 +87,7 @@ Partial Class main_Renamed
 
         ' With no remote serial, local rows inside the window are pushed. The remote stamp becomes
         ' the local stamp, or eDate for both when neither existed.
-        If tmpSerial = "NULL" Then
+        If remoteSerial = "NULL" Then
             If localSyncStamp = "NULL" Then
                 syncLocal2Remote(syncDate)
                 setRemoteSyncStamp(eDate)
@@ -100,9 +100,9 @@ Partial Class main_Renamed
             ' Equal stamps need nothing. When they differ, the server wins from the remote
             ' serial's date onward.
             If Not localSyncStamp = "NULL" Then
-                If tmpSerial = localSyncStamp Then
+                If remoteSerial = localSyncStamp Then
                 Else
-                    syncDate = tmpSerial.Substring(0, 8)
+                    syncDate = remoteSerial.Substring(0, 8)
                     Cmd.CommandText = "select * from history where date>= @d;"
                     Cmd.Parameters.AddWithValue("@d", syncDate)
                     ' Scrollable result set, read once to create each subject's table and then
@@ -167,13 +167,13 @@ Partial Class main_Renamed
                     Cmd.CommandText = "delete from history where date>=@d;"
                     Cmd.ExecuteNonQuery()
                     syncRemote2Local(syncDate)
-                    setLocalSyncStamp(tmpSerial)
+                    setLocalSyncStamp(remoteSerial)
                 End If
             Else
                 ' No local stamp yet, so server rows are pulled and the local stamp takes the
                 ' remote serial.
                 syncRemote2Local(syncDate)
-                setLocalSyncStamp(tmpSerial)
+                setLocalSyncStamp(remoteSerial)
             End If
         End If
 
@@ -182,13 +182,13 @@ Partial Class main_Renamed
         Cmd2.Dispose()
         frm_busy.Close()
     End Sub
-    Private Sub syncLocal2Remote(ByRef tmpDate2 As String)
-        'copies the rows of the local 'history' from tmpDate2 on to the remote 'user_history'
+    Private Sub syncLocal2Remote(ByRef fromDate As String)
+        'copies the rows of the local 'history' from fromDate on to the remote 'user_history'
         Dim tmpCmd As New MySqlCommand, tmpConn As MySqlConnection, lcmd As New System.Data.SqlServerCe.SqlCeCommand
         ' Deletes this user's remote rows inside the range first, so sending them again does not
         ' duplicate them.
         tmpCmd.CommandText = "delete from `user_history` where `date` >=@d and `id`=@uid;"
-        tmpCmd.Parameters.AddWithValue("@d", tmpDate2)
+        tmpCmd.Parameters.AddWithValue("@d", fromDate)
         tmpCmd.Parameters.AddWithValue("@uid", LoginId)
         tmpConn = openMysql2()
         tmpCmd.Connection = tmpConn
@@ -199,7 +199,7 @@ Partial Class main_Renamed
 
         lcmd.Connection = lcon
         lcmd.CommandText = "select * from history where date>= @d;"
-        lcmd.Parameters.AddWithValue("@d", tmpDate2)
+        lcmd.Parameters.AddWithValue("@d", fromDate)
         Ldr = lcmd.ExecuteReader
         cnt = 0
         While (Ldr.Read())
@@ -237,25 +237,25 @@ Partial Class main_Renamed
         Ldr.Close()
         closeMysql(tmpConn)
     End Sub
-    Private Sub syncRemote2Local(ByRef tmpDate2 As String)
+    Private Sub syncRemote2Local(ByRef fromDate As String)
         Dim i As Short, cidtable As String
         Dim RcmdAns As New MySqlCommand, RcmdUp As New MySqlCommand
         Dim RdrAns, Rdr2 As MySqlDataReader
-        Dim lconnAns, rconnUP As MySqlConnection
+        Dim rconnAns, rconnUP As MySqlConnection
         Dim Lrdr As SqlCeDataReader
         Dim lcmd As New System.Data.SqlServerCe.SqlCeCommand
 
         lcmd.Connection = lcon
         ' Clears the local range so that only server rows remain inside it afterwards.
         lcmd.CommandText = "delete from history where date>=@d;"
-        lcmd.Parameters.AddWithValue("@d", tmpDate2)
+        lcmd.Parameters.AddWithValue("@d", fromDate)
         lcmd.ExecuteNonQuery()
 
         rconnUP = openMysql2()
         RcmdUp.Connection = rconnUP
         RcmdUp.CommandText = "select * from `user_history` where `id` =@uid and `date`>= @d;"
         RcmdUp.Parameters.AddWithValue("@uid", LoginId)
-        RcmdUp.Parameters.AddWithValue("@d", tmpDate2)
+        RcmdUp.Parameters.AddWithValue("@d", fromDate)
         Rdr2 = RcmdUp.ExecuteReader
 
         i = 0
@@ -297,8 +297,8 @@ Partial Class main_Renamed
                     RcmdAns.CommandText = "select `score` from  `" & CLng(Val(Rdr2("sid"))) & "t` where `pid`=@pid;"
                     RcmdAns.Parameters.Clear()
                     RcmdAns.Parameters.AddWithValue("@pid", CStr(Rdr2("pid")))
-                    lconnAns = openMysql1()
-                    RcmdAns.Connection = lconnAns
+                    rconnAns = openMysql1()
+                    RcmdAns.Connection = rconnAns
                     RdrAns = RcmdAns.ExecuteReader
                     If RdrAns.Read Then
                         lcmd.Parameters.Clear()
@@ -313,7 +313,7 @@ Partial Class main_Renamed
                     End If
 
                     RdrAns.Close()
-                    closeMysql(lconnAns)
+                    closeMysql(rconnAns)
 
                 Else
                     ' Adds the pulled counts to the stored ones. Example: total 6 and failure 2
