@@ -195,7 +195,7 @@ Partial Class main_Renamed
         tmpCmd.ExecuteNonQuery()
 
         Dim Ldr As SqlCeDataReader, cnt As Integer = 0
-        Dim sBuider As New StringBuilder
+        Dim sBuilder As New StringBuilder
 
         lcmd.Connection = lcon
         lcmd.CommandText = "select * from history where date>= @d;"
@@ -210,25 +210,25 @@ Partial Class main_Renamed
             ' prefix, and rows 1 to 49, each appended with a leading comma, follow it. Parameter
             ' names restart at @r1 after every flush, so names stay unique only within one batch.
             If cnt = 50 Then
-                sBuider.Insert(0, "insert into `user_history` (`date`,`id`,`sid`,`pid`,`access`,`failure`) values " &
+                sBuilder.Insert(0, "insert into `user_history` (`date`,`id`,`sid`,`pid`,`access`,`failure`) values " &
                                            historyRowValues(tmpCmd, Ldr, cnt))
-                tmpCmd.CommandText = sBuider.ToString
+                tmpCmd.CommandText = sBuilder.ToString
                 tmpCmd.ExecuteNonQuery()
-                sBuider.Clear()
+                sBuilder.Clear()
                 ' Clearing drops @uid too, yet every tuple refers to it, so it must be added again
                 ' before the next batch.
                 tmpCmd.Parameters.Clear()
                 tmpCmd.Parameters.AddWithValue("@uid", LoginId)
                 cnt = 0
             Else
-                sBuider.Append("," & historyRowValues(tmpCmd, Ldr, cnt))
+                sBuilder.Append("," & historyRowValues(tmpCmd, Ldr, cnt))
             End If
         End While
-        If sBuider.Length > 0 Then
+        If sBuilder.Length > 0 Then
             ' Drops the leading comma of the first appended tuple in the last, partial batch.
-            sBuider.Remove(0, 1)
-            sBuider.Insert(0, "insert into `user_history` (`date`,`id`,`sid`,`pid`,`access`,`failure`) values ")
-            tmpCmd.CommandText = sBuider.ToString
+            sBuilder.Remove(0, 1)
+            sBuilder.Insert(0, "insert into `user_history` (`date`,`id`,`sid`,`pid`,`access`,`failure`) values ")
+            tmpCmd.CommandText = sBuilder.ToString
             tmpCmd.ExecuteNonQuery()
         End If
 
@@ -238,7 +238,7 @@ Partial Class main_Renamed
         closeMysql(tmpConn)
     End Sub
     Private Sub syncRemote2Local(ByRef fromDate As String)
-        Dim i As Short, cidtable As String
+        Dim i As Short, tmpCidTable As String
         Dim RcmdAns As New MySqlCommand, RcmdUp As New MySqlCommand
         Dim RdrAns, Rdr2 As MySqlDataReader
         Dim rconnAns, rconnUP As MySqlConnection
@@ -266,8 +266,8 @@ Partial Class main_Renamed
                 ' values must fit in a Short.
                 If Not i = Val(Rdr2("sid")) Then
                     i = Val(Rdr2("sid"))
-                    cidtable = i & "t"
-                    CreateRecTable_v2(cidtable, getSubjectDes(i), True)
+                    tmpCidTable = i & "t"
+                    CreateRecTable_v2(tmpCidTable, getSubjectDes(i), True)
                 End If
             End While
 
