@@ -500,7 +500,7 @@ Partial Friend Class main_Renamed
 
         End If
 
-        Call updataDB()
+        Call updateDB()
     End Sub
 
     Public Sub Mlogout_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Mlogout.Click
@@ -728,7 +728,7 @@ Partial Friend Class main_Renamed
     ''' <summary>
     ''' Records this login on the user's account: one more login and the time of this use.
     ''' </summary>
-    Private Sub updataDB()
+    Private Sub updateDB()
         Dim cmd As New MySqlCommand
         openDB2()
         cmd.Connection = ucon

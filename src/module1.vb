@@ -164,7 +164,7 @@ Module Module1
     ''' <summary>
     ''' This is only the opening tag. The closing tag is written separately.
     ''' </summary>
-    Public Const tablesytle As String = "<table border='2' style='border-collapse: collapse' cellpadding='2' cellspacing='0' bordercolorlight='#FF0000'>"
+    Public Const tableStyle As String = "<table border='2' style='border-collapse: collapse' cellpadding='2' cellspacing='0' bordercolorlight='#FF0000'>"
     ''' <summary>
     ''' This is the column list and engine clause that follow a table name in CREATE TABLE. Question
     ''' and option text fits 255 characters, ans 6 and pic 5.
