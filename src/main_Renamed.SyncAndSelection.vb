@@ -27,7 +27,7 @@ Partial Class main_Renamed
         Return "(" & p & "d,@uid," & p & "s," & p & "p," & p & "a," & p & "f)"
     End Function
     Private Sub sync_DB()
-        Dim localSyncStamp, tmpSerial, eDate, syncDate, tmpCidTable As String
+        Dim localSyncStamp, remoteSerial, eDate, syncDate, tmpCidTable As String
         Dim Cmd As New System.Data.SqlServerCe.SqlCeCommand
         Dim Cmd2 As New System.Data.SqlServerCe.SqlCeCommand
         Dim LDr, ldr2 As System.Data.SqlServerCe.SqlCeDataReader
@@ -56,14 +56,14 @@ Partial Class main_Renamed
         DbReader = DbCmd.ExecuteReader
         frm_busy.wait()
         ' No remote sync row yet: a '00000000' row is stored and "NULL" marks the serial as
-        ' missing for the branch at 109.
+        ' missing for the branch below.
         If Not DbReader.Read Then
             DbReader.Close()
             DbCmd.CommandText = "insert into `db_sync` (`id`,`serial`) values (@uid,'00000000');"
             DbCmd.ExecuteNonQuery()
-            tmpSerial = "NULL"
+            remoteSerial = "NULL"
         Else
-            tmpSerial = DbReader(0).ToString
+            remoteSerial = DbReader(0).ToString
             DbReader.Close()
         End If
         closeDB2()
@@ -87,7 +87,7 @@ Partial Class main_Renamed
 
         ' With no remote serial, local rows inside the window are pushed. The remote stamp becomes
         ' the local stamp, or eDate for both when neither existed.
-        If tmpSerial = "NULL" Then
+        If remoteSerial = "NULL" Then
             If localSyncStamp = "NULL" Then
                 syncLocal2Remote(syncDate)
                 setRemoteSyncStamp(eDate)
@@ -100,13 +100,13 @@ Partial Class main_Renamed
             ' Equal stamps need nothing. When they differ, the server wins from the remote
             ' serial's date onward.
             If Not localSyncStamp = "NULL" Then
-                If tmpSerial = localSyncStamp Then
+                If remoteSerial = localSyncStamp Then
                 Else
-                    syncDate = tmpSerial.Substring(0, 8)
+                    syncDate = remoteSerial.Substring(0, 8)
                     Cmd.CommandText = "select * from history where date>= @d;"
                     Cmd.Parameters.AddWithValue("@d", syncDate)
                     ' Scrollable result set, read once to create each subject's table and then
-                    ' again at 137 for the count updates.
+                    ' again below for the count updates.
                     LDr = Cmd.ExecuteResultSet(ResultSetOptions.Scrollable)
                     If LDr.HasRows Then
                         i = 0
@@ -167,13 +167,13 @@ Partial Class main_Renamed
                     Cmd.CommandText = "delete from history where date>=@d;"
                     Cmd.ExecuteNonQuery()
                     syncRemote2Local(syncDate)
-                    setLocalSyncStamp(tmpSerial)
+                    setLocalSyncStamp(remoteSerial)
                 End If
             Else
                 ' No local stamp yet, so server rows are pulled and the local stamp takes the
                 ' remote serial.
                 syncRemote2Local(syncDate)
-                setLocalSyncStamp(tmpSerial)
+                setLocalSyncStamp(remoteSerial)
             End If
         End If
 
@@ -182,24 +182,24 @@ Partial Class main_Renamed
         Cmd2.Dispose()
         frm_busy.Close()
     End Sub
-    Private Sub syncLocal2Remote(ByRef tmpDate2 As String)
-        'copies the rows of the local 'history' from tmpDate2 on to the remote 'user_history'
+    Private Sub syncLocal2Remote(ByRef fromDate As String)
+        'copies the rows of the local 'history' from fromDate on to the remote 'user_history'
         Dim tmpCmd As New MySqlCommand, tmpConn As MySqlConnection, lcmd As New System.Data.SqlServerCe.SqlCeCommand
         ' Deletes this user's remote rows inside the range first, so sending them again does not
         ' duplicate them.
         tmpCmd.CommandText = "delete from `user_history` where `date` >=@d and `id`=@uid;"
-        tmpCmd.Parameters.AddWithValue("@d", tmpDate2)
+        tmpCmd.Parameters.AddWithValue("@d", fromDate)
         tmpCmd.Parameters.AddWithValue("@uid", LoginId)
         tmpConn = openMysql2()
         tmpCmd.Connection = tmpConn
         tmpCmd.ExecuteNonQuery()
 
         Dim Ldr As SqlCeDataReader, cnt As Integer = 0
-        Dim sBuider As New StringBuilder
+        Dim sBuilder As New StringBuilder
 
         lcmd.Connection = lcon
         lcmd.CommandText = "select * from history where date>= @d;"
-        lcmd.Parameters.AddWithValue("@d", tmpDate2)
+        lcmd.Parameters.AddWithValue("@d", fromDate)
         Ldr = lcmd.ExecuteReader
         cnt = 0
         While (Ldr.Read())
@@ -210,25 +210,25 @@ Partial Class main_Renamed
             ' prefix, and rows 1 to 49, each appended with a leading comma, follow it. Parameter
             ' names restart at @r1 after every flush, so names stay unique only within one batch.
             If cnt = 50 Then
-                sBuider.Insert(0, "insert into `user_history` (`date`,`id`,`sid`,`pid`,`access`,`failure`) values " &
+                sBuilder.Insert(0, "insert into `user_history` (`date`,`id`,`sid`,`pid`,`access`,`failure`) values " &
                                            historyRowValues(tmpCmd, Ldr, cnt))
-                tmpCmd.CommandText = sBuider.ToString
+                tmpCmd.CommandText = sBuilder.ToString
                 tmpCmd.ExecuteNonQuery()
-                sBuider.Clear()
+                sBuilder.Clear()
                 ' Clearing drops @uid too, yet every tuple refers to it, so it must be added again
                 ' before the next batch.
                 tmpCmd.Parameters.Clear()
                 tmpCmd.Parameters.AddWithValue("@uid", LoginId)
                 cnt = 0
             Else
-                sBuider.Append("," & historyRowValues(tmpCmd, Ldr, cnt))
+                sBuilder.Append("," & historyRowValues(tmpCmd, Ldr, cnt))
             End If
         End While
-        If sBuider.Length > 0 Then
+        If sBuilder.Length > 0 Then
             ' Drops the leading comma of the first appended tuple in the last, partial batch.
-            sBuider.Remove(0, 1)
-            sBuider.Insert(0, "insert into `user_history` (`date`,`id`,`sid`,`pid`,`access`,`failure`) values ")
-            tmpCmd.CommandText = sBuider.ToString
+            sBuilder.Remove(0, 1)
+            sBuilder.Insert(0, "insert into `user_history` (`date`,`id`,`sid`,`pid`,`access`,`failure`) values ")
+            tmpCmd.CommandText = sBuilder.ToString
             tmpCmd.ExecuteNonQuery()
         End If
 
@@ -237,25 +237,25 @@ Partial Class main_Renamed
         Ldr.Close()
         closeMysql(tmpConn)
     End Sub
-    Private Sub syncRemote2Local(ByRef tmpDate2 As String)
-        Dim i As Short, cidtable As String
+    Private Sub syncRemote2Local(ByRef fromDate As String)
+        Dim i As Short, tmpCidTable As String
         Dim RcmdAns As New MySqlCommand, RcmdUp As New MySqlCommand
         Dim RdrAns, Rdr2 As MySqlDataReader
-        Dim lconnAns, rconnUP As MySqlConnection
+        Dim rconnAns, rconnUP As MySqlConnection
         Dim Lrdr As SqlCeDataReader
         Dim lcmd As New System.Data.SqlServerCe.SqlCeCommand
 
         lcmd.Connection = lcon
         ' Clears the local range so that only server rows remain inside it afterwards.
         lcmd.CommandText = "delete from history where date>=@d;"
-        lcmd.Parameters.AddWithValue("@d", tmpDate2)
+        lcmd.Parameters.AddWithValue("@d", fromDate)
         lcmd.ExecuteNonQuery()
 
         rconnUP = openMysql2()
         RcmdUp.Connection = rconnUP
         RcmdUp.CommandText = "select * from `user_history` where `id` =@uid and `date`>= @d;"
         RcmdUp.Parameters.AddWithValue("@uid", LoginId)
-        RcmdUp.Parameters.AddWithValue("@d", tmpDate2)
+        RcmdUp.Parameters.AddWithValue("@d", fromDate)
         Rdr2 = RcmdUp.ExecuteReader
 
         i = 0
@@ -266,8 +266,8 @@ Partial Class main_Renamed
                 ' values must fit in a Short.
                 If Not i = Val(Rdr2("sid")) Then
                     i = Val(Rdr2("sid"))
-                    cidtable = i & "t"
-                    CreateRecTable_v2(cidtable, getSubjectDes(i), True)
+                    tmpCidTable = i & "t"
+                    CreateRecTable_v2(tmpCidTable, getSubjectDes(i), True)
                 End If
             End While
 
@@ -297,8 +297,8 @@ Partial Class main_Renamed
                     RcmdAns.CommandText = "select `score` from  `" & CLng(Val(Rdr2("sid"))) & "t` where `pid`=@pid;"
                     RcmdAns.Parameters.Clear()
                     RcmdAns.Parameters.AddWithValue("@pid", CStr(Rdr2("pid")))
-                    lconnAns = openMysql1()
-                    RcmdAns.Connection = lconnAns
+                    rconnAns = openMysql1()
+                    RcmdAns.Connection = rconnAns
                     RdrAns = RcmdAns.ExecuteReader
                     If RdrAns.Read Then
                         lcmd.Parameters.Clear()
@@ -313,7 +313,7 @@ Partial Class main_Renamed
                     End If
 
                     RdrAns.Close()
-                    closeMysql(lconnAns)
+                    closeMysql(rconnAns)
 
                 Else
                     ' Adds the pulled counts to the stored ones. Example: total 6 and failure 2
@@ -336,7 +336,6 @@ Partial Class main_Renamed
     Private Sub checkPost()
         Dim DbCmd As New MySqlCommand
         Dim DbReader As MySqlDataReader
-        Dim tmpSid As String
 
         openDB2()
         DbCmd.Connection = ucon
@@ -346,8 +345,7 @@ Partial Class main_Renamed
         ' Only the first notice row is used to open the page.
         If DbReader.Read Then
             MsgBox("系統有老師的留言通告，請仔細閱讀!!", vbInformation, "留言通告")
-            tmpSid = DbReader("sid").ToString
-            openWithDesktop("https://exam.example/view_post.php?u=" & LoginId & "&s=" & tmpSid)
+            openWithDesktop("https://exam.example/view_post.php?u=" & LoginId & "&s=" & DbReader("sid").ToString)
         End If
         DbReader.Close()
         DbCmd.Dispose()
@@ -367,7 +365,7 @@ Partial Class main_Renamed
         End If
 
         ' Kind 3 keeps the current cid in modeselect.Tag and clears cid. Leaving kind 3 gives it
-        ' back at 361. An empty Tag converts to 0, so there is nothing to give back.
+        ' back below. An empty Tag converts to 0, so there is nothing to give back.
         If _testkind = 3 Then
             modeselect.Tag = cid
             rand_q.Enabled = False

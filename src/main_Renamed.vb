@@ -104,12 +104,12 @@ Partial Friend Class main_Renamed
         ' testkind 3 is the online exam; it skips the subject, scope and cid checks because the
         ' paper decides those.
         If Combo1.SelectedIndex = 0 And testkind <> 3 Then
-            MsgBox("您尚未勾選要練習的科目，請重新勾選!", 0 & 16, "錯誤")
+            MsgBox("您尚未勾選要練習的科目，請重新勾選!", MsgBoxStyle.Critical, "錯誤")
             Combo1.Focus()
             Exit Sub
         End If
         If Len(ScoreString) = 0 And testkind <> 3 Then
-            MsgBox("您尚未勾選要練習的範圍，請重新勾選!", 0 & 16, "錯誤")
+            MsgBox("您尚未勾選要練習的範圍，請重新勾選!", MsgBoxStyle.Critical, "錯誤")
             Exit Sub
         End If
         If cid <= 0 And testkind <> 3 Then
@@ -343,10 +343,9 @@ Partial Friend Class main_Renamed
             nRet = GetWindowLong(nMainhWnd, GWL_HWNDPARENT)
         Loop
         Dim i As Integer
-        ' &H7F is WM_GETICON and &H80 is WM_SETICON, so this form's large icon is copied onto that
-        ' top owner window.
-        i = SendMessage(CInt(Me.Handle.ToInt32), &H7F, ICON_BIG, 0)
-        SendMessage(nMainhWnd, &H80, ICON_BIG, i)
+        ' This form's large icon is copied onto that top owner window.
+        i = SendMessage(Me.Handle.ToInt32, WM_GETICON, ICON_BIG, 0)
+        SendMessage(nMainhWnd, WM_SETICON, ICON_BIG, i)
         If Environ("tmp").Length = 0 Then
             tmpdir = "c:\"
         Else
@@ -363,7 +362,6 @@ Partial Friend Class main_Renamed
 
     Private Sub main_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim Cancel As Boolean = eventArgs.Cancel
-        Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
         If Len(LoginId) > 0 Then
             Cancel = CoherenceCheck()
             If Cancel Then eventArgs.Cancel = Cancel : Exit Sub
@@ -502,7 +500,7 @@ Partial Friend Class main_Renamed
 
         End If
 
-        Call updataDB()
+        Call updateDB()
     End Sub
 
     Public Sub Mlogout_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Mlogout.Click
@@ -730,7 +728,7 @@ Partial Friend Class main_Renamed
     ''' <summary>
     ''' Records this login on the user's account: one more login and the time of this use.
     ''' </summary>
-    Private Sub updataDB()
+    Private Sub updateDB()
         Dim cmd As New MySqlCommand
         openDB2()
         cmd.Connection = ucon
