@@ -201,7 +201,7 @@ Partial Class ExamResult
         Dim myRecords(,) As String
         Dim cnt As Short
         Dim bankScore As Byte
-        Dim total_change As Short
+        Dim right_count As Short
         Dim changeMSG As String
         Dim user_list As List(Of String()) '儲存考生的ID及成績
         '先計算此次考試的人數
@@ -289,7 +289,7 @@ Partial Class ExamResult
             cmd.Parameters.AddWithValue("@uid", user_list(i3)(0))
             rs = cmd.ExecuteReader
             i = 1
-            total_change = 0
+            right_count = 0
             While rs.Read
                 frm_busy.wait()
                 ' A student's rows must match the key one to one, in order. Any missing or extra
@@ -297,7 +297,7 @@ Partial Class ExamResult
                 ' stay changed.
                 If myRecords(i, 2) = rs("pid").ToString And myRecords(i, 1) = rs("sid").ToString Then
                     If LCase(myRecords(i, 3)) = LCase(rs("ans").ToString) Then
-                        total_change = total_change + 1
+                        right_count = right_count + 1
                     End If
                 Else
                     frm_busy.Close()
@@ -313,7 +313,7 @@ Partial Class ExamResult
             ' The score is the percentage of items matched, rounded by Math.Round's default
             ' round-to-even rule. For example, 7 of 9 gives 77.78 and is stored as 78, while 1 of
             ' 8 gives 12.5 and is stored as 12.
-            bankScore = Math.Round(100 * total_change / Val(myRecords(0, 1)))
+            bankScore = Math.Round(100 * right_count / Val(myRecords(0, 1)))
             ' Only scores that differ are counted and listed. With Check6 checked the run is a
             ' trial and nothing is written.
             If Val(user_list(i3)(1)) <> bankScore Then
