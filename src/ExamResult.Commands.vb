@@ -577,16 +577,13 @@ Partial Class ExamResult
     End Sub
 
     Private Sub Command5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command5.Click
-        Dim ret As Boolean
-
         If Check1.Checked Then
             Check1.Checked = False
         End If
 
         Command5.Enabled = False
         frm_busy.Show()
-        ret = exam_analysis(examid)
-        If ret = False Then
+        If exam_analysis(examid) = False Then
             MsgBox("放棄考試結果分析結果!", MsgBoxStyle.Exclamation)
             Command5.Enabled = True
         Else
