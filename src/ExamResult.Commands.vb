@@ -25,7 +25,7 @@ Partial Class ExamResult
     End Sub
     '傳入考試(eid)、試卷(pid)及題號(sid)，傳回該題的難度及鑑別度
     Private Function getItemIndex(ByRef eid As String, ByRef sid As Short, ByRef pid As Short, ByRef N As Short, ByRef H As String, ByRef L As String) As String
-        Dim Pi As Single, Di As Single
+        Dim PH As Single, PL As Single
         Dim dbcon As MySql.Data.MySqlClient.MySqlConnection
         Dim cmd As New MySql.Data.MySqlClient.MySqlCommand
         Dim rs As MySql.Data.MySqlClient.MySqlDataReader
@@ -40,16 +40,16 @@ Partial Class ExamResult
         rs.Read()
         ' N must be nonzero. Dividing by zero here gives NaN or infinity instead of raising an
         ' exception.
-        Pi = CShort(rs(0)) / N
+        PH = CShort(rs(0)) / N
         ' The two counts come back as two result sets in statement order, so the H count must be
         ' read before NextResult.
         rs.NextResult()
         rs.Read()
-        Di = CShort(rs(0)) / N
+        PL = CShort(rs(0)) / N
         rs.Close()
         cmd.Dispose()
         closeMysql(dbcon)
-        Return Format(Pi - Di, "0.00") & "|" & Format((Pi + Di) / 2, "0.00")
+        Return Format(PH - PL, "0.00") & "|" & Format((PH + PL) / 2, "0.00")
     End Function
     '重新計算鑑別度、難度
     Private Sub itemIndexCalculate()
