@@ -25,7 +25,7 @@ Partial Class ExamResult
     End Sub
     '傳入考試(eid)、試卷(pid)及題號(sid)，傳回該題的難度及鑑別度
     Private Function getItemIndex(ByRef eid As String, ByRef sid As Short, ByRef pid As Short, ByRef N As Short, ByRef H As String, ByRef L As String) As String
-        Dim Pi As Single, Di As Single
+        Dim PH As Single, PL As Single
         Dim dbcon As MySql.Data.MySqlClient.MySqlConnection
         Dim cmd As New MySql.Data.MySqlClient.MySqlCommand
         Dim rs As MySql.Data.MySqlClient.MySqlDataReader
@@ -40,16 +40,16 @@ Partial Class ExamResult
         rs.Read()
         ' N must be nonzero. Dividing by zero here gives NaN or infinity instead of raising an
         ' exception.
-        Pi = CShort(rs(0)) / N
+        PH = CShort(rs(0)) / N
         ' The two counts come back as two result sets in statement order, so the H count must be
         ' read before NextResult.
         rs.NextResult()
         rs.Read()
-        Di = CShort(rs(0)) / N
+        PL = CShort(rs(0)) / N
         rs.Close()
         cmd.Dispose()
         closeMysql(dbcon)
-        Return Format(Pi - Di, "0.00") & "|" & Format((Pi + Di) / 2, "0.00")
+        Return Format(PH - PL, "0.00") & "|" & Format((PH + PL) / 2, "0.00")
     End Function
     '重新計算鑑別度、難度
     Private Sub itemIndexCalculate()
@@ -201,7 +201,7 @@ Partial Class ExamResult
         Dim myRecords(,) As String
         Dim cnt As Short
         Dim bankScore As Byte
-        Dim total_change As Short
+        Dim right_count As Short
         Dim changeMSG As String
         Dim user_list As List(Of String()) '儲存考生的ID及成績
         '先計算此次考試的人數
@@ -289,7 +289,7 @@ Partial Class ExamResult
             cmd.Parameters.AddWithValue("@uid", user_list(i3)(0))
             rs = cmd.ExecuteReader
             i = 1
-            total_change = 0
+            right_count = 0
             While rs.Read
                 frm_busy.wait()
                 ' A student's rows must match the key one to one, in order. Any missing or extra
@@ -297,7 +297,7 @@ Partial Class ExamResult
                 ' stay changed.
                 If myRecords(i, 2) = rs("pid").ToString And myRecords(i, 1) = rs("sid").ToString Then
                     If LCase(myRecords(i, 3)) = LCase(rs("ans").ToString) Then
-                        total_change = total_change + 1
+                        right_count = right_count + 1
                     End If
                 Else
                     frm_busy.Close()
@@ -313,7 +313,7 @@ Partial Class ExamResult
             ' The score is the percentage of items matched, rounded by Math.Round's default
             ' round-to-even rule. For example, 7 of 9 gives 77.78 and is stored as 78, while 1 of
             ' 8 gives 12.5 and is stored as 12.
-            bankScore = Math.Round(100 * total_change / Val(myRecords(0, 1)))
+            bankScore = Math.Round(100 * right_count / Val(myRecords(0, 1)))
             ' Only scores that differ are counted and listed. With Check6 checked the run is a
             ' trial and nothing is written.
             If Val(user_list(i3)(1)) <> bankScore Then
@@ -577,16 +577,13 @@ Partial Class ExamResult
     End Sub
 
     Private Sub Command5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command5.Click
-        Dim ret As Boolean
-
         If Check1.Checked Then
             Check1.Checked = False
         End If
 
         Command5.Enabled = False
         frm_busy.Show()
-        ret = exam_analysis(examid)
-        If ret = False Then
+        If exam_analysis(examid) = False Then
             MsgBox("放棄考試結果分析結果!", MsgBoxStyle.Exclamation)
             Command5.Enabled = True
         Else
