@@ -253,7 +253,7 @@ Module Module3
         Dim fname As String
         Dim s As Byte, p As Short
         Dim n1 As Integer
-        Dim f22 As String
+        Dim mediaPath As String
         ' The name has one-second resolution, so two exports in the same second write to the same
         ' file.
         fname = "examQ-" + Now.ToString("MMddHHmmss") + ".html"
@@ -295,11 +295,11 @@ Module Module3
                     ' "12" and pic "jpg" give "3t12.jpg".
                     showpicid = question(0, s) + question(1, s) + "." + dr1("pic").ToString
                     fetchImage(showpicid)
-                    f22 = tmpdir + showpicid
+                    mediaPath = tmpdir + showpicid
                     If dr1("pic").ToString = "mp3" Then
-                        SW1.Write("<audio controls><source src='" + f22 + "' type='audio/mpeg'>你的瀏覽器不支援MP3檔</audio><br/>")
+                        SW1.Write("<audio controls><source src='" + mediaPath + "' type='audio/mpeg'>你的瀏覽器不支援MP3檔</audio><br/>")
                     Else
-                        SW1.WriteLine("<img src='" + f22 + "'/>")
+                        SW1.WriteLine("<img src='" + mediaPath + "'/>")
                     End If
                 End If
                 question(0, s) = dr1("ans")
