@@ -286,7 +286,7 @@ Module Module3
                 SW1.WriteLine("<li>本題目已被刪除!!!")
                 ' After the query, question(0, s) is overwritten with answer text, so the caller's
                 ' array changes. A deleted question stores "0", and its grid cell comes out empty.
-                question(0, s) = CStr(0)
+                question(0, s) = "0"
             Else
                 ' Line breaks are removed so each question stays on one list line.
                 SW1.WriteLine("<li>【&nbsp;&nbsp;&nbsp;&nbsp;】" + System.Net.WebUtility.HtmlEncode(Replace(dr1("question"), vbCrLf, "")) + "<br/>")
@@ -605,7 +605,7 @@ Module Module3
             dr1 = cmd1.ExecuteReader
             If Not dr1.Read() Then
                 sel.TypeText(s & ". 本題目已被刪除!!!")
-                question(0, s) = CStr(0)
+                question(0, s) = "0"
             Else
                 sel.TypeText(s & ".【    】" + Replace(dr1("question"), vbCrLf, ""))
                 sel.TypeParagraph()
