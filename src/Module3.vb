@@ -548,8 +548,8 @@ Module Module3
             MsgBox("抱歉~ 附檔的檔名及路徑不能有空格字元!", MsgBoxStyle.Critical, "檔名錯誤")
             Return ""
         End If
-        If FileLen(OpenFileDialog1.FileName) > 1000000 Then
-            MsgBox("抱歉~ 附加檔超過 " & CStr(1000000) & " 位元組, 超過限制!", MsgBoxStyle.Critical, "檔案太大")
+        If FileLen(OpenFileDialog1.FileName) > MaxImgSize Then
+            MsgBox("抱歉~ 附加檔超過 " & MaxImgSize & " 位元組, 超過限制!", MsgBoxStyle.Critical, "檔案太大")
             Return ""
         End If
         Return OpenFileDialog1.FileName
