@@ -13,7 +13,7 @@ Public Class add_stu_list
         Dim conn As MySql.Data.MySqlClient.MySqlConnection
         Dim cmd As MySql.Data.MySqlClient.MySqlCommand
         Dim strSQL As String
-        Dim i2d As Integer
+        Dim listId As Integer
         fn = FreeFile()
         ' Output mode overwrites the previous report on each run.
         FileOpen(fn, tmpdir + "toStuList.txt", OpenMode.Output)
@@ -71,11 +71,11 @@ Public Class add_stu_list
             ' LAST_INSERT_ID is per connection, so it must run on this same connection right after
             ' the list insert; its value links every student row to the new list.
             cmd.CommandText = "select LAST_INSERT_ID() as lid;"
-            i2d = cmd.ExecuteScalar
+            listId = cmd.ExecuteScalar
             cmd.CommandText = "insert into `exam_rule_user` (`id`, `sid`) values (@lid, @sid);"
             ' Drops @uid and @des so only the two row parameters remain.
             cmd.Parameters.Clear()
-            cmd.Parameters.Add("@lid", MySql.Data.MySqlClient.MySqlDbType.Int32).Value = i2d
+            cmd.Parameters.Add("@lid", MySql.Data.MySqlClient.MySqlDbType.Int32).Value = listId
             cmd.Parameters.Add("@sid", MySql.Data.MySqlClient.MySqlDbType.String).Value = "1"
             For i = 0 To strArray.Length - 1
                 StatusBar1.Text = "上傳第 " & i & " 列資料中..."
