@@ -78,7 +78,7 @@ Friend Class exam_user_manage
 
     Private Sub Command14_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command14.Click
         '送出通告
-        Dim oid As String
+        Dim bid As String
         Dim cmd As New MySqlCommand
         Dim scmd As New MySqlCommand
         Dim dr As MySqlDataReader
@@ -100,7 +100,7 @@ Friend Class exam_user_manage
         cmd.Connection = ucon
         cmd.ExecuteNonQuery()
         cmd.CommandText = "select LAST_INSERT_ID() as bid;"
-        oid = cmd.ExecuteScalar.ToString
+        bid = cmd.ExecuteScalar.ToString
         scmd.CommandText = "select `sid` from `exam_rule_user` where `id`=@id;"
         scmd.Parameters.AddWithValue("@id", List1.SelectedItem.key())
         openDB1()
@@ -110,7 +110,7 @@ Friend Class exam_user_manage
             cmd.CommandText = "insert into `view_post` (`uid`,`bid`) values (@uid,@bid);"
             cmd.Parameters.Clear()
             cmd.Parameters.AddWithValue("@uid", dr(0).ToString)
-            cmd.Parameters.AddWithValue("@bid", oid)
+            cmd.Parameters.AddWithValue("@bid", bid)
             cmd.ExecuteNonQuery()
         Loop
         dr.Close()
