@@ -559,8 +559,7 @@ Module Module3
     ''' 上傳附檔並記錄在題目的 pic 欄 (副檔名)
     ''' </summary>
     Public Function setAttachment(ByVal tablename As String, ByVal pid As Short, ByVal fname As String) As Boolean
-        bRet = uploadimgV2(tablename, CStr(pid), fname)
-        If bRet = False Then Return False
+        If uploadimgV2(tablename, CStr(pid), fname) = False Then Return False
         Dim objCommand2 As New MySql.Data.MySqlClient.MySqlCommand
         openDB1()
         objCommand2.Connection = con
