@@ -253,7 +253,7 @@ Module Module3
         Dim fname As String
         Dim s As Byte, p As Short
         Dim n1 As Integer
-        Dim f22 As String
+        Dim mediaPath As String
         ' The name has one-second resolution, so two exports in the same second write to the same
         ' file.
         fname = "examQ-" + Now.ToString("MMddHHmmss") + ".html"
@@ -286,7 +286,7 @@ Module Module3
                 SW1.WriteLine("<li>本題目已被刪除!!!")
                 ' After the query, question(0, s) is overwritten with answer text, so the caller's
                 ' array changes. A deleted question stores "0", and its grid cell comes out empty.
-                question(0, s) = CStr(0)
+                question(0, s) = "0"
             Else
                 ' Line breaks are removed so each question stays on one list line.
                 SW1.WriteLine("<li>【&nbsp;&nbsp;&nbsp;&nbsp;】" + System.Net.WebUtility.HtmlEncode(Replace(dr1("question"), vbCrLf, "")) + "<br/>")
@@ -295,11 +295,11 @@ Module Module3
                     ' "12" and pic "jpg" give "3t12.jpg".
                     showpicid = question(0, s) + question(1, s) + "." + dr1("pic").ToString
                     fetchImage(showpicid)
-                    f22 = tmpdir + showpicid
+                    mediaPath = tmpdir + showpicid
                     If dr1("pic").ToString = "mp3" Then
-                        SW1.Write("<audio controls><source src='" + f22 + "' type='audio/mpeg'>你的瀏覽器不支援MP3檔</audio><br/>")
+                        SW1.Write("<audio controls><source src='" + mediaPath + "' type='audio/mpeg'>你的瀏覽器不支援MP3檔</audio><br/>")
                     Else
-                        SW1.WriteLine("<img src='" + f22 + "'/>")
+                        SW1.WriteLine("<img src='" + mediaPath + "'/>")
                     End If
                 End If
                 question(0, s) = dr1("ans")
@@ -548,8 +548,8 @@ Module Module3
             MsgBox("抱歉~ 附檔的檔名及路徑不能有空格字元!", MsgBoxStyle.Critical, "檔名錯誤")
             Return ""
         End If
-        If FileLen(OpenFileDialog1.FileName) > 1000000 Then
-            MsgBox("抱歉~ 附加檔超過 " & CStr(1000000) & " 位元組, 超過限制!", MsgBoxStyle.Critical, "檔案太大")
+        If FileLen(OpenFileDialog1.FileName) > MaxImgSize Then
+            MsgBox("抱歉~ 附加檔超過 " & MaxImgSize & " 位元組, 超過限制!", MsgBoxStyle.Critical, "檔案太大")
             Return ""
         End If
         Return OpenFileDialog1.FileName
@@ -559,8 +559,7 @@ Module Module3
     ''' 上傳附檔並記錄在題目的 pic 欄 (副檔名)
     ''' </summary>
     Public Function setAttachment(ByVal tablename As String, ByVal pid As Short, ByVal fname As String) As Boolean
-        bRet = uploadimgV2(tablename, CStr(pid), fname)
-        If bRet = False Then Return False
+        If uploadimgV2(tablename, CStr(pid), fname) = False Then Return False
         Dim objCommand2 As New MySql.Data.MySqlClient.MySqlCommand
         openDB1()
         objCommand2.Connection = con
@@ -605,7 +604,7 @@ Module Module3
             dr1 = cmd1.ExecuteReader
             If Not dr1.Read() Then
                 sel.TypeText(s & ". 本題目已被刪除!!!")
-                question(0, s) = CStr(0)
+                question(0, s) = "0"
             Else
                 sel.TypeText(s & ".【    】" + Replace(dr1("question"), vbCrLf, ""))
                 sel.TypeParagraph()
