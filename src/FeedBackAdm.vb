@@ -393,7 +393,7 @@ Friend Class FeedBackAdm
         openDB1()
         objCommand.Connection = con
 
-        objCommand.CommandText = "update `" & tablename & "` set `question`=@x1, `ans`='" & ans & "',`op1`=@x2,`op2`=@x3,`op3`=@x4,`op4`=@x5,`op5`=@x6 where `pid`='" & CStr(pid) & "';"
+        objCommand.CommandText = "update `" & tablename & "` set `question`=@x1, `ans`='" & ans & "',`op1`=@x2,`op2`=@x3,`op3`=@x4,`op4`=@x5,`op5`=@x6 where `pid`='" & pid & "';"
         objCommand.Parameters.AddWithValue("@x1", question)
         objCommand.Parameters.AddWithValue("@x2", op1)
         objCommand.Parameters.AddWithValue("@x3", op2)
@@ -408,7 +408,7 @@ Friend Class FeedBackAdm
 
     Private Function RmQuestion(ByVal pid As Short, ByVal itype As String) As Boolean
         Dim objCommand As New MySql.Data.MySqlClient.MySqlCommand
-        objCommand.CommandText = "delete from `usage` where `sid`='" & Val(Label3.Tag) & "' and `pid`='" & CStr(pid) & "';"   '會刪除相關的 usage
+        objCommand.CommandText = "delete from `usage` where `sid`='" & Val(Label3.Tag) & "' and `pid`='" & pid & "';"   '會刪除相關的 usage
         openDB2()
         objCommand.Connection = ucon
         objCommand.ExecuteNonQuery()
