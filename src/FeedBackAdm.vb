@@ -141,7 +141,7 @@ Friend Class FeedBackAdm
         If readAll.CheckState = System.Windows.Forms.CheckState.Checked Then
             filter = "1"
         Else
-            filter = "`Tid`" & "=@tid"
+            filter = "`Tid`=@tid"
         End If
 
         Label4.Text = "非本題目擁有者" & Chr(13) & Chr(10) & "僅可唯讀查看"
@@ -309,7 +309,7 @@ Friend Class FeedBackAdm
         If readAll.CheckState = System.Windows.Forms.CheckState.Checked Then
             filter = "1"
         Else
-            filter = "`Tid`" & "=@tid"
+            filter = "`Tid`=@tid"
         End If
         Call FeedBackAdm_Load(Me, New System.EventArgs())
     End Sub
@@ -416,7 +416,7 @@ Friend Class FeedBackAdm
 
         openDB1()
         objCommand.Connection = con
-        objCommand.CommandText = "DELETE" & " FROM `" & Label3.Tag & "` WHERE `pid` = '" & pid & "' LIMIT 1;"
+        objCommand.CommandText = "DELETE FROM `" & Label3.Tag & "` WHERE `pid` = '" & pid & "' LIMIT 1;"
         objCommand.ExecuteNonQuery()
         objCommand.Dispose()
         closeDB1()
