@@ -12,7 +12,7 @@ Friend Class chmail
 	
 	
     Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
-        Dim my As MySql.Data.MySqlClient.MySqlCommand
+        Dim cmd As MySql.Data.MySqlClient.MySqlCommand
         Dim conn As MySql.Data.MySqlClient.MySqlConnection
 
         ' Trimmed text is written back, so both the match test and the saved value ignore outer
@@ -49,21 +49,21 @@ Friend Class chmail
         End If
 
 
-        my = New MySql.Data.MySqlClient.MySqlCommand
+        cmd = New MySql.Data.MySqlClient.MySqlCommand
 
         conn = openMysql2()
-        my.Connection = conn
+        cmd.Connection = conn
 
         ' LIMIT 1 keeps the update to one row for LoginId.
-        my.CommandText = "update `user` set `email`=@x1 WHERE `id`=@x2 LIMIT 1;"
+        cmd.CommandText = "update `user` set `email`=@x1 WHERE `id`=@x2 LIMIT 1;"
 
-        my.Parameters.AddWithValue("@x1", newpwd.Text)
-        my.Parameters.AddWithValue("@x2", LoginId)
-        my.ExecuteNonQuery()
+        cmd.Parameters.AddWithValue("@x1", newpwd.Text)
+        cmd.Parameters.AddWithValue("@x2", LoginId)
+        cmd.ExecuteNonQuery()
 
         MsgBox("變更連絡信箱成功!!", 64, "變更資料")
 
-        my.Dispose()
+        cmd.Dispose()
         closeMysql(conn)
         Me.Close()
     End Sub
@@ -71,19 +71,19 @@ Friend Class chmail
     Private Sub chmail_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
-        Dim my As MySql.Data.MySqlClient.MySqlCommand
+        Dim cmd As MySql.Data.MySqlClient.MySqlCommand
  
         Dim rs As MySql.Data.MySqlClient.MySqlDataReader
 
         Dim conn As MySql.Data.MySqlClient.MySqlConnection
 
-        my = New MySql.Data.MySqlClient.MySqlCommand
+        cmd = New MySql.Data.MySqlClient.MySqlCommand
         conn = openMysql2()
-        my.Connection = conn
+        cmd.Connection = conn
 
-        my.CommandText = ("SELECT `email` FROM `user` WHERE `id` = @x1 LIMIT 1;")
-        my.Parameters.AddWithValue("@x1", LoginId)
-        rs = my.ExecuteReader()
+        cmd.CommandText = ("SELECT `email` FROM `user` WHERE `id` = @x1 LIMIT 1;")
+        cmd.Parameters.AddWithValue("@x1", LoginId)
+        rs = cmd.ExecuteReader()
 
         ' Only the first row is read; no row for LoginId shows the no-address text instead.
         If rs.Read Then
@@ -93,7 +93,7 @@ Friend Class chmail
         End If
         rs.Close()
 
-        my.Dispose()
+        cmd.Dispose()
         closeMysql(conn)
 
         newpwd.Focus()
