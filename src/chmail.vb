@@ -27,7 +27,7 @@ Friend Class chmail
         End If
 
         If newpwd.Text <> newpwd2.Text Then
-            MsgBox("新 Email 不一致，請再重新輸入一次", 16)
+            MsgBox("新 Email 不一致，請再重新輸入一次", MsgBoxStyle.Critical)
 
             newpwd.Focus()
 
@@ -37,13 +37,13 @@ Friend Class chmail
 
         ' InStr gives 0 when "@" is missing, which equals False here; an "@" anywhere passes.
         If InStr(newpwd.Text, "@") = False Then
-            MsgBox("抱歉~~郵件帳號格式不符!!", 48)
+            MsgBox("抱歉~~郵件帳號格式不符!!", MsgBoxStyle.Exclamation)
 
             Exit Sub
         End If
 
         If Not isOkString(newpwd.Text) Or InStr(newpwd.Text, """") > 0 Or InStr(newpwd.Text, ">") Or InStr(newpwd.Text, "<") > 0 Then
-            MsgBox("抱歉~~郵件帳號不能使用特殊字元。如：' (單引號)或 \ (反斜線)!", 48)
+            MsgBox("抱歉~~郵件帳號不能使用特殊字元。如：' (單引號)或 \ (反斜線)!", MsgBoxStyle.Exclamation)
 
             Exit Sub
         End If
@@ -61,7 +61,7 @@ Friend Class chmail
         cmd.Parameters.AddWithValue("@x2", LoginId)
         cmd.ExecuteNonQuery()
 
-        MsgBox("變更連絡信箱成功!!", 64, "變更資料")
+        MsgBox("變更連絡信箱成功!!", MsgBoxStyle.Information, "變更資料")
 
         cmd.Dispose()
         closeMysql(conn)
