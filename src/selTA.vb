@@ -14,8 +14,7 @@ Partial Friend Class selTA
             Exit Sub
         End If
         isTA = True
-        ' Key is "tid:cid" as built in selTA_Load, so "T01:C05" gives teacher "T01" and course
-        ' "C05".
+        ' Key is "tid:cid" as built in selTA_Load, so "T01:5" gives teacher "T01" and course 5.
         Dim tmp() As String = ListBox1.SelectedItem.key.ToString.Split(":")
         TA_Teacher = tmp(0)
         TA_Course = tmp(1)
