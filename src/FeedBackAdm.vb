@@ -141,7 +141,7 @@ Friend Class FeedBackAdm
         If readAll.CheckState = System.Windows.Forms.CheckState.Checked Then
             filter = "1"
         Else
-            filter = "`Tid`" & "=@tid"
+            filter = "`Tid`=@tid"
         End If
 
         Label4.Text = "非本題目擁有者" & Chr(13) & Chr(10) & "僅可唯讀查看"
@@ -309,7 +309,7 @@ Friend Class FeedBackAdm
         If readAll.CheckState = System.Windows.Forms.CheckState.Checked Then
             filter = "1"
         Else
-            filter = "`Tid`" & "=@tid"
+            filter = "`Tid`=@tid"
         End If
         Call FeedBackAdm_Load(Me, New System.EventArgs())
     End Sub
@@ -393,7 +393,7 @@ Friend Class FeedBackAdm
         openDB1()
         objCommand.Connection = con
 
-        objCommand.CommandText = "update `" & tablename & "` set `question`=@x1, `ans`='" & ans & "',`op1`=@x2,`op2`=@x3,`op3`=@x4,`op4`=@x5,`op5`=@x6 where `pid`='" & CStr(pid) & "';"
+        objCommand.CommandText = "update `" & tablename & "` set `question`=@x1, `ans`='" & ans & "',`op1`=@x2,`op2`=@x3,`op3`=@x4,`op4`=@x5,`op5`=@x6 where `pid`='" & pid & "';"
         objCommand.Parameters.AddWithValue("@x1", question)
         objCommand.Parameters.AddWithValue("@x2", op1)
         objCommand.Parameters.AddWithValue("@x3", op2)
@@ -408,7 +408,7 @@ Friend Class FeedBackAdm
 
     Private Function RmQuestion(ByVal pid As Short, ByVal itype As String) As Boolean
         Dim objCommand As New MySql.Data.MySqlClient.MySqlCommand
-        objCommand.CommandText = "delete from `usage` where `sid`='" & Val(Label3.Tag) & "' and `pid`='" & CStr(pid) & "';"   '會刪除相關的 usage
+        objCommand.CommandText = "delete from `usage` where `sid`='" & Val(Label3.Tag) & "' and `pid`='" & pid & "';"   '會刪除相關的 usage
         openDB2()
         objCommand.Connection = ucon
         objCommand.ExecuteNonQuery()
@@ -416,7 +416,7 @@ Friend Class FeedBackAdm
 
         openDB1()
         objCommand.Connection = con
-        objCommand.CommandText = "DELETE" & " FROM `" & Label3.Tag & "` WHERE `pid` = '" & pid & "' LIMIT 1;"
+        objCommand.CommandText = "DELETE FROM `" & Label3.Tag & "` WHERE `pid` = '" & pid & "' LIMIT 1;"
         objCommand.ExecuteNonQuery()
         objCommand.Dispose()
         closeDB1()

@@ -12,7 +12,7 @@ Friend Class chmail
 	
 	
     Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
-        Dim my As MySql.Data.MySqlClient.MySqlCommand
+        Dim cmd As MySql.Data.MySqlClient.MySqlCommand
         Dim conn As MySql.Data.MySqlClient.MySqlConnection
 
         ' Trimmed text is written back, so both the match test and the saved value ignore outer
@@ -27,7 +27,7 @@ Friend Class chmail
         End If
 
         If newpwd.Text <> newpwd2.Text Then
-            MsgBox("新 Email 不一致，請再重新輸入一次", 16)
+            MsgBox("新 Email 不一致，請再重新輸入一次", MsgBoxStyle.Critical)
 
             newpwd.Focus()
 
@@ -37,33 +37,33 @@ Friend Class chmail
 
         ' InStr gives 0 when "@" is missing, which equals False here; an "@" anywhere passes.
         If InStr(newpwd.Text, "@") = False Then
-            MsgBox("抱歉~~郵件帳號格式不符!!", 48)
+            MsgBox("抱歉~~郵件帳號格式不符!!", MsgBoxStyle.Exclamation)
 
             Exit Sub
         End If
 
         If Not isOkString(newpwd.Text) Or InStr(newpwd.Text, """") > 0 Or InStr(newpwd.Text, ">") Or InStr(newpwd.Text, "<") > 0 Then
-            MsgBox("抱歉~~郵件帳號不能使用特殊字元。如：' (單引號)或 \ (反斜線)!", 48)
+            MsgBox("抱歉~~郵件帳號不能使用特殊字元。如：' (單引號)或 \ (反斜線)!", MsgBoxStyle.Exclamation)
 
             Exit Sub
         End If
 
 
-        my = New MySql.Data.MySqlClient.MySqlCommand
+        cmd = New MySql.Data.MySqlClient.MySqlCommand
 
         conn = openMysql2()
-        my.Connection = conn
+        cmd.Connection = conn
 
         ' LIMIT 1 keeps the update to one row for LoginId.
-        my.CommandText = "update `user` set `email`=@x1 WHERE `id`=@x2 LIMIT 1;"
+        cmd.CommandText = "update `user` set `email`=@x1 WHERE `id`=@x2 LIMIT 1;"
 
-        my.Parameters.AddWithValue("@x1", newpwd.Text)
-        my.Parameters.AddWithValue("@x2", LoginId)
-        my.ExecuteNonQuery()
+        cmd.Parameters.AddWithValue("@x1", newpwd.Text)
+        cmd.Parameters.AddWithValue("@x2", LoginId)
+        cmd.ExecuteNonQuery()
 
-        MsgBox("變更連絡信箱成功!!", 64, "變更資料")
+        MsgBox("變更連絡信箱成功!!", MsgBoxStyle.Information, "變更資料")
 
-        my.Dispose()
+        cmd.Dispose()
         closeMysql(conn)
         Me.Close()
     End Sub
@@ -71,19 +71,19 @@ Friend Class chmail
     Private Sub chmail_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
-        Dim my As MySql.Data.MySqlClient.MySqlCommand
+        Dim cmd As MySql.Data.MySqlClient.MySqlCommand
  
         Dim rs As MySql.Data.MySqlClient.MySqlDataReader
 
         Dim conn As MySql.Data.MySqlClient.MySqlConnection
 
-        my = New MySql.Data.MySqlClient.MySqlCommand
+        cmd = New MySql.Data.MySqlClient.MySqlCommand
         conn = openMysql2()
-        my.Connection = conn
+        cmd.Connection = conn
 
-        my.CommandText = ("SELECT `email` FROM `user` WHERE `id` = @x1 LIMIT 1;")
-        my.Parameters.AddWithValue("@x1", LoginId)
-        rs = my.ExecuteReader()
+        cmd.CommandText = ("SELECT `email` FROM `user` WHERE `id` = @x1 LIMIT 1;")
+        cmd.Parameters.AddWithValue("@x1", LoginId)
+        rs = cmd.ExecuteReader()
 
         ' Only the first row is read; no row for LoginId shows the no-address text instead.
         If rs.Read Then
@@ -93,7 +93,7 @@ Friend Class chmail
         End If
         rs.Close()
 
-        my.Dispose()
+        cmd.Dispose()
         closeMysql(conn)
 
         newpwd.Focus()
