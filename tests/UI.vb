@@ -61,8 +61,8 @@ Friend Module UI
             If Not f.Visible Then Continue For
             If f.GetType().Name = "MessageBoxForm" Then
                 If Not handled.Add(f) Then Continue For
-                Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                Messages.Add(f.Text & ": " & If(text Is Nothing, "", CStr(text.GetValue(f))))
+                Dim textField = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Messages.Add(f.Text & ": " & If(textField Is Nothing, "", CStr(textField.GetValue(f))))
                 f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), Answer)
             ElseIf steps.ContainsKey(f.GetType()) Then
                 Dim act = steps(f.GetType())
