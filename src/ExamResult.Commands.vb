@@ -334,9 +334,9 @@ Partial Class ExamResult
         frm_busy.wait()
         If cnt > 0 Then
             If Check6.Checked = False Then
-                changeMSG = "<HTML><HEAD><title>電子試卷重新評分結果</title><meta http-equiv='Content-Type' content='text/html; charset=utf-8'></head>" & vbCrLf & "<body><center><h3>" & Label3.Text & ",共有 " & cnt & " 位同學成績異動</h3><table border='2' style='border-collapse: collapse' cellpadding='2' cellspacing='0' bordercolorlight='#FF0000'>" & vbCrLf & "<tr  bgcolor=#C8C8FF><td>學號</td><td>原始成績</td><td>異動後成績</td>" & vbCrLf & changeMSG & "</center></body></html>"
+                changeMSG = "<HTML><HEAD><title>電子試卷重新評分結果</title><meta http-equiv='Content-Type' content='text/html; charset=utf-8'></head>" & vbCrLf & "<body><center><h3>" & Label3.Text & ",共有 " & cnt & " 位同學成績異動</h3>" & tableStyle & vbCrLf & "<tr  bgcolor=#C8C8FF><td>學號</td><td>原始成績</td><td>異動後成績</td>" & vbCrLf & changeMSG & "</center></body></html>"
             Else
-                changeMSG = "<HTML><HEAD><title>電子試卷重新評分結果(試評，不修改系統分數)</title><meta http-equiv='Content-Type' content='text/html; charset=utf-8'></head>" & vbCrLf & "<body><center><h3>" & Label3.Text & ",共有 " & cnt & " 位同學成績異動</h3><table border='2' style='border-collapse: collapse' cellpadding='2' cellspacing='0' bordercolorlight='#FF0000'>" & vbCrLf & "<tr  bgcolor=#C8C8FF><td>學號</td><td>原始成績</td><td>異動後成績</td>" & vbCrLf & changeMSG & "</center></body></html>"
+                changeMSG = "<HTML><HEAD><title>電子試卷重新評分結果(試評，不修改系統分數)</title><meta http-equiv='Content-Type' content='text/html; charset=utf-8'></head>" & vbCrLf & "<body><center><h3>" & Label3.Text & ",共有 " & cnt & " 位同學成績異動</h3>" & tableStyle & vbCrLf & "<tr  bgcolor=#C8C8FF><td>學號</td><td>原始成績</td><td>異動後成績</td>" & vbCrLf & changeMSG & "</center></body></html>"
             End If
             ' The file name is fixed, so each run overwrites the previous report before it opens
             ' with the default handler.

@@ -582,7 +582,7 @@ Partial Friend Class ExamResult
         If tables Is Nothing Then Return ""
         sb.AppendLine("<HTML><HEAD><title>電子試卷測驗結果分析</title><meta http-equiv='Content-Type' content='text/html; charset=utf-8'></head><body><center><h3>" & Label3.Text & " 測驗結果分析</h3>")
         For Each arr As String(,) In tables
-            sb.AppendLine("<h4>" & arr(0, 0) & "</h4><table border='2' style='border-collapse: collapse' cellpadding='2' cellspacing='0' bordercolorlight='#FF0000'>")
+            sb.AppendLine("<h4>" & arr(0, 0) & "</h4>" & tableStyle)
             For r As Integer = 0 To UBound(arr, 1)
                 If r = 1 Then Continue For
                 sb.Append(If(r = 0, "<tr bgcolor=#C8C8FF>", "<tr>"))

@@ -67,7 +67,6 @@ Friend Class FeedBackAdm
 
     Private Sub Command5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command5.Click
         'Handle Link to the answer / reply.
-        Dim objCommand1 As New MySql.Data.MySqlClient.MySqlCommand
         Dim objCommand2 As New MySql.Data.MySqlClient.MySqlCommand
         Dim objReader As MySql.Data.MySqlClient.MySqlDataReader
         Dim encodedData, auth As String

@@ -1593,7 +1593,7 @@ exitpoint:
         sb.AppendLine("<h4>" & txtTitle & "</h4>")
 
         'Write table heading
-        sb.Append("<table border='2' style='border-collapse: collapse' cellpadding='2' cellspacing='0' bordercolorlight='#FF0000'>" & vbCrLf & "<tr align='center' bgcolor='#A0A0A0'>")
+        sb.Append(tableStyle & vbCrLf & "<tr align='center' bgcolor='#A0A0A0'>")
 
 
         For i = 1 To maxCol

@@ -125,7 +125,7 @@ Friend Class QDBbrowser
     End Sub
 
     Private Sub CbExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CbExit.Click
-        QDBmode = browserType.broaserselected
+        QDBmode = browserType.browserselected
         examid = ""
         Me.Close()
     End Sub
@@ -841,7 +841,6 @@ Friend Class QDBbrowser
     Private Sub QDBbrowser_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         Dim Cancel As Boolean = eventArgs.Cancel
-        Dim UnloadMode As CloseReason = eventArgs.CloseReason
 
         If Command2.Tag = "M" Then '使用者曾挑選題目, 提示離開此表單前, 先儲存電子試卷
 

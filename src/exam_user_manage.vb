@@ -421,7 +421,7 @@ Friend Class exam_user_manage
                 ur.Close()
                 ucmd.CommandText = "select `date`,`mode`,`quantity`, `degree` from `history` where `id`=@sid and " & Combo2.Tag
                 ur = ucmd.ExecuteReader
-                sw.WriteLine("<table border='2' style='border-collapse: collapse' cellpadding='2' cellspacing='0' bordercolorlight='#FF0000'>")
+                sw.WriteLine(tableStyle)
                 sw.WriteLine("<tr BGCOLOR='#CCCCCC' align='center'><td>日　期</td><td>使用模式</td><td>題數</td><td>得分</td></tr>")
                 smin = 0
                 Do While ur.Read

@@ -916,5 +916,4 @@ Partial Friend Class main_Renamed
         If rndopt.IsHandleCreated = False Then Exit Sub
         autorndshowopt = rndopt.CheckState
     End Sub
-#Disable Warning Obsolete    
 End Class

@@ -125,7 +125,6 @@ Module Module1
     Public sidKey As String = ""
     Public cidbackup As Short
     Public AnsMode As answerType
-    Public bRet As Boolean
     ''' <summary>
     ''' unKnown is 0, the value Form2Mode holds before any assignment.
     ''' </summary>
@@ -139,7 +138,7 @@ Module Module1
 
     Public Enum browserType As Integer
         browserall = 0
-        broaserselected = 1
+        browserselected = 1
         restore2DB = 2
     End Enum
     Public QDBmode As browserType
